@@ -12,7 +12,7 @@ Public Class DaemonAnalysis
         End Get
         Set(value As String)
             m_file_name = value
-            Me(NameOf(file_name))=New DaemonDataField(Value,eDaemonDataFieldType.String)
+            Me(NameOf(file_name))=New DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property

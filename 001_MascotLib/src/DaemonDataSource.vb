@@ -212,7 +212,7 @@ Public Class DaemonResultRow
             ' The key must equal the database column name, and the type tag must match the
             ' property type: Int for Integer?.
             Me.Field("result_number") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.Int)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eInteger)
             Me.Dirty = True
         End Set
     End Property
@@ -225,7 +225,7 @@ Public Class DaemonResultRow
             'update this object
             m_task_UID = Value
             Me.Field("task_UID") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.Int)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eInteger)
             Me.Dirty = True
         End Set
     End Property
@@ -238,7 +238,7 @@ Public Class DaemonResultRow
             'update this object
             m_accession = Value
             Me.Field("accession") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -251,7 +251,7 @@ Public Class DaemonResultRow
             'update this object
             m_hit_mass = Value
             Me.Field("hit_mass") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.Int)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eInteger)
             Me.Dirty = True
         End Set
     End Property
@@ -264,7 +264,7 @@ Public Class DaemonResultRow
             'update this object
             m_hit_score = Value
             Me.Field("hit_score") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.Int)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eInteger)
             Me.Dirty = True
         End Set
     End Property
@@ -277,7 +277,7 @@ Public Class DaemonResultRow
             'update this object
             m_title_text = Value
             Me.Field("title_text") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -290,7 +290,7 @@ Public Class DaemonResultRow
             'update this object
             m_seq_database = Value
             Me.Field("seq_database") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -303,7 +303,7 @@ Public Class DaemonResultRow
             'update this object
             m_input_data_file = Value
             Me.Field("input_data_file") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -316,7 +316,7 @@ Public Class DaemonResultRow
             'update this object
             m_result_url = Value
             Me.Field("result_url") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -329,7 +329,7 @@ Public Class DaemonResultRow
             'update this object
             m_submitted = Value
             Me.Field("submitted") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.DateTime)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eDate)
             Me.Dirty = True
         End Set
     End Property
@@ -342,7 +342,7 @@ Public Class DaemonResultRow
             'update this object
             m_returned = Value
             Me.Field("returned") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.DateTime)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eDate)
             Me.Dirty = True
         End Set
     End Property
@@ -355,7 +355,7 @@ Public Class DaemonResultRow
             'update this object
             m_result_comment = Value
             Me.Field("result_comment") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -368,7 +368,7 @@ Public Class DaemonResultRow
             'update this object
             m_auto_print = Value
             Me.Field("auto_print") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.Bool)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eBoolean)
             Me.Dirty = True
         End Set
     End Property
@@ -381,7 +381,7 @@ Public Class DaemonResultRow
             'update this object
             m_distiller_project = Value
             Me.Field("distiller_project") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -394,7 +394,7 @@ Public Class DaemonResultRow
             'update this object
             m_event_log_message = Value
             Me.Field("event_log_message") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property
@@ -406,7 +406,7 @@ Public Class DaemonResultRow
             'update this object
             m_mascot_task_id = Value
             Me.Field("mascot_task_id") = _
-                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.String)
+                    New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eString)
             Me.Dirty = True
         End Set
     End Property

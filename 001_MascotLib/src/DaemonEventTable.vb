@@ -30,7 +30,7 @@ Public Class DaemonEventRow
         End Get
         Set(Value As Integer)
             m_event_number = Value
-            Me(NameOf(event_number))=new DaemonDataField(Value,eDaemonDataFieldType.Integer)
+            Me(NameOf(event_number))=new DaemonDataField(Value,eDaemonDataFieldType.eInteger)
             Dirty = True
         End Set
     End Property
@@ -41,7 +41,7 @@ Public Class DaemonEventRow
         End Get
         Set(Value As String)
             m_user_name = Value
-            Me(NameOf(user_name)) = new DaemonDataField(value,eDaemonDataFieldType.String)
+            Me(NameOf(user_name)) = new DaemonDataField(value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -52,7 +52,7 @@ Public Class DaemonEventRow
         End Get
         Set(Value As String)
             m_computer_name = Value
-            Me(NameOf(computer_name))=New DaemonDataField(Value,eDaemonDataFieldType.String)
+            Me(NameOf(computer_name))=New DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -63,7 +63,7 @@ Public Class DaemonEventRow
         End Get
         Set(value As String)
             m_event_type = value
-            Me(NameOf(event_type))=New DaemonDataField(Value,eDaemonDataFieldType.String)
+            Me(NameOf(event_type))=New DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -74,7 +74,7 @@ Public Class DaemonEventRow
         End Get
         Set(Value As DateTime?)
             m_date_time = Value
-            Me(NameOf(date_time))=new DaemonDataField(Value,eDaemonDataFieldType.DateTime)
+            Me(NameOf(date_time))=new DaemonDataField(Value,eDaemonDataFieldType.eDate)
             Dirty = True
         End Set
     End Property
@@ -85,7 +85,7 @@ Public Class DaemonEventRow
         End Get
         Set(Value As Integer?)
             m_task_number = Value
-            me(NameOf(task_number))=new DaemonDataField(Value,eDaemonDataFieldType.Integer)
+            me(NameOf(task_number))=new DaemonDataField(Value,eDaemonDataFieldType.eInteger)
             Dirty = True
         End Set
     End Property
@@ -97,7 +97,7 @@ Public Class DaemonEventRow
         Set(value As String)
 
             m_task_label = value
-            me(NameOf(task_label))=new DaemonDataField(Value,eDaemonDataFieldType.String)
+            me(NameOf(task_label))=new DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -108,7 +108,7 @@ Public Class DaemonEventRow
         End Get
         Set(Value As String)
             m_data_file = Value
-            Me(NameOf(data_file))=new DaemonDataField(Value,eDaemonDataFieldType.String)
+            Me(NameOf(data_file))=new DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -119,7 +119,7 @@ Public Class DaemonEventRow
         End Get
         Set(Value As String)
             m_message = Value
-            Me(NameOf(message))=new DaemonDataField(Value,eDaemonDataFieldType.String)
+            Me(NameOf(message))=new DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property

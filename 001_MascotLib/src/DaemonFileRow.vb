@@ -34,7 +34,7 @@ Public Class DaemonFileRow
         End Get
         Set(value As DateTime?)
             m_next_action = value
-            Me(NameOf(next_action)) = New DaemonDataField(value,eDaemonDataFieldType.DateTime)
+            Me(NameOf(next_action)) = New DaemonDataField(value,eDaemonDataFieldType.eDate)
             ' Dirty is set even when the new value equals the old one, so any assignment marks the
             ' row as changed.
             Dirty = True
@@ -47,7 +47,7 @@ Public Class DaemonFileRow
         End Get
         Set(value As String)
             m_mascot_task_id = value
-            Me(NameOf(mascot_task_id)) = New DaemonDataField(value,eDaemonDataFieldType.String)
+            Me(NameOf(mascot_task_id)) = New DaemonDataField(value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -58,7 +58,7 @@ Public Class DaemonFileRow
         End Get
         Set(value As Integer?)
             m_file_number = value
-            Me(NameOf(file_number)) = New DaemonDataField(value,eDaemonDataFieldType.Integer)
+            Me(NameOf(file_number)) = New DaemonDataField(value,eDaemonDataFieldType.eInteger)
             Dirty = True
         End Set
     End Property
@@ -69,7 +69,7 @@ Public Class DaemonFileRow
         End Get
         Set(value As String)
             m_intermediate = value
-            Me(NameOf(intermediate)) = New DaemonDataField(value,eDaemonDataFieldType.String)
+            Me(NameOf(intermediate)) = New DaemonDataField(value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -81,7 +81,7 @@ Public Class DaemonFileRow
         End Get
         Set(value As Integer?)
             m_task_UID = value
-            Me(NameOf(task_UID)) = New DaemonDataField(value,eDaemonDataFieldType.Integer)
+            Me(NameOf(task_UID)) = New DaemonDataField(value,eDaemonDataFieldType.eInteger)
             Dirty = True
         End Set
     End Property
@@ -92,7 +92,7 @@ Public Class DaemonFileRow
         End Get
         Set(value As String)
             m_file_name = value
-            Me(NameOf(file_name)) = New DaemonDataField(value,eDaemonDataFieldType.String)
+            Me(NameOf(file_name)) = New DaemonDataField(value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -106,7 +106,7 @@ Public Class DaemonFileRow
         End Get
         Set(Value As Integer?)
             m_file_size = Value
-            Me(NameOf(file_size))=New DaemonDataField(Value,eDaemonDataFieldType.Integer)
+            Me(NameOf(file_size))=New DaemonDataField(Value,eDaemonDataFieldType.eInteger)
             Dirty = True
         End Set
     End Property
@@ -117,7 +117,7 @@ Public Class DaemonFileRow
         End Get
         Set(Value As DateTime?)
             m_size_checked = Value
-            Me(NameOf(size_checked))=New DaemonDataField(Value,eDaemonDataFieldType.DateTime)
+            Me(NameOf(size_checked))=New DaemonDataField(Value,eDaemonDataFieldType.eDate)
             Dirty = True
         End Set
     End Property
@@ -128,7 +128,7 @@ Public Class DaemonFileRow
         End Get
         Set(Value As String)
             m_file_comment = Value
-            Me(NameOf(file_comment))=New DaemonDataField(Value,eDaemonDataFieldType.String)
+            Me(NameOf(file_comment))=New DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -139,7 +139,7 @@ Public Class DaemonFileRow
         End Get
         Set(Value As String)
             m_peak_list = Value
-            Me(NameOf(peak_list))=New DaemonDataField(Value,eDaemonDataFieldType.String)
+            Me(NameOf(peak_list))=New DaemonDataField(Value,eDaemonDataFieldType.eString)
             Dirty = True
         End Set
     End Property
@@ -150,7 +150,7 @@ Public Class DaemonFileRow
         End Get
         Set(Value As Integer?)
             m_sample_number = Value
-            Me(NameOf(sample_number))=New DaemonDataField(Value,eDaemonDataFieldType.Integer)
+            Me(NameOf(sample_number))=New DaemonDataField(Value,eDaemonDataFieldType.eInteger)
             Dirty = True
         End Set
     End Property
@@ -161,7 +161,7 @@ Public Class DaemonFileRow
         End Get
         Set(Value As Integer?)
             m_result_number = Value
-            Me(NameOf(result_number))=New DaemonDataField(Value,eDaemonDataFieldType.Integer)
+            Me(NameOf(result_number))=New DaemonDataField(Value,eDaemonDataFieldType.eInteger)
             Dirty = True
         End Set
     End Property

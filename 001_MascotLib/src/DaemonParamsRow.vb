@@ -489,7 +489,7 @@ Public Class DaemonParamsRow
             m_last_modified = Value
             ' The only property tagged eDateTime. The value goes to the field as a nullable date,
             ' so Nothing means no timestamp.
-            MyBase.Field("last_modified") = New MascotDataAccess.DaemonDataField(m_last_modified, MascotDataAccess.eDaemonDataFieldType.eDateTime)
+            MyBase.Field("last_modified") = New MascotDataAccess.DaemonDataField(m_last_modified, MascotDataAccess.eDaemonDataFieldType.eDate)
             MyBase.Dirty = True
         End Set
     End Property

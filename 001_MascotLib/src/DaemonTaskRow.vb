@@ -76,7 +76,7 @@ Public Class DaemonTaskRow
 			m_task_UID = value
 			' The Field key is the property name as text. Renaming the property does not change
 			' it, so the string must be edited by hand to keep them matching.
-			Field("task_UID") = New DaemonDataField(value, eDaemonDataFieldType.Integer)
+			Field("task_UID") = New DaemonDataField(value, eDaemonDataFieldType.eInteger)
 			' Dirty is set even when the new value equals the old one. Setting Nothing still
 			' records a Field entry that holds Nothing.
 			Dirty = True
@@ -89,7 +89,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_task_label = value
-			Field("task_label") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("task_label") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -100,7 +100,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_parameter_set = value
-			Field("parameter_set") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("parameter_set") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -111,7 +111,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_import_filter = value
-			Field("import_filter") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("import_filter") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -122,7 +122,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_filter_options = value
-			Field("filter_options") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("filter_options") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -133,7 +133,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_schedule_type = value
-			Field("schedule_type") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("schedule_type") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -146,7 +146,7 @@ Public Class DaemonTaskRow
 			m_new_files_only = value
 			' Boolean? has three states, and Nothing is stored as its own value, separate from
 			' False.
-			Field("new_files_only") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("new_files_only") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -159,7 +159,7 @@ Public Class DaemonTaskRow
 			m_start_time = value
 			' Date? values are tagged DateTime. The tag must follow the declared type of the
 			' property.
-			Field("start_time") = New DaemonDataField(value, eDaemonDataFieldType.DateTime)
+			Field("start_time") = New DaemonDataField(value, eDaemonDataFieldType.eDate)
 			Dirty = True
 		End Set
 	End Property
@@ -170,7 +170,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_monitor_directory = value
-			Field("monitor_directory") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("monitor_directory") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -181,7 +181,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_monitor_filename = value
-			Field("monitor_filename") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("monitor_filename") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -194,7 +194,7 @@ Public Class DaemonTaskRow
 			m_follow_up = value
 			' Short? values are tagged ShortInteger rather than Integer, and search_priority does
 			' the same. Changing a property's type means changing its tag too.
-			Field("follow_up") = New DaemonDataField(value, eDaemonDataFieldType.ShortInteger)
+			Field("follow_up") = New DaemonDataField(value, eDaemonDataFieldType.eShort)
 			Dirty = True
 		End Set
 	End Property
@@ -205,7 +205,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Integer?)
 			m_fu_score = value
-			Field("fu_score") = New DaemonDataField(value, eDaemonDataFieldType.Integer)
+			Field("fu_score") = New DaemonDataField(value, eDaemonDataFieldType.eInteger)
 			Dirty = True
 		End Set
 	End Property
@@ -216,7 +216,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_fu_repeat = value
-			Field("fu_repeat") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("fu_repeat") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -227,7 +227,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Integer?)
 			m_fu_number = value
-			Field("fu_number") = New DaemonDataField(value, eDaemonDataFieldType.Integer)
+			Field("fu_number") = New DaemonDataField(value, eDaemonDataFieldType.eInteger)
 			Dirty = True
 		End Set
 	End Property
@@ -238,7 +238,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_fu_interval = value
-			Field("fu_interval") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("fu_interval") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -249,7 +249,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_fu_move = value
-			Field("fu_move") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("fu_move") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -260,7 +260,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_fu_discard = value
-			Field("fu_discard") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("fu_discard") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -271,7 +271,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_fu_task = value
-			Field("fu_task") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("fu_task") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -282,7 +282,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_task_status = value
-			Field("task_status") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("task_status") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -293,7 +293,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_sub_directories = value
-			Field("sub_directories") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("sub_directories") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -304,7 +304,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_user_name = value
-			Field("user_name") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("user_name") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -315,7 +315,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_computer_name = value
-			Field("computer_name") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("computer_name") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -326,7 +326,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_auto_print = value
-			Field("auto_print") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("auto_print") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -341,7 +341,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_pre_task_command = value
-			Field("pre_task_command") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("pre_task_command") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -351,7 +351,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_pre_task_wait = value
-			Field("pre_task_wait") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("pre_task_wait") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -361,7 +361,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_pre_task_halt = value
-			Field("pre_task_halt") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("pre_task_halt") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -373,7 +373,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_pre_search_command = value
-			Field("pre_search_command") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("pre_search_command") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -383,7 +383,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_pre_search_wait = value
-			Field("pre_search_wait") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("pre_search_wait") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -393,7 +393,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_pre_search_halt = value
-			Field("pre_search_halt") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("pre_search_halt") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -404,7 +404,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_post_search_command = value
-			Field("post_search_command") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("post_search_command") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -414,7 +414,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_post_search_wait = value
-			Field("post_search_wait") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("post_search_wait") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -424,7 +424,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_post_search_halt = value
-			Field("post_search_halt") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("post_search_halt") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -435,7 +435,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_post_task_command = value
-			Field("post_task_command") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("post_task_command") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -445,7 +445,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_post_task_wait = value
-			Field("post_task_wait") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("post_task_wait") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -455,7 +455,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_post_task_halt = value
-			Field("post_task_halt") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("post_task_halt") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -466,7 +466,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_action_request = value
-			Field("action_request") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("action_request") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -477,7 +477,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_action_response = value
-			Field("action_response") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("action_response") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -488,7 +488,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Boolean?)
 			m_merge_data_files = value
-			Field("merge_data_files") = New DaemonDataField(value, eDaemonDataFieldType.Boolean)
+			Field("merge_data_files") = New DaemonDataField(value, eDaemonDataFieldType.eBoolean)
 			Dirty = True
 		End Set
 	End Property
@@ -499,7 +499,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Short?)
 			m_search_priority = value
-			Field("search_priority") = New DaemonDataField(value, eDaemonDataFieldType.ShortInteger)
+			Field("search_priority") = New DaemonDataField(value, eDaemonDataFieldType.eShort)
 			Dirty = True
 		End Set
 	End Property
@@ -510,7 +510,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_mascot_user_id = value
-			Field("mascot_user_id") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("mascot_user_id") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -521,7 +521,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_filter_fields = value
-			Field("filter_fields") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("filter_fields") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -531,7 +531,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_export_fields = value
-			Field("export_fields") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("export_fields") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -541,7 +541,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_start_after = value
-			Field("start_after") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("start_after") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -552,7 +552,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_msm_user_name = value
-			Field("msm_user_name") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("msm_user_name") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property
@@ -562,7 +562,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As String)
 			m_msm_group_name = value
-			Field("msm_group_name") = New DaemonDataField(value, eDaemonDataFieldType.Text)
+			Field("msm_group_name") = New DaemonDataField(value, eDaemonDataFieldType.eString)
 			Dirty = True
 		End Set
 	End Property

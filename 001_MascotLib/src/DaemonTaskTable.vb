@@ -256,7 +256,7 @@ Public Class DaemonTaskTable
 		For Each row As DataRow In results.Tables(0).Rows()
 			' Keys are the field name plus a running index, e.g. "task_label0", "task_label1".
 			' Every value is typed as a string whatever the column type.
-			field.Add([sFieldName] & idx.ToString(), New DaemonDataField([sFieldName], row([sFieldName]), eDaemonDataFieldType.ddftSTRING))
+			field.Add([sFieldName] & idx.ToString(), New DaemonDataField([sFieldName], row([sFieldName]), eDaemonDataFieldType.eString))
 			idx += 1
 		Next
 

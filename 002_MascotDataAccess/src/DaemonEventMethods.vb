@@ -17,7 +17,7 @@ Public Class DaemonEventMethods
 		End If
 
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand(sql.ToString)
 		Else
 			command = New Odbc.OdbcCommand(sql.ToString)
@@ -31,7 +31,7 @@ Public Class DaemonEventMethods
 	Public Function GetMaxEventNumber() As Integer
 
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand("SELECT MAX(event_number) AS maxUID FROM Mascot_Daemon_Events")
 		Else
 			command = New Odbc.OdbcCommand("SELECT MAX(event_number) AS maxUID FROM Mascot_Daemon_Events")

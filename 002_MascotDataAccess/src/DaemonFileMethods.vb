@@ -24,7 +24,7 @@ Public Class DaemonFileMethods
 		' Typed as Object so one variable can hold either provider's command. The
 		' RunCommandDataSet overload is then picked at run time from the actual type.
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand(sql.ToString)
 		Else
 			command = New Odbc.OdbcCommand(sql.ToString)
@@ -47,7 +47,7 @@ Public Class DaemonFileMethods
 		End If
 
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand(String.Format("select * FROM Mascot_Daemon_Files WHERE task_UID = {0} AND file_name = '{1}'", iTaskID, sSafeFileName))
 		Else
 			command = New Odbc.OdbcCommand(String.Format("select * FROM Mascot_Daemon_Files WHERE task_UID = {0} AND file_name = '{1}'", iTaskID, sSafeFileName))
@@ -61,7 +61,7 @@ Public Class DaemonFileMethods
 	Public Function GetMaxFileNumber() As Integer
 
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand("SELECT MAX(file_number) AS maxUID FROM Mascot_Daemon_Files")
 		Else
 			command = New Odbc.OdbcCommand("SELECT MAX(file_number) AS maxUID FROM Mascot_Daemon_Files")
@@ -105,7 +105,7 @@ Public Class DaemonFileMethods
 	Public Sub DeleteForTaskID(ByVal iTaskID As Integer)
 
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand(String.Format("DELETE FROM Mascot_Daemon_Files WHERE Mascot_Daemon_Files.task_UID = {0}", iTaskID))
 		Else
 			command = New Odbc.OdbcCommand(String.Format("DELETE FROM Mascot_Daemon_Files WHERE Mascot_Daemon_Files.task_UID = {0}", iTaskID))

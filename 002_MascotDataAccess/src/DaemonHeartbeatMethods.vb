@@ -16,7 +16,7 @@ Public Class DaemonHeartbeatMethods
 		End If
 
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand(sql.ToString)
 		Else
 			command = New Odbc.OdbcCommand(sql.ToString)
@@ -30,7 +30,7 @@ Public Class DaemonHeartbeatMethods
 	Public Function GetMaxHeartbeatNumber() As Integer
 
 		Dim command As Object
-		If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+		If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
 			command = New VistaDB.Provider.VistaDBCommand("SELECT MAX(row_number) AS maxRow FROM Mascot_Daemon_Heartbeat")
 		Else
 			command = New Odbc.OdbcCommand("SELECT MAX(row_number) AS maxRow FROM Mascot_Daemon_Heartbeat")

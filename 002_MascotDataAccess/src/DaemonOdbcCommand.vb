@@ -74,7 +74,7 @@ Public MustInherit Class DaemonOdbcCommand
             ' On Oracle, a quoted value longer than 4000 characters loses its outer quotes and is
             ' sent as to_nclob pieces of 4000 joined by ||. For example, 9000 characters give
             ' pieces of 4000, 4000 and 1000.
-            If (Len(sFieldValue) > 4002) And (m_conn.DbEngine = eDatabaseEngine.Oracle) Then
+            If (Len(sFieldValue) > 4002) And (m_conn.DbEngine = MascotDBConnection.eDbEngine.Oracle) Then
 
                 sFieldValue = Mid(sFieldValue, 2, Len(sFieldValue) - 2)
                 For i As Integer = 1 To Len(sFieldValue) Step 4000
@@ -88,7 +88,7 @@ Public MustInherit Class DaemonOdbcCommand
             Else
                 ' On SQL Server and Oracle, quoted values get the N prefix so they are read as
                 ' Unicode literals. Oracle dates begin with TO_DATE, so they get no prefix.
-                If ((m_conn.DbEngine = eDatabaseEngine.SQLServer) Or (m_conn.DbEngine = eDatabaseEngine.Oracle)) And (Left(sFieldValue, 1) = "'") Then
+                If ((m_conn.DbEngine = MascotDBConnection.eDbEngine.SQLServer) Or (m_conn.DbEngine = MascotDBConnection.eDbEngine.Oracle)) And (Left(sFieldValue, 1) = "'") Then
 
                     sql.AppendFormat("N{0}, ", sFieldValue)
 
@@ -101,7 +101,7 @@ Public MustInherit Class DaemonOdbcCommand
         sql.Append(")")
 
         Dim command As Object
-        If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+        If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
             command = New VistaDB.Provider.VistaDBCommand(sql.ToString)
         Else
             command = New Odbc.OdbcCommand(sql.ToString)
@@ -125,7 +125,7 @@ Public MustInherit Class DaemonOdbcCommand
         For Each sFieldName As String In record.FieldNames
             If lKeys.Contains(sFieldName) = False Then
                 Dim sFieldValue As String = record(sFieldName).ToDataBaseValue(m_conn)
-                If (Len(sFieldValue) > 4002) And (m_conn.DbEngine = eDatabaseEngine.Oracle) Then
+                If (Len(sFieldValue) > 4002) And (m_conn.DbEngine = MascotDBConnection.eDbEngine.Oracle) Then
                     sql.AppendFormat("{0} = ", sFieldName)
                     sFieldValue = Mid(sFieldValue, 2, Len(sFieldValue) - 2)
                     For i As Integer = 1 To Len(sFieldValue) Step 4000
@@ -136,7 +136,7 @@ Public MustInherit Class DaemonOdbcCommand
                     sql.Remove(sql.Length - 4, 4)
                     sql.Append(", ")
                 Else
-                    If ((m_conn.DbEngine = eDatabaseEngine.SQLServer) Or (m_conn.DbEngine = eDatabaseEngine.Oracle)) And (Left(sFieldValue, 1) = "'") Then
+                    If ((m_conn.DbEngine = MascotDBConnection.eDbEngine.SQLServer) Or (m_conn.DbEngine = MascotDBConnection.eDbEngine.Oracle)) And (Left(sFieldValue, 1) = "'") Then
 
                         sql.AppendFormat("{0} = N{1}, ", sFieldName, sFieldValue)
 
@@ -156,7 +156,7 @@ Public MustInherit Class DaemonOdbcCommand
         sql.Remove(sql.Length - 5, 5)
 
         Dim command As Object
-        If m_conn.DbEngine = eDatabaseEngine.VistaDB Then
+        If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
             command = New VistaDB.Provider.VistaDBCommand(sql.ToString)
         Else
             command = New Odbc.OdbcCommand(sql.ToString)

@@ -18,7 +18,7 @@ Public Class DaemonParamsMethods
   ' Declared as Object so that either provider's command takes the same late-bound CommandType
   ' and run calls below.
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(sbSQL.ToString)
   Else
    cmd = New System.Data.Odbc.OdbcCommand(sbSQL.ToString)
@@ -36,7 +36,7 @@ Public Class DaemonParamsMethods
   ' Single quotes are doubled to stay inside the string literal, e.g. ab'c becomes ab''c.
   Dim sLabel As String = Replace(rs.ToString, "'", "''")
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("delete from Mascot_Daemon_Parameters where parameter_set_label = '{0}'", sLabel))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("delete from Mascot_Daemon_Parameters where parameter_set_label = '{0}'", sLabel))
@@ -52,7 +52,7 @@ Public Class DaemonParamsMethods
  Public Function GetParameter(ByVal sLabel As String) As DataSet
   Dim sSafeLabel As String = Replace(sLabel, "'", "''")
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("select * from Mascot_Daemon_Parameters where parameter_set_label = '{0}'", sSafeLabel))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("select * from Mascot_Daemon_Parameters where parameter_set_label = '{0}'", sSafeLabel))

@@ -23,7 +23,7 @@ Public Class DaemonResultMethods
   End If
 
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(sbSQL.ToString)
   Else
    cmd = New System.Data.Odbc.OdbcCommand(sbSQL.ToString)
@@ -34,7 +34,7 @@ Public Class DaemonResultMethods
 
  Public Function GetResultNumber(ByVal iResultNumber As Integer) As DataSet
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("select * from Mascot_Daemon_Results where result_number = {0}", iResultNumber))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("select * from Mascot_Daemon_Results where result_number = {0}", iResultNumber))
@@ -49,7 +49,7 @@ Public Class DaemonResultMethods
  Public Function GetMaxResultNumber() As Integer
   Dim iResultNumber As Integer
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand("SELECT MAX(result_number) AS maxUID FROM Mascot_Daemon_Results")
   Else
    cmd = New System.Data.Odbc.OdbcCommand("SELECT MAX(result_number) AS maxUID FROM Mascot_Daemon_Results")
@@ -71,7 +71,7 @@ Public Class DaemonResultMethods
    sbSQL.AppendFormat(" order by {0}", SortString)
   End If
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(sbSQL.ToString)
   Else
    cmd = New System.Data.Odbc.OdbcCommand(sbSQL.ToString)
@@ -96,7 +96,7 @@ Public Class DaemonResultMethods
   End If
   Dim iResultNumber As Integer = Convert.ToInt32(rs)
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("DELETE FROM Mascot_Daemon_Results WHERE result_number = {0}", iResultNumber))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("DELETE FROM Mascot_Daemon_Results WHERE result_number = {0}", iResultNumber))
@@ -111,7 +111,7 @@ Public Class DaemonResultMethods
  ''' </summary>
  Public Sub DeleteForTaskID(ByVal iTaskID As Integer)
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("DELETE FROM Mascot_Daemon_Results WHERE Mascot_Daemon_Results.task_UID = {0}", iTaskID))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("DELETE FROM Mascot_Daemon_Results WHERE Mascot_Daemon_Results.task_UID = {0}", iTaskID))

@@ -23,7 +23,7 @@ Public Class DaemonTaskMethods
 
  Public Function GetTasks() As DataSet
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    ' Tasks come back in ascending task_UID order.
    cmd = New VistaDB.Provider.VistaDBCommand("select * from Mascot_Daemon_Tasks order by task_UID ASC")
   Else
@@ -35,7 +35,7 @@ Public Class DaemonTaskMethods
 
  Public Function GetTask(ByVal iTaskID As Integer) As DataSet
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("select * from Mascot_Daemon_Tasks where task_uid = {0}", iTaskID))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("select * from Mascot_Daemon_Tasks where task_uid = {0}", iTaskID))
@@ -46,7 +46,7 @@ Public Class DaemonTaskMethods
 
  Public Function GetFileCountForTask(ByVal iTaskID As Integer) As Integer
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("SELECT COUNT(*) AS fileCount FROM Mascot_Daemon_Files WHERE task_UID = {0}", iTaskID))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("SELECT COUNT(*) AS fileCount FROM Mascot_Daemon_Files WHERE task_UID = {0}", iTaskID))
@@ -59,7 +59,7 @@ Public Class DaemonTaskMethods
  Public Function GetMaxTaskNumber() As Integer
   Dim iTaskID As Integer
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand("SELECT MAX(task_uid) AS maxUID FROM Mascot_Daemon_Tasks")
   Else
    cmd = New System.Data.Odbc.OdbcCommand("SELECT MAX(task_uid) AS maxUID FROM Mascot_Daemon_Tasks")
@@ -81,7 +81,7 @@ Public Class DaemonTaskMethods
   ' words to be picked up.
   Dim sSQL As String = "SELECT * FROM Mascot_Daemon_Tasks WHERE (action_request = 'Run' OR action_request = 'Pause' OR action_request = 'Cancel' OR action_request = 'Resume') AND computer_name = '" & Environment.MachineName & "'"
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(sSQL)
   Else
    cmd = New System.Data.Odbc.OdbcCommand(sSQL)
@@ -95,7 +95,7 @@ Public Class DaemonTaskMethods
   ' be a single column name of Mascot_Daemon_Tasks. Null values never appear in the result.
   Dim sSQL As String = "SELECT DISTINCT " & sFieldName & " FROM Mascot_Daemon_Tasks WHERE " & sFieldName & " IS NOT NULL"
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(sSQL)
   Else
    cmd = New System.Data.Odbc.OdbcCommand(sSQL)
@@ -121,7 +121,7 @@ Public Class DaemonTaskMethods
   End If
   Dim iTaskID As Integer = Convert.ToInt32(rs)
   Dim cmd As Object
-  If m_conn.DbEngine = DaemonConnection.eDBEngine.VistaDB Then
+  If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("delete from Mascot_Daemon_Tasks where task_uid = {0}", iTaskID))
   Else
    cmd = New System.Data.Odbc.OdbcCommand(String.Format("delete from Mascot_Daemon_Tasks where task_uid = {0}", iTaskID))
