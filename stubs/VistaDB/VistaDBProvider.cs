@@ -15,7 +15,9 @@ namespace VistaDB.Provider
 
         public VistaDBConnection(string connectionString)
         {
-            Inner = new SqliteConnection(connectionString);
+            // The engine's form is "data source='file'"; SQLite's parser takes no quotes.
+            var parts = new DbConnectionStringBuilder { ConnectionString = connectionString };
+            Inner = new SqliteConnection("Data Source=" + parts["data source"]);
         }
 
         public override string ConnectionString { get => Inner.ConnectionString; set => Inner.ConnectionString = value; }
