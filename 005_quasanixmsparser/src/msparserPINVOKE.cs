@@ -8,7 +8,7 @@ using System.Runtime.InteropServices;
 /// code only through these. Each jarg1 is the HandleRef of the object being acted on, which keeps
 /// its managed wrapper reachable until the call returns.
 /// </summary>
-class msparserPINVOKE {
+partial class msparserPINVOKE {
   /// <summary>
   /// Installs the native-to-managed error callback. Native code calls it to park an exception,
   /// because an exception cannot be thrown through the native frame. The wrappers rethrow it once

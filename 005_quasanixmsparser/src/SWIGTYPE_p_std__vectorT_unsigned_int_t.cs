@@ -1,0 +1,25 @@
+namespace quasanix.msparser {
+
+using System;
+using System.Runtime.InteropServices;
+
+/// <summary>
+/// Opaque handle to a native vector of unsigned ints. It never owns or frees the memory behind it.
+/// </summary>
+public class SWIGTYPE_p_std__vectorT_unsigned_int_t {
+  private HandleRef swigCPtr;
+
+  internal SWIGTYPE_p_std__vectorT_unsigned_int_t(IntPtr cPtr, bool futureUse) {
+    swigCPtr = new HandleRef(this, cPtr);
+  }
+
+  protected SWIGTYPE_p_std__vectorT_unsigned_int_t() {
+    swigCPtr = new HandleRef(null, IntPtr.Zero);
+  }
+
+  internal static HandleRef getCPtr(SWIGTYPE_p_std__vectorT_unsigned_int_t obj) {
+    return (obj == null) ? new HandleRef(null, IntPtr.Zero) : obj.swigCPtr;
+  }
+}
+
+}
