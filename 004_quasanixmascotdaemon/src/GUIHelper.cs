@@ -336,7 +336,7 @@ namespace quasanix.mascot_daemon
                     {
                         foreach (var fieldName in paramsRow.FieldNames)
                         {
-                            DaemonDataField field = paramsRow.get_Field(fieldName);
+                            DaemonDataField field = paramsRow[fieldName];
                             if (field.Value != null)
                             {
                                 if (field.Name == "PERCOLATE")

@@ -1,0 +1,7 @@
+namespace quasanix.mascot_daemon
+{
+    /// <summary>
+    /// Handler of DistillerRunner.ProgressUpdated.
+    /// </summary>
+    public delegate void DistillerProgressEventHandler(object sender, DistillerProgressEventArgs e);
+}
