@@ -109,13 +109,13 @@ Partial Public Class Service1
             ChannelServices.RegisterChannel(m_ipcCh, False)
             RemotingConfiguration.RegisterWellKnownServiceType(GetType(ServiceInterCommunication), "MascotDaemonServiceRemote", WellKnownObjectMode.Singleton)
         Catch
-            g_Log.AddEvent(MascotLog.eEventLevel.elError, 0, "", "",
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, "", "",
                            "(MDS1106) Failed to register Mascot Daemon Service for IPC", False)
         End Try
         myUserName = Environment.UserName
         myComputerName = Environment.MachineName
         Dim MyLocalName As String = GetLocalName(DirSepChar & DirSepChar & myComputerName)
-        Using prefs As New PreferenceStore(PreferenceStore.eArea.CommonApplicationData, "Preferences", False)
+        Using prefs As New PreferenceStore(PreferenceStore.eArea.eGlobal, "Preferences", False)
             Dim ti_string = prefs.GetValue("TaskCheckInterval")
             If Not ti_string Is Nothing Then
                 task_check_interval = CInt(ti_string)
@@ -167,7 +167,7 @@ Partial Public Class Service1
                                     If Not (Directory.Exists(peaklistcache)) Then
                                         'can't save files in the cache - so fail this task
                                         job.task_status = "cancelled"
-                                        g_Log.AddEvent(MascotLog.eEventLevel.elError, uID, task_label, " ", "(MDS1174) Unable to create peak list cache folder " & peaklistcache, False)
+                                        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1174) Unable to create peak list cache folder " & peaklistcache, False)
                                     End If
                                 End If
                             End If
@@ -184,7 +184,7 @@ Partial Public Class Service1
                                     oClsJob.StopTimer()
                                 End If
                                 If task_status = "running" Then
-                                    g_Log.AddEvent(MascotLog.eEventLevel.elInfo, uID, task_label, " ", "Resuming running task", False)
+                                    g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, " ", "Resuming running task", False)
                                 End If
                                 oClsJob.follow_up = GetFieldOrDefault(job.follow_up, CShort(0))
                                 oClsJob.fu_discard = GetFieldOrDefault(job.fu_discard, False)
@@ -247,7 +247,7 @@ Partial Public Class Service1
             End Using
         Catch e As Exception
             Dim ErrMsg As String = "(MDS1007) " & e.Message
-            g_Log.AddEvent(MascotLog.eEventLevel.elError, 0, " ", " ", ErrMsg, False)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, " ", " ", ErrMsg, False)
         End Try
     End Sub
 
@@ -281,7 +281,7 @@ Partial Public Class Service1
                                     For Each oClsJob In colJobs
                                         If oClsJob.uID = .task_UID.Value And oClsJob.task_label = .task_label Then
                                             If oClsJob.Job_searching Or oClsJob.Job_processing Or oClsJob.Job_quanting Or oClsJob.Job_import_generic Then
-                                                g_Log.AddEvent(MascotLog.eEventLevel.elInfo, oClsJob.uID, oClsJob.task_label, " ", "Pause pending", False)
+                                                g_Log.AddEvent(MascotLog.eEventLevel.eInformation, oClsJob.uID, oClsJob.task_label, " ", "Pause pending", False)
                                                 oClsJob.PleasePause = True
                                                 .action_request = Nothing
                                                 .action_response = "Pending"
@@ -336,7 +336,7 @@ Partial Public Class Service1
                 Thread.Sleep(60000) '1min
             Else
                 Dim ErrMsg As String = "(MDS1003) " & ex.Message
-                g_Log.AddEvent(MascotLog.eEventLevel.elError, 0, " ", " ", ErrMsg, True)
+                g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, " ", " ", ErrMsg, True)
             End If
         Finally
             'always runs
@@ -425,7 +425,7 @@ Partial Public Class Service1
                                 msg = "Error 9014: Mascot Distiller not found or not operational"
                             End If
                         Else
-                            Using prefs As New PreferenceStore(PreferenceStore.eArea.CommonApplicationData, "Preferences", False)
+                            Using prefs As New PreferenceStore(PreferenceStore.eArea.eGlobal, "Preferences", False)
                                 import_filter_path = prefs.GetValue(import_filter)
                                 'Some import filters have an empty path. Both null and "" are checked.
                                 If IsNothing(import_filter_path) Then
@@ -473,6 +473,7 @@ Partial Public Class Service1
                     ElseIf .schedule_type = "after" Then 'hide this far into the future
                         start_time = DateTime.FromOADate(Now.ToOADate + 36500)
                     End If
+                    .start_time = start_time
                     .task_status = "running"
                     .action_request = Nothing
                     .action_response = "OK"
@@ -535,13 +536,13 @@ Partial Public Class Service1
                     oClsJob.post_task_command = GetFieldOrDefault(.post_task_command, "")
                     oClsJob.post_task_wait = GetFieldOrDefault(.post_task_wait, False)
                     oClsJob.post_task_halt = GetFieldOrDefault(.post_task_halt, False)
-                    g_Log.AddEvent(MascotLog.eEventLevel.elInfo, .task_UID.Value, .task_label, " ", "Starting new task", False)
+                    g_Log.AddEvent(MascotLog.eEventLevel.eInformation, .task_UID.Value, .task_label, " ", "Starting new task", False)
                     bDoneAnything = True
                 End With
             End Using
         Catch ex As Exception
             Dim ErrMsg As String = "(MDS1004) " & ex.Message
-            g_Log.AddEvent(MascotLog.eEventLevel.elError, 0, " ", " ", ErrMsg, False)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, " ", " ", ErrMsg, False)
             task.action_request = Nothing
             task.action_response = msg
             Using MascotConnection = New MascotDBConnection(strADOConnect, iOdbcDbEngine)

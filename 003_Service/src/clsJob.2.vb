@@ -62,7 +62,7 @@ Partial Friend Class clsJob
                 ' Create base header for upload
                 MakeUpload()
             Else
-                g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", _
+                g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", _
                 "(MDS1146) Parameter set (" & parameter_set & ") not found", False)
 
                 ' If the parameter set can't be found, pause the task
@@ -86,7 +86,7 @@ Partial Friend Class clsJob
 
             ' sSearchParam is filled by ValidateUpload, so this check must come after validation.
             If (merge_data_files) And (UCase(sSearchParam) <> "MIS") Then
-                g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", _
+                g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", _
                     "(MDS1147) Data files can only be merged for MS/MS search", False)
 
                 ' It is the user's fault for this inconsistant configuration,
@@ -99,7 +99,7 @@ Partial Friend Class clsJob
 
             ' Pre-process the filter fields
             If (import_filter <> "") And (import_filter <> "--- None ---") And (import_filter <> "Mascot Distiller") Then
-                Using oPreferenceStore As New PreferenceStore(PreferenceStore.eArea.earPreferences, "Preferences", False)
+                Using oPreferenceStore As New PreferenceStore(PreferenceStore.eArea.eGlobal, "Preferences", False)
                     import_filter_path = CType(oPreferenceStore.GetValue(import_filter), String)
                     oUtilXmlAccess = New UtilXmlAccess(Path.Combine(CType(oPreferenceStore.GetValue("AppDataPath"), String), "daemon_di_utils.xml"),
                                                        Path.Combine(CType(oPreferenceStore.GetValue("AppDataPath"), String), "daemon_di_utils_1.xsd")
@@ -124,7 +124,7 @@ Partial Friend Class clsJob
             ' Inside a VB Catch, Err is filled from the caught exception. The function then
             ' returns without an explicit value.
             Dim sLogMessage As String = "(MDS1014) " & CStr(Err.Number) & ": " & Err.Description
-            g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", sLogMessage, False)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", sLogMessage, False)
 
         End Try
 
@@ -248,7 +248,7 @@ Partial Friend Class clsJob
             If params.ContainsKey("DECOY") Then
                 If CBool(params("DECOY")) Then
                     If bhasSL Then
-                        g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", _
+                        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", _
                             "Decoy search not allowed with spectral library", False)
                         Return False
                     End If
@@ -259,7 +259,7 @@ Partial Friend Class clsJob
             If params.ContainsKey("SEARCH") Then
                 If UCase(params("SEARCH")) = "PMF" Then
                     If bhasSL Then
-                        g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", _
+                        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", _
                             "Spectral library search is only for MS/MS data", False)
                         Return False
                     End If
@@ -269,7 +269,7 @@ Partial Friend Class clsJob
             If params.ContainsKey("ERRORTOLERANT") Then
                 If CBool(params("ERRORTOLERANT")) Then
                     If bhasSL Then
-                        g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", _
+                        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", _
                             "Error tolerant search not allowed with spectral library", False)
                         Return False
                     End If
@@ -279,7 +279,7 @@ Partial Friend Class clsJob
             If params.ContainsKey("MASS") Then
                 If UCase(params("MASS")) = "AVERAGE" Then
                     If bhasSL Then
-                        g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", _
+                        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", _
                             "Spectral library search cannot use average mass values", False)
                         Return False
                     End If
@@ -301,7 +301,7 @@ Partial Friend Class clsJob
         Catch ex As Exception
 
             Dim sLogMessage As String = "(MDS1194) " & ex.Message
-            g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", sLogMessage, False)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", sLogMessage, False)
             Return False
 
         End Try
@@ -566,9 +566,9 @@ Partial Friend Class clsJob
                                         ' half is therefore sent as "0.5" even on a machine whose
                                         ' locale writes "0,5".
                                         Select Case CType(oParamSet, DaemonDataRecord).Field(s).Type
-                                            Case eDaemonDataFieldType.etInteger, eDaemonDataFieldType.etEnum
+                                            Case eDaemonDataFieldType.eInteger, eDaemonDataFieldType.eInteger
                                                 header.Append(CInt(o).ToString(CultureInfo.InvariantCulture))
-                                            Case eDaemonDataFieldType.etReal
+                                            Case eDaemonDataFieldType.eSingle
                                                 header.Append(CSng(o).ToString(CultureInfo.InvariantCulture))
                                             Case Else
                                                 header.Append(o)
@@ -606,7 +606,7 @@ Partial Friend Class clsJob
 
             ' On failure only a log entry is made, and strMimeProto keeps its previous value.
             Dim sLogMessage As String = "(MDS1015) " & ex.Message
-            g_Log.AddEvent(MascotLog.eEventLevel.elvError, uID, task_label, " ", sLogMessage, False)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", sLogMessage, False)
 
         End Try
 

@@ -46,7 +46,7 @@ Partial Class clsJob
 		Catch ex As Exception
 			errmsg = "(MDS1189) " & Err.Number & ": " & Err.Description
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.ERROR, _
+				MascotLib.MascotLog.eEventLevel.eError, _
 				uID, task_label, my_data_file, errmsg, t_CurrentResult)
 		End Try
 	End Sub
@@ -70,7 +70,7 @@ Partial Class clsJob
 
 		Dim http As HttpRequestResponse
 		g_Log.AddEvent( _
-			MascotLib.MascotLog.eEventLevel.INFO, _
+			MascotLib.MascotLog.eEventLevel.eInformation, _
 			uID, task_label, my_data_file, "Calling " & task_mascot_url & strLogRequest, t_CurrentResult)
 		http = New HttpRequestResponse("", task_mascot_url & strRequest, "Mascot Daemon Engine")
 
@@ -78,14 +78,14 @@ Partial Class clsJob
 			' A message written to errRes by the request takes priority over the exception text.
 			export_path = http.SendRequestMime(MungFilePath(my_data_path, "export"), errRes, resfile)
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.INFO, _
+				MascotLib.MascotLog.eEventLevel.eInformation, _
 				uID, task_label, my_data_file, "Exported search results to " & export_path, t_CurrentResult)
 		Catch ex As Exception
 			If errRes = "" Then
 				errRes = ex.Message
 			End If
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.ERROR, _
+				MascotLib.MascotLog.eEventLevel.eError, _
 				uID, task_label, my_data_file, "(MDS1181) Export of search results failed: " & errRes, t_CurrentResult)
 		End Try
 	End Sub
@@ -117,7 +117,7 @@ Partial Class clsJob
 			End If
 
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.INFO, _
+				MascotLib.MascotLog.eEventLevel.eInformation, _
 				uID, task_label, " ", "Task completed")
 
 			' Logout only happens when security is on and a session exists.
@@ -135,7 +135,7 @@ Partial Class clsJob
 		Catch ex As Exception
 			errmsg = "(MDS1020) " & Err.Number & ": " & Err.Description
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.ERROR, _
+				MascotLib.MascotLog.eEventLevel.eError, _
 				uID, task_label, " ", errmsg)
 		End Try
 
@@ -169,13 +169,13 @@ Partial Class clsJob
 			End Using
 
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.INFO, _
+				MascotLib.MascotLog.eEventLevel.eInformation, _
 				uID, task_label, " ", "Task paused", t_CurrentResult)
 
 		Catch ex As Exception
 			errmsg = "(MDS1022) : " & ex.Message
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.ERROR, _
+				MascotLib.MascotLog.eEventLevel.eError, _
 				uID, task_label, " ", errmsg)
 		End Try
 
@@ -192,7 +192,7 @@ Partial Class clsJob
 			End Using
 
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.INFO, _
+				MascotLib.MascotLog.eEventLevel.eInformation, _
 				uID, task_label, " ", "Task resumed by user")
 
 			StartTimer()
@@ -200,7 +200,7 @@ Partial Class clsJob
 		Catch
 			errmsg = "(MDS1023) " & Err.Number & ": " & Err.Description
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.ERROR, _
+				MascotLib.MascotLog.eEventLevel.eError, _
 				uID, task_label, " ", errmsg)
 		End Try
 
@@ -224,7 +224,7 @@ Partial Class clsJob
 			End Using
 
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.INFO, _
+				MascotLib.MascotLog.eEventLevel.eInformation, _
 				uID, task_label, " ", "Task cancelled by user")
 
 			If sessionID <> "" And MascotSecurityEnabled Then
@@ -244,7 +244,7 @@ Partial Class clsJob
 		Catch ex As Exception
 			errmsg = "(MDS1024) " & Err.Number & ": " & Err.Description
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.ERROR, _
+				MascotLib.MascotLog.eEventLevel.eError, _
 				uID, task_label, " ", errmsg)
 		End Try
 
@@ -397,7 +397,7 @@ Partial Class clsJob
 		Catch
 			Dim errmsg As String = "(MDS1028) " & Err.Number & ": " & Err.Description
 			g_Log.AddEvent( _
-				MascotLib.MascotLog.eEventLevel.ERROR, _
+				MascotLib.MascotLog.eEventLevel.eError, _
 				uID, task_label, " ", errmsg)
 		End Try
 	End Sub

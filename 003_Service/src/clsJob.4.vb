@@ -108,7 +108,7 @@ Partial Class clsJob
                                     Try
                                         .file_size = TruncateLong(GetFolderSize(chosen_file, False))
                                     Catch ex As Exception
-                                        g_Log.AddEvent(MascotLog.eEventLevel.logWARNING, uID, task_label, " ", ex.Message, False)
+                                        g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, " ", ex.Message, False)
                                         ' A size of -1 can never equal a later positive size from
                                         ' Verify4Monitor, so the file waits at least one more size
                                         ' check.
@@ -154,7 +154,7 @@ Partial Class clsJob
                                 Try
                                     .file_size = TruncateLong(GetFolderSize(chosen_file, False))
                                 Catch ex As Exception
-                                    g_Log.AddEvent(MascotLog.eEventLevel.logWARNING, uID, task_label, " ", ex.Message, False)
+                                    g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, " ", ex.Message, False)
                                     .file_size = -1
                                 End Try
                             Else
@@ -255,7 +255,7 @@ ExitPrep:
                         t_CurrentFile = nDataFile
                         Exit For
                     Else
-                        g_Log.AddEvent(MascotLog.eEventLevel.logERROR, uID, task_label, " ", "(MDS1156) " & nDataFile.file_name & " does not exist", False)
+                        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1156) " & nDataFile.file_name & " does not exist", False)
                         ' A missing file is parked with the never-due date so it is not picked
                         ' again.
                         nDataFile.next_action = #1/1/2001 1:01:01 AM#
@@ -276,7 +276,7 @@ ExitPrep:
 
 sub_exit:
         strError = "(MDS1030) " & Err.Number & ": " & Err.Description
-        g_Log.AddEvent(MascotLog.eEventLevel.logERROR, uID, task_label, " ", strError, False)
+        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", strError, False)
         ' After an error, the next try comes after follower_action_delay seconds instead of a day.
         next_class_action = Date.FromOADate(Now.ToOADate + CDbl(follower_action_delay) / 3600 / 24)
 
@@ -311,7 +311,7 @@ TableEnd:
                         t_CurrentFile = nDataFile
                         Exit For
                     Else
-                        g_Log.AddEvent(MascotLog.eEventLevel.logERROR, uID, task_label, " ", "(MDS1157) " & nDataFile.file_name & " does not exist or is empty", False)
+                        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1157) " & nDataFile.file_name & " does not exist or is empty", False)
                         nDataFile.next_action = #1/1/2001 1:01:01 AM#
                         If TryToUpdateRow(the_files, nDataFile) = False Then
                             GoTo TableEnd
@@ -325,7 +325,7 @@ TableEnd:
 
 sub_exit:
         strError = "(MDS1031) " & Err.Number & ": " & Err.Description
-        g_Log.AddEvent(MascotLog.eEventLevel.logERROR, uID, task_label, " ", strError, False)
+        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", strError, False)
 
 TableEnd:
         BatchPrep = bSuccess
@@ -339,7 +339,7 @@ TableEnd:
                 Return reader.ReadToEnd()
             End Using
         Catch e As Exception
-            g_Log.AddEvent(MascotLog.eEventLevel.logERROR, uID, task_label, my_data_file, e.Message, t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, e.Message, t_CurrentResult)
         End Try
     End Function
     Protected Sub MakeMime()
@@ -453,7 +453,7 @@ TableEnd:
 ' On an error strMime keeps its previous value, because the assignment above is skipped.
 sub_exit:
         strError = "(MDS1034) " & Err.Number & ": " & Err.Description
-        g_Log.AddEvent(MascotLog.eEventLevel.logERROR, uID, task_label, my_data_file, strError, t_CurrentResult)
+        g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, strError, t_CurrentResult)
     End Sub
 
 End Class

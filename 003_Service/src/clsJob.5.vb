@@ -32,7 +32,7 @@ Partial Friend Class clsJob
 
         If strMime = "" Or AtLeastOneFile Then
             Dim msg As String = "(MDS1158) No data to upload"
-            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, msg, t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, msg, t_CurrentResult)
             my_job_searching = False
             PleasePause = False
             PauseTask()
@@ -68,7 +68,7 @@ Partial Friend Class clsJob
                 post_size = utf8.GetBytes(strMime).Length + peakListSize + utf8.GetBytes(sMimeTail_enc).Length
 
             Catch ex As Exception
-                g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1194) " & ex.Message, t_CurrentResult)
+                g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1194) " & ex.Message, t_CurrentResult)
                 my_job_searching = False
                 PleasePause = False
                 PauseTask()
@@ -105,7 +105,7 @@ Partial Friend Class clsJob
                         ' The first problem or error line ends the submission. Later lines are not
                         ' read, and the task is not paused.
                         Case "problem"
-                            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1159) " & keyvalue, t_CurrentResult)
+                            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1159) " & keyvalue, t_CurrentResult)
                             Exit Sub
                         Case "taskid"
                             t_CurrentFile.mascot_task_id = keyvalue
@@ -113,7 +113,7 @@ Partial Friend Class clsJob
                         Case "actionstring"
                             a = keyvalue
                         Case "searchcontrol-error"
-                            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1160) Error return from ms-searchcontrol.exe: " & keyvalue, t_CurrentResult)
+                            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1160) Error return from ms-searchcontrol.exe: " & keyvalue, t_CurrentResult)
                             Exit Sub
                     End Select
                 Next
@@ -121,11 +121,11 @@ Partial Friend Class clsJob
 
             ' An empty task id or "0" is treated as failure to create a task.
             If String.IsNullOrEmpty(t_CurrentFile.mascot_task_id) OrElse t_CurrentFile.mascot_task_id = "0" Then
-                g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1161) Invalid task ID from client.pl", t_CurrentResult)
+                g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1161) Invalid task ID from client.pl", t_CurrentResult)
                 Exit Sub
             End If
             If a = "" Then
-                g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1162) No action string from client.pl", t_CurrentResult)
+                g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1162) No action string from client.pl", t_CurrentResult)
                 Exit Sub
             End If
 
@@ -192,9 +192,9 @@ Partial Friend Class clsJob
             ' Left returns the whole title when it is shorter than 255 characters.
             t_CurrentResult.result_comment = Left(my_search_title, 255)
             If ExecPath = "" Then
-                g_Log.AddEvent(MascotLog.eEventLevel.InfoLevel, uID, task_label, my_data_file, "Search submitted by HTTP", t_CurrentResult)
+                g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Search submitted by HTTP", t_CurrentResult)
             Else
-                g_Log.AddEvent(MascotLog.eEventLevel.InfoLevel, uID, task_label, my_data_file, "Search submitted at command line", t_CurrentResult)
+                g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Search submitted at command line", t_CurrentResult)
             End If
             t_CurrentFile.file_comment = Left(my_search_title, 255)
             Using c As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
@@ -258,7 +258,7 @@ Partial Friend Class clsJob
                 pIPStreamWriter.Close()
             End Using
         Catch ex As Exception
-            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1192) " & ex.Message, t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1192) " & ex.Message, t_CurrentResult)
             Return False
         Finally
             My.Computer.FileSystem.CurrentDirectory = SaveDirectoryName
@@ -300,7 +300,7 @@ Partial Friend Class clsJob
             Console.WriteLine("Status from HEAD " & CType(headResponse, HttpWebResponse).StatusDescription)
             headResponse.Close()
         Catch ex As Exception
-            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1100) " & ex.Message, t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1100) " & ex.Message, t_CurrentResult)
             Return False
         End Try
         ' These are the headers the HEAD request last sent, so they show which scheme the server's
@@ -380,14 +380,14 @@ Partial Friend Class clsJob
             End If
 
         Catch ex As IOException
-            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1186) " & ex.Message, t_CurrentResult)
-            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "Is peak list size greater than web server upload limit?", t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1186) " & ex.Message, t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "Is peak list size greater than web server upload limit?", t_CurrentResult)
             Return False
         Catch ex As System.Net.WebException
-            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1101) " & ex.Message, t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1101) " & ex.Message, t_CurrentResult)
             Return False
         Catch ex As Exception
-            g_Log.AddEvent(MascotLog.eEventLevel.ErrorLevel, uID, task_label, my_data_file, "(MDS1102) " & ex.Message, t_CurrentResult)
+            g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1102) " & ex.Message, t_CurrentResult)
             Return False
         End Try
         Return True

@@ -183,7 +183,7 @@ Partial Friend Class clsJob
 
         Catch ex As Exception
             errmsg = "(MDS1036) " & CStr(Err.Number) & ": " & Err.Description
-            Utilities.g_Log.AddEvent(MascotLog.eEventLevel.mdsError, uID, task_label, my_data_file, errmsg, t_CurrentResult)
+            Utilities.g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, errmsg, t_CurrentResult)
         End Try
 
     End Function

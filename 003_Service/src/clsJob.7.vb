@@ -26,31 +26,31 @@ Partial Friend Class clsJob
                 import_filter_output_extension = "mzml"
                 sFormat = "FORMAT=mzML (.mzML)"
                 If UCase(sFormatParam) <> "MZML (.MZML)" Then
-                    g_Log.AddEvent(MascotLog.eEventLevel.warning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
+                    g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
                 End If
             Case "mzData"
                 import_filter_output_extension = "xml"
                 sFormat = "FORMAT=mzData (.XML)"
                 If UCase(sFormatParam) <> "MZDATA (.XML)" Then
-                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.warning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
+                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
                 End If
             Case "DTA"
                 import_filter_output_extension = "dta"
                 sFormat = "FORMAT=Sequest (.DTA)"
                 If UCase(sFormatParam) <> "SEQUEST (.DTA)" Then
-                    g_Log.AddEvent(MascotLog.eEventLevel.warning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
+                    g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
                 End If
             Case "PKL"
                 import_filter_output_extension = "pkl"
                 sFormat = "FORMAT=Micromass (.PKL)"
                 If UCase(sFormatParam) <> "MICROMASS (.PKL)" Then
-                    g_Log.AddEvent(MascotLog.eEventLevel.warning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
+                    g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
                 End If
             Case Else
                 import_filter_output_extension = "mgf"
                 sFormat = "FORMAT=Mascot generic"
                 If UCase(sFormatParam) <> "MASCOT GENERIC" Then
-                    g_Log.AddEvent(MascotLog.eEventLevel.warning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
+                    g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Peak list format in search parameters appears to be incorrect", t_CurrentResult)
                 End If
             End Select
 
@@ -134,7 +134,7 @@ Partial Friend Class clsJob
         ' An existing output file only produces a warning. The converter, or the stdout capture,
         ' overwrites it.
         If File.Exists(MungFilePath(my_data_path, import_filter_output_extension)) Then
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.warning, uID, task_label, my_data_file, "Output file already exists (" & MungFilePath(my_data_path, import_filter_output_extension) & ") and will be over-written", t_CurrentResult)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Output file already exists (" & MungFilePath(my_data_path, import_filter_output_extension) & ") and will be over-written", t_CurrentResult)
         End If
 
         Try
@@ -150,8 +150,8 @@ Partial Friend Class clsJob
             End If
 
             Dim my_arg_string As String = argstring.ToString
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.normal, uID, task_label, my_data_file, "Begin " & import_filter_description & " processing", t_CurrentResult)
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.normal, uID, task_label, my_data_file, "Command line: " & import_filter_path & my_arg_string, t_CurrentResult)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Begin " & import_filter_description & " processing", t_CurrentResult)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Command line: " & import_filter_path & my_arg_string, t_CurrentResult)
             ' The executable path is quoted so that folders with spaces still start the right
             ' program.
             Dim myProcessInfo As New ProcessStartInfo("""" & import_filter_path & """")
@@ -175,7 +175,7 @@ Partial Friend Class clsJob
                 m_GenericProc.StartInfo = myProcessInfo
                 m_GenericProc.Start()
             Catch ex As Exception
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1103) Failed to execute " & import_filter_description & ": " & ex.Message, t_CurrentResult)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1103) Failed to execute " & import_filter_description & ": " & ex.Message, t_CurrentResult)
                 Exit Function
             End Try
 
@@ -190,7 +190,7 @@ Partial Friend Class clsJob
                 ' really happened.
                 Dim test As Integer = m_GenericProc.Id
             Catch ex As Exception
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1104) Failed to launch " & import_filter_description, t_CurrentResult)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1104) Failed to launch " & import_filter_description, t_CurrentResult)
                 Exit Function
             End Try
 
@@ -207,7 +207,7 @@ Partial Friend Class clsJob
 
         Catch ex As Exception
             Dim ADString As String = "(MDS1037) " & ex.Message
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, ADString, t_CurrentResult)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, ADString, t_CurrentResult)
         End Try
 
     End Function
@@ -224,7 +224,7 @@ Partial Friend Class clsJob
         Console.WriteLine(Now & " " & uID & " Enter ServiceGeneric")
 
         If PleasePause Then
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.warning, uID, task_label, my_data_file, "Import abandoned", t_CurrentResult)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Import abandoned", t_CurrentResult)
             PleasePause = False
             PauseTask()
             my_job_import_generic = False
@@ -290,9 +290,9 @@ Partial Friend Class clsJob
                 ' Exactly one match is accepted. None or several both leave upload_path empty,
                 ' which sends the job to the retry branch below.
                 If pathFileMatches.Length = 0 Then
-                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1190) No peak list found at " & pathMatch, t_CurrentResult)
+                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1190) No peak list found at " & pathMatch, t_CurrentResult)
                 ElseIf pathFileMatches.Length > 1 Then
-                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1193) Wild card path matches multiple files: " & pathMatch, t_CurrentResult)
+                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1193) Wild card path matches multiple files: " & pathMatch, t_CurrentResult)
                 Else
                     pathMatch = pathFileMatches(0)
 
@@ -301,12 +301,12 @@ Partial Friend Class clsJob
                         Try
                             'File.Move will fail if the destination file exists
                             File.Move(pathMatch, MungFilePath(my_data_path, import_filter_output_extension))
-                            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.normal, uID, task_label, my_data_file, "Moved peak list from " & pathMatch & " to " & MungFilePath(my_data_path, import_filter_output_extension), t_CurrentResult)
+                            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Moved peak list from " & pathMatch & " to " & MungFilePath(my_data_path, import_filter_output_extension), t_CurrentResult)
                         Catch ex As Exception
-                            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1191) Unable to move peak list " & pathMatch & ": " & ex.Message, t_CurrentResult)
+                            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1191) Unable to move peak list " & pathMatch & ": " & ex.Message, t_CurrentResult)
                         End Try
                     Else
-                        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1190) No peak list found at " & pathMatch, t_CurrentResult)
+                        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1190) No peak list found at " & pathMatch, t_CurrentResult)
                     End If
                 End If
             End If
@@ -336,13 +336,13 @@ Partial Friend Class clsJob
                         End If
                     End Using
                 Else
-                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1163) Zero length output from " & import_filter_description, t_CurrentResult)
+                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1163) Zero length output from " & import_filter_description, t_CurrentResult)
                 End If
             Else
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1164) No output from " & import_filter_description, t_CurrentResult)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1164) No output from " & import_filter_description, t_CurrentResult)
             End If
         Else
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.fatal, uID, task_label, my_data_file, "(MDS1165) " & import_filter_description & " exited without error message, presume crashed", t_CurrentResult)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1165) " & import_filter_description & " exited without error message, presume crashed", t_CurrentResult)
         End If
 
         If upload_path = "" Then
@@ -360,7 +360,7 @@ Partial Friend Class clsJob
             Return False
         End If
 
-        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.normal, uID, task_label, my_data_file, "End processing with " & import_filter_description, t_CurrentResult)
+        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "End processing with " & import_filter_description, t_CurrentResult)
         ServiceGeneric = True
     End Function
 

@@ -26,7 +26,7 @@ Partial Friend Class clsJob
 
     Try
       'add to the log
-      g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogDetail, uID, task_label, my_data_file, "Filtering out stop masses", t_CurrentResult)
+      g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Filtering out stop masses", t_CurrentResult)
 
       'determine whether we can use mono or average mass
       sDataLine = "MASS"
@@ -102,7 +102,7 @@ Partial Friend Class clsJob
 
     Catch
       sMsg = "(MDS1039) " & Err.Number & ": " & Err.Description
-      g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, my_data_file, sMsg, t_CurrentResult)
+      g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, sMsg, t_CurrentResult)
     End Try
   End Sub
 
@@ -173,7 +173,7 @@ Partial Friend Class clsJob
 
 err_Renamed:
     sMsg = "(MDS1040) " & Err.Number & ": " & Err.Description
-    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, " ", sMsg, False)
+    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
 
   End Function
 
@@ -236,7 +236,7 @@ Get_Out:
 
 err_Renamed:
     sMsg = "(MDS1058) " & Err.Number & ": " & Err.Description
-    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, " ", sMsg, False)
+    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
   End Function
 
   Protected Function ExpandFolder(sFol As String, ByRef folder_list As Dictionary(Of String, String)) As String
@@ -287,7 +287,7 @@ err_Renamed:
         FindFile(filename, "*", folder_list, file_list, True, False)
         num_found = TruncateLong(GetFolderSize(filename, True))
       Catch exErr As Exception
-        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, filename, "(MDS1178) " & exErr.Message, t_CurrentResult)
+        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, filename, "(MDS1178) " & exErr.Message, t_CurrentResult)
         Exit Function
       End Try
     ElseIf File.Exists(filename) Then
@@ -311,7 +311,7 @@ err_Renamed:
       Next
     Catch exErr As Exception
       sMsg = "(MDS1066) " & exErr.Message
-      g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, filename, sMsg, t_CurrentResult)
+      g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, filename, sMsg, t_CurrentResult)
       Return num_found
     End Try
 
@@ -460,7 +460,7 @@ err_Renamed:
           Else
             myMSGString = "Unable to login to Mascot Server (" & sURL & "): " & errorString
           End If
-          g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, " ", "(MDS1169) " & myMSGString, False)
+          g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1169) " & myMSGString, False)
         End If
         Return False
       Else
@@ -475,7 +475,7 @@ Exit_Function:
 
 err_Renamed:
     sMsg = "(MDS1078) " & Err.Number & ": " & Err.Description
-    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, " ", sMsg, False)
+    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
     Return True
   End Function
 
@@ -543,7 +543,7 @@ Get_Out:
 err_Renamed:
     Dim sMsg As String
     sMsg = "(MDS1079) " & Err.Number & ": " & Err.Description
-    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, " ", sMsg, False)
+    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
   End Function
 
   Public Function MascotLogin(myMascotServerUrl As String, _
@@ -598,7 +598,7 @@ err_Renamed:
 
 Login_Failed:
     sMsg = "(MDS1196) Mascot Daemon is unable to connect to " & myMascotServerUrl
-    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, " ", sMsg, False)
+    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
     Return False
 
 Get_Out:
@@ -606,7 +606,7 @@ Get_Out:
 
 err_Renamed:
     sMsg = "(MDS1080) " & Err.Number & ": " & Err.Description
-    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.cLogError, uID, task_label, " ", sMsg, False)
+    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
     Return False
 
   End Function

@@ -24,7 +24,7 @@ Partial Friend Class clsJob
             ' A non-zero code is logged only when the call waited for the program; otherwise the
             ' value is passed back unlogged.
             If WaitForFinish And ret_val <> 0 Then
-                g_Log.AddEvent(MascotLog.eEventLevel.Normal, uID, task_label, my_data_file, "Return value from " & CmdLine & " was " & ret_val, t_CurrentResult)
+                g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Return value from " & CmdLine & " was " & ret_val, t_CurrentResult)
             End If
             Return ret_val
         Catch ex As MascotException
@@ -43,7 +43,7 @@ Partial Friend Class clsJob
     Private Function AbandonGeneric() As Boolean
         ' Always returns False. PleasePause is cleared before PauseTask runs, and the generic
         ' import flag is cleared after it.
-        g_Log.AddEvent(MascotLog.eEventLevel.Highlight, uID, task_label, my_data_file, "(MDS1177) Pausing data import task because of a task database problem", t_CurrentResult)
+        g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "(MDS1177) Pausing data import task because of a task database problem", t_CurrentResult)
         PleasePause = False
         PauseTask()
         my_job_import_generic = False

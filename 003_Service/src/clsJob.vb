@@ -90,7 +90,6 @@ Partial Friend Class clsJob
 	Protected my_schedule_type As String
 	Public new_files_only As Boolean
 	Public sub_directories As Boolean
-	Public start_time As Date
 	Public monitor_directory As String
 	Public monitor_filename As String
 	Public follow_up As Short
@@ -159,7 +158,7 @@ Partial Friend Class clsJob
 		If m_Timer Is Nothing Then
 			' StartTimer(dInterval) must run before this overload. StopTimer has the same
 			' requirement.
-			Throw New MascotException(MascotLog.eEventLevel.[ERROR], uID, task_label, " ", "Timer started without being initialised")
+			Throw New MascotException(MascotLog.eEventLevel.eError, uID, task_label, " ", "Timer started without being initialised")
 		End If
 
 		m_Timer.Start()
@@ -191,7 +190,7 @@ Partial Friend Class clsJob
 					Catch x As Exception
 						Dim ex As Exception = x
 						Dim my_error As String = "(MDS1001) " & ex.Message
-						g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, " ", my_error, False)
+						g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", my_error, False)
 					Finally
 						'release the sync point
 						Interlocked.Exchange(m_iSharedSyncPoint, 0)
@@ -214,7 +213,7 @@ Partial Friend Class clsJob
 				Catch x As Exception
 					Dim ex As Exception = x
 					Dim my_error As String = "(MDS1002) " & ex.Message
-					g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, " ", my_error, False)
+					g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", my_error, False)
 				Finally
 					'release the sync point
 					Interlocked.Exchange(m_iSyncPoint, 0)
@@ -243,9 +242,9 @@ Partial Friend Class clsJob
 				'We haven't logged into Mascot yet, so do it now
 				'check mascot is alive
 				If IsServerAlive(task_mascot_url, "Mascot Daemon Engine") Then
-					g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, " ", "Connected to Mascot server at " & task_mascot_url, False)
+					g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, " ", "Connected to Mascot server at " & task_mascot_url, False)
 				Else
-					g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, " ", "(MDS1141) Mascot server at " & task_mascot_url & " is not functioning correctly.", False)
+					g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1141) Mascot server at " & task_mascot_url & " is not functioning correctly.", False)
 					Call PauseTask()
 					Exit Sub
 				End If
@@ -425,13 +424,13 @@ Partial Friend Class clsJob
 							If TryToAddNew(New DaemonResultTable(_dbc), t_CurrentResult) <> 0 Then
 								t_CurrentFile.result_number = t_CurrentResult.result_number
 								If Not TryToUpdateRow(New DaemonFileTable(_dbc, uID), t_CurrentFile) Then
-									g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, my_data_file, "Unable to update row in files table", t_CurrentResult)
+									g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Unable to update row in files table", t_CurrentResult)
 									PleasePause = False
 									Call PauseTask()
 									Exit Sub
 								End If
 							Else
-								g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, my_data_file, "Unable to add row to results table", False)
+								g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Unable to add row to results table", False)
 								PleasePause = False
 								Call PauseTask()
 								Exit Sub
@@ -458,7 +457,7 @@ Partial Friend Class clsJob
 					If File.Exists(rover_path) Then
 						StatusInfo.TaskId = t_CurrentFile.mascot_task_id
 					End If
-					g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, my_data_file, "Search has already been submitted", t_CurrentResult)
+					g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Search has already been submitted", t_CurrentResult)
 					Exit Sub
 				End If
 
@@ -485,7 +484,7 @@ Partial Friend Class clsJob
 						' triggers a warning. The check only warns; processing continues.
 						sFreeDiskGB = (CDec(NativeHelpers.GetDiskFreeSpace(myAppDataPath)) / 1024 / 1024 / 1024)
 						If (sFreeDiskGB < 5) Then
-							g_Log.AddEvent(MascotLog.eEventLevel.WARNING, uID, task_label, my_data_file, String.Format("{0} drive only has {1:0.##} Gb free space remaining.  Please ensure you have sufficient free space to complete the currently running tasks", DaemonHelpers.GetDrive(myAppDataPath), sFreeDiskGB), t_CurrentResult)
+							g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, String.Format("{0} drive only has {1:0.##} Gb free space remaining.  Please ensure you have sufficient free space to complete the currently running tasks", DaemonHelpers.GetDrive(myAppDataPath), sFreeDiskGB), t_CurrentResult)
 						End If
 					End If
 
@@ -507,7 +506,7 @@ Partial Friend Class clsJob
 							'task number 7 in key decision
 						Case "Mascot Distiller"
 							If Not InitialiseDistiller() Then
-								g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, my_data_file, "Pausing task because of Distiller problem", t_CurrentResult)
+								g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Pausing task because of Distiller problem", t_CurrentResult)
 								PleasePause = False
 								Call PauseTask()
 								Exit Sub
@@ -519,7 +518,7 @@ Partial Friend Class clsJob
 								t_CurrentFile.sample_number = CreateNewDistillerEntries()
 								Using _dbc As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
 									If Not TryToUpdateRow(New DaemonFileTable(_dbc, uID), t_CurrentFile) Then
-										g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, my_data_file, "Pausing task because of a task database problem", t_CurrentResult)
+										g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Pausing task because of a task database problem", t_CurrentResult)
 										PleasePause = False
 										Call PauseTask()
 										Exit Sub
@@ -562,7 +561,7 @@ Partial Friend Class clsJob
 				Using _dbc As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
 					If Not TryToUpdateRow(New DaemonFileTable(_dbc, uID), t_CurrentFile) Then
 						merge_data_files = False
-						g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, my_data_file, "Pausing task because of a task database problem", t_CurrentResult)
+						g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Pausing task because of a task database problem", t_CurrentResult)
 						PleasePause = False
 						Call PauseTask()
 						Exit Sub
@@ -588,21 +587,21 @@ Partial Friend Class clsJob
 			If Not bAllOK Then
 				If (GetFieldOrDefault(t_CurrentFile.intermediate, "")) <> "" Then
 					'Keep retrying the same search. We may be doing tag replace or other conditional search
-					g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, my_data_file, "(MDS1142) No queries selected for repeat search?", t_CurrentResult)
+					g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1142) No queries selected for repeat search?", t_CurrentResult)
 				Else
 					Select Case import_filter
 						Case "--- None ---"
-							g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, my_data_file, "(MDS1143) Could not read data file, is it a text file?", t_CurrentResult)
+							g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1143) Could not read data file, is it a text file?", t_CurrentResult)
 						Case "Mascot Distiller"
-							g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, my_data_file, "(MDS1144) No data from Mascot Distiller (check parameters)", t_CurrentResult)
+							g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1144) No data from Mascot Distiller (check parameters)", t_CurrentResult)
 						Case Else
-							g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, my_data_file, "(MDS1145) No output from " & import_filter_description & " (check parameters)", t_CurrentResult)
+							g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1145) No output from " & import_filter_description & " (check parameters)", t_CurrentResult)
 					End Select
 				End If
 				t_CurrentFile.next_action = #1/1/2001 1:01:01 AM#
 				Using _dbc As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
 					If Not TryToUpdateRow(New DaemonFileTable(_dbc, uID), t_CurrentFile) Then
-						g_Log.AddEvent(MascotLog.eEventLevel.INFORMATION, uID, task_label, my_data_file, "Pausing task because of a task database problem", t_CurrentResult)
+						g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Pausing task because of a task database problem", t_CurrentResult)
 						PleasePause = False
 						Call PauseTask()
 						Exit Sub
@@ -645,7 +644,7 @@ Partial Friend Class clsJob
 			' In VB, Err is filled from the exception caught here, so its number and description
 			' describe ex.
 			my_error = "(MDS1013) " & Err.Number & ": " & Err.Description
-			g_Log.AddEvent(MascotLog.eEventLevel.[ERROR], uID, task_label, my_data_file, my_error, t_CurrentResult)
+			g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, my_error, t_CurrentResult)
 		End Try
 
 	End Sub

@@ -206,13 +206,13 @@ Module modGlobal
 
         Try
             ' The registry is the only way that an admin user can configure what a service runs
-            Dim repos = New MascotLib.PreferenceStore(MascotLib.PreferenceStore.eArea.LocalMachine, "Preferences", False)
+            Dim repos = New MascotLib.PreferenceStore(MascotLib.PreferenceStore.eArea.eGlobal, "Preferences", False)
 
             ' Get a dictionary of all the settings under the "Preferences" key in the registry
             prefs = repos.GetAllSettings()
 
             If prefs.Count = 0 Then
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR,
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError,
                                0,
                                " ",
                                " ",
@@ -253,7 +253,7 @@ Module modGlobal
                     Case "BaseUrl"
                         If value.Length < 15 Or Not (value.StartsWith("http://") Or value.StartsWith("https://")) Then
                             sMyErrorString = "(MDS1175) Mascot URL must start with http:// or https://"
-                            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sMyErrorString, False)
+                            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sMyErrorString, False)
                             Return False
                         End If
                         default_mascot_url = value
@@ -331,7 +331,7 @@ Module modGlobal
             Next
             If default_mascot_url = "" Then
                 sMyErrorString = "(MDS1176) No default Mascot URL in registry"
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sMyErrorString, False)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sMyErrorString, False)
                 Return False
             End If
 
@@ -345,7 +345,7 @@ Module modGlobal
                 vistaDBconnectionString.Append(od.database)
                 vistaDBconnectionString.Append("'")
                 strADOConnect = vistaDBconnectionString.ToString
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logINFO, 0, " ", " ", "Using embedded VistaDB database: " + od.database, False)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, 0, " ", " ", "Using embedded VistaDB database: " + od.database, False)
             Else
                 Dim sqlconnectionString As New System.Text.StringBuilder
                 sqlconnectionString.Append(od.driver)
@@ -362,7 +362,7 @@ Module modGlobal
                     Dim obfuscatedPassword As String = od.password.Replace(password, "******")
                     sqlconnectionString.Replace(od.password, obfuscatedPassword)
                 End If
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logINFO, 0, " ", " ", "Database connection string: " + sqlconnectionString.ToString, False)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, 0, " ", " ", "Database connection string: " + sqlconnectionString.ToString, False)
             End If
             Using db As New MascotDataAccess.MascotDBConnection(strADOConnect, iOdbcDbEngine)
                 Dim t As MascotLib.DaemonEventTable = Nothing
@@ -386,7 +386,7 @@ Module modGlobal
             Return True
         Catch ex As Exception
             sMyErrorString = "(MDS1042) " & Err.Number & ": " & Err.Description
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sMyErrorString, True)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sMyErrorString, True)
         End Try
         Return False
     End Function
@@ -399,7 +399,7 @@ Module modGlobal
             Dim myMngr As New mdroapi.AgentMgr
         Catch ex As Exception
             If CType(ex, System.Runtime.InteropServices.COMException).ErrorCode <> -2147221164 Then
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", "(MDS1107) " & ex.Message, False)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", "(MDS1107) " & ex.Message, False)
             End If
             Exit Function
         End Try
@@ -417,14 +417,14 @@ Module modGlobal
                 End If
             Next i
         Catch ex1 As Exception
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", "(MDS1108) " & ex1.Message, False)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", "(MDS1108) " & ex1.Message, False)
             Exit Function
         End Try
         If Val(sDistillerVersion) < 2.7 Then
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logWARN, 0, " ", " ", "Found unsupported version of Mascot Distiller library (MDRO) version " & sDistillerVersion, False)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eWarning, 0, " ", " ", "Found unsupported version of Mascot Distiller library (MDRO) version " & sDistillerVersion, False)
             Exit Function
         Else
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logINFO, 0, " ", " ", "Found Mascot Distiller library (MDRO) version " & sDistillerVersion, False)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, 0, " ", " ", "Found Mascot Distiller library (MDRO) version " & sDistillerVersion, False)
         End If
         If Val(sDistillerVersion) >= 2.3 Then
             myQuantPath = CIMClientResponse("ff0a27e4-91df-4689-8478-be9cd6808c35", myMgr.Context)
@@ -435,7 +435,7 @@ Module modGlobal
             myMgr.Register(myQuantPath)
             myMgr.Probe(0)
         Catch ex As Exception
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logWARN, 0, " ", " ", "Unable to locate a valid product licence for using Mascot Distiller as data import filter", False)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eWarning, 0, " ", " ", "Unable to locate a valid product licence for using Mascot Distiller as data import filter", False)
             Exit Function
         End Try
         TestForDistiller = True
@@ -444,7 +444,7 @@ Module modGlobal
         Dim lPos As Short
         sERRskip = IO.Path.Combine(My.Application.Info.DirectoryPath, "dummy.rov")
         If (FindExecutable(sERRskip, vbNullString, szPath) <= 22) Or IsNothing(szPath) Or szPath = Space$(255) Then
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logWARN, 0, " ", " ", "No file association found for Distiller project files (*.rov). Suggest re-installing Distiller.", False)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eWarning, 0, " ", " ", "No file association found for Distiller project files (*.rov). Suggest re-installing Distiller.", False)
         Else
             lPos = CShort(InStr(szPath, vbNullChar))
             If lPos > 20 Then
@@ -462,7 +462,7 @@ Module modGlobal
             If Val(sDistillerVersion) >= 2.3 Then
                 Dim sOutput As String
                 sOutput = GetCommandOutput(IO.Path.Combine(myDistillerPath, myDistillerExe), "/version", True, False, True)
-                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logINFO, 0, " ", " ", "Found Mascot Distiller Workstation version " & sOutput, False)
+                g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, 0, " ", " ", "Found Mascot Distiller Workstation version " & sOutput, False)
                 If Val(sOutput) > 0 Then
                     Dim words() As String
                     Dim dTest As Decimal
@@ -511,7 +511,7 @@ Module modGlobal
             sRC &= ":" & rc
         End If
         Dim sMsg As String = "(MDS1075) " & -2147220991 & ": " & "CIMClientResponse " & sRC
-        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sMsg, False)
+        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sMsg, False)
 
     End Function
 
@@ -522,7 +522,7 @@ Module modGlobal
             MascotLib.Utilities._TryToUpdate(Table)
         Catch ex As Exception
             sError = "(MDS1110) Error updating " & Table.ToString & " " & ex.Message
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sError, False)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sError, False)
             b = False
         End Try
         Return b
@@ -535,7 +535,7 @@ Module modGlobal
             MascotLib.Utilities._TryToUpdateRow(Table, Row)
         Catch ex As Exception
             sError = "(MDS1188) Error updating " & Table.ToString & " " & ex.Message
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sError, False)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sError, False)
             b = False
         End Try
         Return b
@@ -555,7 +555,7 @@ Module modGlobal
                 If InStr(ex.Message, "Cannot open any more tables", CompareMethod.Text) Then Threading.Thread.Sleep(60000)
                 If i > 10 Then
                     sError = "(MDS1111) Error adding record to " & Table.Source & " " & ex.Message
-                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sError, False)
+                    g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sError, False)
                     retcd = 0
                     Exit Do
                 End If
@@ -598,7 +598,7 @@ Module modGlobal
 Err_Handler:
         Dim sMsg As String
         sMsg = "(MDS1043) " & CStr(Err.Number) & ": " & Err.Description
-        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.logERR, 0, " ", " ", sMsg, False)
+        g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sMsg, False)
     End Function
 
     Public Function tolVal(ByRef tolerance As Single, ByRef [unit] As String, ByRef mass As Single) As Object
