@@ -41,8 +41,13 @@ namespace SearchServerStandIn
                 {
                     c.Connect("127.0.0.1", int.Parse(port));
                 }
+                if (st.Fatal)
+                {
+                    Console.WriteLine("search server on port " + port + " is not functioning (state folder holds 'fatal')");
+                    return 1;
+                }
                 Console.WriteLine("search server is running on port " + port);
-                return st.Fatal ? 1 : 0;
+                return 0;
             }
             catch (Exception)
             {

@@ -25,11 +25,11 @@
 // POST login.pl  (form: display=nothing&onerrdisplay=nothing&action=<a>[&username=&password=])
 // GET  login.pl?...&action=logout&sessionID=<sid>
 //   every reply has the three lines  error=<n>  errorstring=<text>  sessionID=<sid or empty>
-//   security off: any action -> error=0, sessionID=security_off
+//   logout (security on or off) -> error=0 (session ended) or error=-3 (no such session)
+//   security off: any other action -> error=0, sessionID=security_off
 //   security on:  issecuritydisabled -> error=-1;  login -> error=0 and a new sessionID, -5 no user name,
 //                 -4 unknown user or wrong password;  webauthentication -> error=-6 (not available);
-//                 guestlogin -> a session for the user "guest" if users.txt has one, else error=-7;
-//                 logout -> error=0 (session ended) or error=-3 (no such session)
+//                 guestlogin -> a session for the user "guest" if users.txt has one, else error=-7
 // GET|HEAD client.pl?version               "Version <x.y.z>"
 // GET  get_params.pl?Show=MS_USERS[&sessionID=<sid>]
 //   one line per user: "name","id","type","full name","email". Security off: every user. Security on:
@@ -60,7 +60,9 @@
 //   title=, database=, search=, format=, task_id=, user=, userid=, peaklist=, date=, queries=, peaks=,
 //   num_hits=, h1=, h1_text=, h1_mass=, h1_score=, h1_db= (h lines only when num_hits=1), reptype=,
 //   sigscoreprot=, resultsperlscript=, param_<NAME>= for every form field sent, resultsurl=.
-//   The top hit is computed from the peak list by the rule in Search.MakeResult; 0 queries give num_hits=0.
+//   The top hit is computed from the peak list by the rule in Search.MakeResult (h1=SIM<checksum of the
+//   precursor masses>, h1_mass=sum of neutral masses, h1_score=10 x queries + checksum mod 37,
+//   sigscoreprot=20 + 2 x queries); 0 queries give num_hits=0 and no h lines.
 // GET  master_results.pl?file=<file>        a small HTML page of the result (404 when there is none)
 // GET  export_dat_2.pl?file=<file>&[sessionID=<sid>&]<export fields>
 //   multipart/mixed reply with one part, "Content-Disposition: attachment; filename=F<nnnnnn>.<ext>",

@@ -38,6 +38,7 @@ namespace SearchServerStandIn
         public int Peaks;                 // fragment peak lines inside MS/MS blocks
         public List<double> Precursors = new List<double>();   // PEPMASS or PMF mass, per query
         public List<int> Charges = new List<int>();            // CHARGE of the block (0: none), -1 for PMF masses
+        public Dictionary<string, string> Header = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);  // KEY=value lines outside blocks
     }
 
     internal static class Search
@@ -179,10 +180,14 @@ namespace SearchServerStandIn
                 }
                 else if (line.Contains("=") && char.IsLetter(line[0]))
                 {
-                    if (!inBlock) continue;
                     int eq = line.IndexOf('=');
                     string key = line.Substring(0, eq).Trim().ToUpperInvariant();
                     string value = line.Substring(eq + 1).Trim();
+                    if (!inBlock)
+                    {
+                        if (!s.Header.ContainsKey(key)) s.Header[key] = value;
+                        continue;
+                    }
                     if (key == "PEPMASS")
                     {
                         string first = value.Split(new[] { ' ', '\t' }, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault() ?? "";
@@ -217,7 +222,7 @@ namespace SearchServerStandIn
         // ---- result ----
 
         // The rule ("top hit" computed from the peak list, not searched):
-        //   checksum  = (sum over queries of round(precursor m/z x 1000)) mod 100000
+        //   checksum  = (sum over queries of round(precursor m/z x 1000)) mod 99991
         //   h1        = "SIM" + checksum as 5 digits
         //   h1_mass   = round(sum over queries of the neutral mass): (m/z - 1.007276) x charge for an
         //               MS/MS query with CHARGE (m/z - 1.007276 without one), the mass itself for PMF
@@ -236,7 +241,8 @@ namespace SearchServerStandIn
             add("title", req.One("COM"));
             add("database", string.Join(",", dbs));
             add("search", search);
-            add("format", req.One("FORMAT"));
+            string format;
+            add("format", req.One("FORMAT") != "" ? req.One("FORMAT") : (pl.Header.TryGetValue("FORMAT", out format) ? format : ""));
             add("task_id", taskId);
             add("user", userName ?? req.One("USERNAME"));
             add("userid", req.One("USERID"));
@@ -253,7 +259,7 @@ namespace SearchServerStandIn
                 int z = pl.Charges[q];
                 neutral += z < 0 ? m : (m - 1.007276) * Math.Max(z, 1);
             }
-            long checksum = ((sum % 100000) + 100000) % 100000;
+            long checksum = ((sum % 99991) + 99991) % 99991;
             int score = 10 * pl.Queries + (int)(checksum % 37);
             add("num_hits", pl.Queries > 0 ? "1" : "0");
             if (pl.Queries > 0)
@@ -269,7 +275,9 @@ namespace SearchServerStandIn
             add("reptype", search.Equals("PMF", StringComparison.OrdinalIgnoreCase) ? "protein" : "peptide");
             add("sigscoreprot", (20 + 2 * pl.Queries).ToString(CultureInfo.InvariantCulture));
             add("resultsperlscript", "master_results.pl");
-            foreach (var f in req.Fields) add("param_" + f.Key, f.Value);
+            // One line per field name; a repeated field (MODS, IT_MODS, ...) gives its values joined by ",".
+            foreach (var name in req.Fields.Select(f => f.Key).Distinct(StringComparer.OrdinalIgnoreCase))
+                add("param_" + name, string.Join(",", req.All(name)));
             return r;
         }
 
