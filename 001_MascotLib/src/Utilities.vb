@@ -317,10 +317,9 @@ Public Module Utilities
 
         If Items Is Nothing Then
             Dim Scope As New System.Management.ManagementScope(DirSepChar & DirSepChar & "." & DirSepChar & "root" & DirSepChar & "cimv2")
-            Dim Searcher As New System.Management.ManagementObjectSearcher("select Name, Path, Type from win32_share WHERE Type='0'")
-            Searcher.Scope = Scope
-
             Try
+                Dim Searcher As New System.Management.ManagementObjectSearcher("select Name, Path, Type from win32_share WHERE Type='0'")
+                Searcher.Scope = Scope
                 Scope.Connect()
                 Items = Searcher.Get
             Catch ex As Exception

@@ -141,7 +141,7 @@ Module modGlobal
     Public Declare Function WaitForSingleObject Lib "kernel32" (ByVal hHandle As Integer, ByVal dwMilliseconds As Integer) As Integer
     ' Assume that generateCIMResponse is
     ' int GenerateCIMResponse(VARIANT BSTR uuid, VARIANT BSTR primer, VARIANT BSTR *response, int *rc);
-    Private Declare Function GenerateCIMResponse Lib "cimhlpr.dll" Alias "#1" (ByVal uuid As Object, ByVal primer As Object, ByRef response As Object, ByRef rc As Int32) As Int32
+    Private Declare Function GenerateCIMResponse Lib "cimhlpr.dll" Alias "#1" (<MarshalAs(UnmanagedType.LPStr)> ByVal uuid As String, <MarshalAs(UnmanagedType.LPStr)> ByVal primer As String, <MarshalAs(UnmanagedType.LPStr)> ByRef response As String, ByRef rc As Int32) As Int32
     ' Assume that NodeLockValues is
     ' int NodeLockValues(DWORD *info, VARIANT BSTR *machineId, VARIANT BSTR *lockCode );
     Private Declare Function NodeLockValues Lib "cimhlpr.dll" Alias "#2" (ByRef info As Object, ByRef machineId As Object, ByRef lockCode As Object) As Int32
