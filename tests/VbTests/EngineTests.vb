@@ -21,6 +21,11 @@ Public Class EngineRun
     Private ReadOnly m_Server As Process
 
     Public Sub New()
+        Me.New("003_Service/src", "Service.exe")
+    End Sub
+
+    ''' <summary>The same run with another program of this build as the engine (the Distiller try harness).</summary>
+    Public Sub New(ByVal engineProject As String, ByVal engineExe As String)
         Folder = Path.Combine(Path.GetTempPath(), "daemon-engine-" & Guid.NewGuid().ToString("N"))
         For Each sub_ As String In {"appdata/MGF", "data", "server", "monitor"}
             Directory.CreateDirectory(Path.Combine(Folder, sub_))
@@ -44,7 +49,7 @@ Public Class EngineRun
 
         m_Server = Start(BuildOutput("stubs/SearchServer", "SearchServer.exe"), Port & " """ & Path.Combine(Folder, "server") & """", "server.log", registry)
         Assert.True(WaitUntil(Function() Answers("client.pl?version"), 30), "search server stand-in did not start")
-        Engine = Start(BuildOutput("003_Service/src", "Service.exe"), "-debug", "engine.log", registry)
+        Engine = Start(BuildOutput(engineProject, engineExe), "-debug", "engine.log", registry)
         Assert.True(WaitUntil(Function() EventLogged(0, "Engine initialised"), 60), "engine did not initialise: " & EngineLog())
     End Sub
 
