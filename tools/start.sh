@@ -5,6 +5,8 @@
 #   DAEMON_PORT    port of the search server stand-in (8765)
 #   DAEMON_RUN     folder for the run: registry copy, app data, peak lists, log, server state (run/)
 #   DAEMON_ENGINE  2 = MariaDB through ODBC (default), 5 = the embedded engine (SQLite file in DAEMON_RUN)
+#   DAEMON_SERVICE 1 = run it as a service under mono-service instead (service key in the run's registry,
+#                  no window; stop with Ctrl-C or kill $(cat DAEMON_RUN/service.lock))
 # Extra arguments go to the search server stand-in (e.g. --security).
 set -euo pipefail
 here=$(cd "$(dirname "$0")/.." && pwd)
@@ -39,7 +41,11 @@ trap 'kill $server 2>/dev/null' EXIT
 for i in $(seq 1 30); do curl -s "http://127.0.0.1:$port/cgi/client.pl?version" >/dev/null && break; sleep 0.5; done
 
 cd "$run"
-if [ -n "${DISPLAY:-}" ]; then
+if [ -n "${DAEMON_SERVICE:-}" ]; then
+  key="$run/registry/LocalMachine/system/currentcontrolset/services/mascotdaemonengine"
+  mkdir -p "$key" && sed "s|@EXE@|$here/003_Service/src/bin/Debug/net48/Service.exe|" "$here/settings/service/values.xml" > "$key/values.xml"
+  mono-service --no-daemon -l:"$run/service.lock" "$here/003_Service/src/bin/Debug/net48/Service.exe"
+elif [ -n "${DISPLAY:-}" ]; then
   mono "$here/003_Service/src/bin/Debug/net48/Service.exe" -debug
 else
   xvfb-run -a mono "$here/003_Service/src/bin/Debug/net48/Service.exe" -debug
