@@ -149,7 +149,8 @@ namespace DistillerStandIn
             {
                 string[] bits = range.Split('-');
                 bool ok = bits.Length <= 2 && int.TryParse(bits[0], out first);
-                if (ok) ok = bits.Length == 1 ? (last = first) > 0 : int.TryParse(bits[1], out last);
+                last = first;
+                if (ok && bits.Length == 2) ok = int.TryParse(bits[1], out last);
                 if (!ok || first < 1 || last < first)
                     throw new ArgumentException("quantitation range \"" + range + "\" is not <first>[-<last>]");
             }
