@@ -25,7 +25,7 @@ Public Class EngineRun
     End Sub
 
     ''' <summary>The same run with another program of this build as the engine (the Distiller try harness).</summary>
-    Public Sub New(ByVal engineProject As String, ByVal engineExe As String)
+    Protected Sub New(ByVal engineProject As String, ByVal engineExe As String)
         Folder = Path.Combine(Path.GetTempPath(), "daemon-engine-" & Guid.NewGuid().ToString("N"))
         For Each sub_ As String In {"appdata/MGF", "data", "server", "monitor"}
             Directory.CreateDirectory(Path.Combine(Folder, sub_))
