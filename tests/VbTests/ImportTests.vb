@@ -1,0 +1,367 @@
+Imports System.Globalization
+Imports MascotDataAccess
+Imports MascotLib
+Imports MascotLib.Utilities
+
+''' <summary>
+''' Jobs 8 and 9 of the plan on the engine run of EngineRun: data import through the external
+''' converter of settings/appdata/daemon_di_utils.xml (the stand-in of stubs/Converter, its path the
+''' registry preference named like the filter), per-task filter fields, and merged searches.
+''' </summary>
+Public Class ImportTests
+    Implements IClassFixture(Of EngineRun)
+
+    Private ReadOnly m_Run As EngineRun
+
+    ''' <summary>Raw data of the converter's text form: an MS1 scan and two MS/MS scans.</summary>
+    Private Const RawData As String = "SCAN 1 MS1" & vbLf & "500.25 1000" & vbLf &
+        "SCAN 2 MS2 500.25 2" & vbLf & "200.1 100" & vbLf & "300.2 5" & vbLf & "400.3 25" & vbLf &
+        "SCAN 3 MS2 612.8 3" & vbLf & "150.05 80" & vbLf & "250.15 40" & vbLf
+
+    Public Sub New(ByVal run As EngineRun)
+        m_Run = run
+        ' As the start command does: the utilities file and its schema in the app data folder, and
+        ' the converter's path under the name of each filter.
+        For Each f As String In {"daemon_di_utils.xml", "daemon_di_utils_1.xsd"}
+            File.Copy(Path.Combine(RepoRoot(), "settings", "appdata", f), Path.Combine(run.Folder, "appdata", f), True)
+        Next
+        For Each filter As String In {"TextConverter-MGF", "TextConverter-stdout", "TextConverter-DTA"}
+            SetPreference(filter, ConverterExe())
+        Next
+        SetPreference("TextConverter-Missing", Path.Combine(run.Folder, "no such converter.exe"))
+    End Sub
+
+    Public Shared Function ConverterExe() As String
+        Dim cfg As String = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)).Parent.Name
+        Return Path.Combine(RepoRoot(), "stubs", "Converter", "bin", cfg, "net48", "Converter.exe")
+    End Function
+
+    ''' <summary>A value of Preferences in the run's registry (a user's edit of its values.xml).</summary>
+    Private Sub SetPreference(ByVal name As String, ByVal value As String)
+        Dim sValues As String = Path.Combine(m_Run.Folder, "registry", "LocalMachine", "software", "quasanix", "mascotdaemon", "preferences", "values.xml")
+        Dim doc As New Xml.XmlDocument()
+        doc.Load(sValues)
+        Dim v As Xml.XmlElement = CType(doc.SelectSingleNode("/values/value[@name='" & name & "']"), Xml.XmlElement)
+        If v Is Nothing Then
+            v = doc.CreateElement("value")
+            v.SetAttribute("name", name)
+            v.SetAttribute("type", "string")
+            doc.DocumentElement.AppendChild(v)
+        End If
+        v.InnerText = value
+        doc.Save(sValues & ".new")
+        File.Copy(sValues & ".new", sValues, True)
+    End Sub
+
+    Private Function WriteRaw(ByVal name As String, ByVal text As String) As String
+        Dim f As String = Path.Combine(m_Run.Folder, "data", name)
+        File.WriteAllText(f, text)
+        Return f
+    End Function
+
+    Private Shared Sub SetTaskField(ByVal uid As Integer, ByVal column As String, ByVal value As Object)
+        Using conn As MascotDBConnection = EngineRun.Db()
+            Dim cmd As New Odbc.OdbcCommand("update Mascot_Daemon_Tasks set " & column & " = ? where task_UID = ?", conn.GetMascotDB)
+            cmd.Parameters.AddWithValue("value", value)
+            cmd.Parameters.AddWithValue("uid", uid)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>A batch task queued as the GUI writes it, with the fields the GUI sets for import and merging.</summary>
+    Private Shared Sub RunTask(ByVal uid As Integer, ByVal label As String, ByVal filter As String, ByVal files As String(),
+                               Optional ByVal merge As Boolean = False, Optional ByVal filterFields As String = Nothing,
+                               Optional ByVal parameterSet As String = "ms2", Optional ByVal schedule As String = "now",
+                               Optional ByVal monitorFolder As String = Nothing)
+        EngineRun.AddTask(uid, label, "new", Nothing, schedule:=schedule, parameterSet:=parameterSet, importFilter:=filter,
+                          monitorFolder:=monitorFolder, files:=files)
+        SetTaskField(uid, "merge_data_files", If(merge, 1, 0))
+        If filterFields IsNot Nothing Then SetTaskField(uid, "filter_fields", filterFields)
+        EngineRun.SetRequest(uid, "Run")
+    End Sub
+
+    Private Shared Function Results(ByVal uid As Integer) As List(Of DaemonResultRow)
+        Using conn As MascotDBConnection = EngineRun.Db()
+            Dim table As New DaemonResultTable(conn)
+            table.LoadResultsForTask(uid)
+            Return table.Cast(Of DaemonResultRow)().ToList()
+        End Using
+    End Function
+
+    Private Function WaitForStatus(ByVal status As String, ByVal ParamArray uids As Integer()) As Boolean
+        Return EngineRun.WaitUntil(Function() uids.All(Function(u) EngineRun.Task(u).task_status = status), 150)
+    End Function
+
+    <Fact>
+    Public Sub Import_tasks_search_the_peak_list_of_each_kind_of_converter_output()
+        RunTask(101, "renamed", "TextConverter-MGF", {WriteRaw("renamed.txt", RawData)})
+        RunTask(102, "stdout", "TextConverter-stdout", {WriteRaw("stdout.txt", RawData)})
+        RunTask(103, "dta", "TextConverter-DTA", {WriteRaw("dta.txt", RawData)})
+        Assert.True(WaitForStatus("completed", 101, 102, 103), m_Run.EngineLog())
+
+        For Each t In {(101, "Text converter (MGF file)"), (102, "Text converter (standard output)"), (103, "Text converter (DTA files)")}
+            Dim events As List(Of String) = DistillerRun.Events(t.Item1)
+            Assert.Contains("End processing with " & t.Item2, events)
+            Assert.Contains(events, Function(m) m.StartsWith("Search complete: 2 queries, 1 hits"))
+            Dim row As DaemonFileRow = DistillerRun.Files(t.Item1).Single()
+            Dim peaks As String = File.ReadAllText(row.peak_list)
+            Assert.Equal(2, Text.RegularExpressions.Regex.Matches(peaks, "BEGIN IONS").Count)
+            Assert.Contains("PEPMASS=612.8" & vbLf & "CHARGE=3+", peaks.Replace(vbCrLf, vbLf))
+            Dim r As DaemonResultRow = Results(t.Item1).Single()
+            Assert.Equal(row.file_name, r.input_data_file)
+            Assert.StartsWith("SIM", r.accession)
+        Next
+        Assert.Contains(DistillerRun.Events(101), Function(m) m.StartsWith("Moved peak list from ") AndAlso m.Contains("renamed.peaks.mgf"))
+        ' The merged DTA files are gone from the peak list cache.
+        Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(DistillerRun.Files(103).Single().peak_list), "*.DTA"))
+    End Sub
+
+    <Fact>
+    Public Sub A_missing_converter_is_refused_and_one_that_fails_or_writes_nothing_leaves_its_file_unsearched()
+        Dim good As String = WriteRaw("good.txt", RawData)
+        Dim bad As String = WriteRaw("bad.txt", "SCAN 1 MS2 500.1" & vbLf & "200 10" & vbLf)
+        Dim empty As String = WriteRaw("ms1only.txt", "SCAN 1 MS1" & vbLf & "500.1 10" & vbLf)
+        RunTask(111, "missing", "TextConverter-Missing", {good})
+        RunTask(112, "fails", "TextConverter-stdout", {bad, good})
+        RunTask(113, "nothing renamed", "TextConverter-MGF", {empty})
+        RunTask(114, "nothing printed", "TextConverter-stdout", {empty})
+        RunTask(115, "no DTA", "TextConverter-DTA", {empty})
+
+        Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(111).action_request Is Nothing, 60))
+        Assert.Equal("Error 9017: Import filter TextConverter-Missing not found", EngineRun.Task(111).action_response)
+        Assert.Equal("new", EngineRun.Task(111).task_status)
+
+        Assert.True(WaitForStatus("completed", 112, 113, 114, 115), m_Run.EngineLog())
+        Assert.Contains("(MDS1165) Text converter (standard output) exited without error message, presume crashed", DistillerRun.Events(112))
+        Assert.Contains(DistillerRun.Events(113), Function(m) m.StartsWith("(MDS1190) No peak list found at ") AndAlso m.EndsWith("/ms1only.peaks.mgf"))
+        Assert.Contains("(MDS1164) No output from Text converter (MGF file)", DistillerRun.Events(113))
+        Assert.Contains("(MDS1163) Zero length output from Text converter (standard output)", DistillerRun.Events(114))
+        Assert.Contains("(MDS1163) Zero length output from Text converter (DTA files)", DistillerRun.Events(115))
+        For Each uid As Integer In {112, 113, 114, 115}
+            Dim unsearched As DaemonFileRow = DistillerRun.Files(uid).First()
+            Assert.Null(unsearched.peak_list)
+            Assert.Null(unsearched.mascot_task_id)
+        Next
+        ' The task goes on with its next file.
+        Assert.Equal({good}, Results(112).Where(Function(r) r.result_url IsNot Nothing).Select(Function(r) r.input_data_file))
+    End Sub
+
+    <Fact>
+    Public Sub A_task_s_filter_fields_take_the_place_of_the_utility_in_the_XML()
+        Dim raw As String = WriteRaw("fields.txt", RawData)
+        Dim fields As String = "<ddiu:utility name=""TextConverter-stdout"" xmlns:ddiu=""http://www.quasanix.com/xmlns/schema/daemon_di_utils_1"">" &
+            "<ddiu:description>Intense peaks</ddiu:description><ddiu:output_format><ddiu:format>MGF</ddiu:format></ddiu:output_format>" &
+            "<ddiu:save_stdout>true</ddiu:save_stdout><ddiu:argument arg=""-in""><ddiu:type>INPATH</ddiu:type></ddiu:argument>" &
+            "<ddiu:argument arg=""-minint""><ddiu:type>float</ddiu:type><ddiu:value>50</ddiu:value></ddiu:argument></ddiu:utility>"
+        ' The GUI keeps them HTML-encoded.
+        RunTask(121, "fields", "TextConverter-stdout", {raw}, filterFields:=Net.WebUtility.HtmlEncode(fields))
+        Assert.True(WaitForStatus("completed", 121), m_Run.EngineLog())
+
+        Dim events As List(Of String) = DistillerRun.Events(121)
+        Assert.Contains("Command line: " & ConverterExe() & " -in """ & raw & """ -minint 50", events)
+        Assert.Contains("End processing with Intense peaks", events)
+        Dim peaks As String = File.ReadAllText(DistillerRun.Files(121).Single().peak_list)
+        Assert.Contains("200.1 100", peaks)
+        Assert.DoesNotContain("300.2 5", peaks)
+        Assert.DoesNotContain("250.15 40", peaks)
+        Assert.StartsWith("SIM", Results(121).Single().accession)
+    End Sub
+
+    <Fact>
+    Public Sub A_merging_batch_task_searches_one_peak_list_of_all_its_files()
+        Dim files = {m_Run.WriteMgf("m1.mgf", 501.25), m_Run.WriteMgf("m2.mgf", 702.5), m_Run.WriteMgf("m3.mgf", 803.75)}
+        RunTask(131, "merge", "--- None ---", files, merge:=True)
+        Assert.True(WaitForStatus("completed", 131), m_Run.EngineLog())
+
+        Dim r As DaemonResultRow = Results(131).Single()
+        Assert.EndsWith("/131 merge/merged.mgf", r.input_data_file)
+        Assert.StartsWith("SIM", r.accession)
+        Dim events As List(Of String) = DistillerRun.Events(131)
+        Assert.Contains("Merged 3 data files into " & r.input_data_file, events)
+        Assert.Contains(events, Function(m) m.StartsWith("Search complete: 6 queries"))
+        Assert.Equal({"m1.mgf 1", "m1.mgf 2", "m2.mgf 1", "m2.mgf 2", "m3.mgf 1", "m3.mgf 2"},
+                     File.ReadAllLines(r.input_data_file).Where(Function(l) l.StartsWith("TITLE=")).Select(Function(l) l.Substring(6)))
+    End Sub
+
+    <Fact>
+    Public Sub Merging_is_refused_for_a_non_MS_MS_search_and_left_out_for_a_single_file_or_a_monitor_task()
+        Using conn As MascotDBConnection = EngineRun.Db()
+            Dim p As New DaemonParamsRow
+            p.parameter_set_label = "pmf"
+            p.DB = "SwissProt"
+            p.SEARCH = "PMF"
+            p.FORMAT = "Mascot generic"
+            p.CLE = "Trypsin"
+            p.MASS = "Monoisotopic"
+            p.TOL = 50
+            p.TOLU = "ppm"
+            Call New DaemonParamsTable(conn).AddNew(p)
+        End Using
+        Dim one As String = m_Run.WriteMgf("single.mgf", 555.5)
+        RunTask(141, "merge pmf", "--- None ---", {one, m_Run.WriteMgf("pmf2.mgf", 601.5)}, merge:=True, parameterSet:="pmf")
+        RunTask(142, "merge one", "--- None ---", {one}, merge:=True)
+        Dim watched = {m_Run.WriteMgf("w1.mgf", 610.5, "monitor"), m_Run.WriteMgf("w2.mgf", 620.5, "monitor")}
+        RunTask(143, "merge monitor", "--- None ---", Nothing, merge:=True, schedule:="monitor", monitorFolder:=Path.Combine(m_Run.Folder, "monitor"))
+
+        Assert.True(WaitForStatus("paused", 141), m_Run.EngineLog())
+        Assert.Contains("(MDS1147) Data files can only be merged for MS/MS search", DistillerRun.Events(141))
+        Assert.Empty(Results(141))
+
+        Assert.True(WaitForStatus("completed", 142), m_Run.EngineLog())
+        Assert.Equal({one}, Results(142).Select(Function(r) r.input_data_file))
+
+        Assert.True(EngineRun.WaitUntil(Function() Results(143).Where(Function(r) r.result_url IsNot Nothing).Count = 2, 120), m_Run.EngineLog())
+        Assert.Equal(watched, Results(143).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
+        For Each uid As Integer In {142, 143}
+            Assert.DoesNotContain(DistillerRun.Events(uid), Function(m) m.StartsWith("Merged "))
+        Next
+        EngineRun.SetRequest(143, "Pause")
+    End Sub
+End Class
+
+''' <summary>The rules the import and the merge rest on, on a job whose timer is stopped.</summary>
+Public Class ImportRuleTests
+    Private Class TestJob
+        Inherits Service.clsJob
+        Public Sub New(ByVal uid As Integer, ByVal cache As String)
+            MyBase.New()
+            StopTimer()
+            Me.uID = uid
+            task_label = "rules"
+            my_peak_list_cache = cache
+            t_CurrentFile = New DaemonFileRow
+        End Sub
+        Public Sub UseUtilities(ByVal xml As String, ByVal xsd As String, ByVal dataPath As String)
+            oUtilXmlAccess = New UtilXmlAccess(xml, xsd)
+            my_data_path = dataPath
+            my_data_file = Path.GetFileName(dataPath)
+        End Sub
+        Public ReadOnly Property GenericProcess As Process
+            Get
+                Return m_GenericProc
+            End Get
+        End Property
+        Public ReadOnly Property Format As String
+            Get
+                Return sFormat
+            End Get
+        End Property
+        Public Function PeakListPath(ByVal ext As String) As String
+            Return MungFilePath(my_data_path, ext)
+        End Function
+        Public Function Dta2Mgf(ByVal dta As String) As String
+            Using w As New StringWriter()
+                w.NewLine = vbLf
+                reformatDTA(dta, w)
+                Return w.ToString()
+            End Using
+        End Function
+        Public Function Merge() As Boolean
+            Return MergeDataFiles()
+        End Function
+    End Class
+
+    Private ReadOnly m_Folder As String
+
+    Public Sub New()
+        m_Folder = Path.Combine(TestDb.AppData(), "rules " & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(m_Folder)
+        If g_Log Is Nothing Then
+            g_Log = New MascotLog(False)
+            g_Log.Open(FileAccess.Write)
+        End If
+    End Sub
+
+    Private Shared Function LoggedMessages() As List(Of String)
+        Dim csv As String = Path.Combine(TestDb.AppData(), "Mascot_Daemon_Event_Log.csv")
+        Using fs As New FileStream(csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            Using r As New StreamReader(fs, Text.Encoding.Unicode)
+                Return r.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).ToList()
+            End Using
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub The_command_line_is_built_from_the_utility_s_arguments_in_their_order()
+        Dim xsd As String = Path.Combine(m_Folder, "daemon_di_utils_1.xsd")
+        File.Copy(Path.Combine(RepoRoot(), "settings", "appdata", "daemon_di_utils_1.xsd"), xsd)
+        Dim xml As String = Path.Combine(m_Folder, "daemon_di_utils.xml")
+        File.WriteAllText(xml,
+            "<ddiu:daemon_di_utils xmlns:ddiu=""http://www.quasanix.com/xmlns/schema/daemon_di_utils_1""><ddiu:utility name=""args"">" &
+            "<ddiu:description>Every kind</ddiu:description>" &
+            "<ddiu:output_format><ddiu:argument>-f</ddiu:argument></ddiu:output_format>" &
+            "<ddiu:argument arg=""-f""><ddiu:type>combo</ddiu:type><ddiu:value>p</ddiu:value>" &
+            "<ddiu:enum><ddiu:item value=""m"">MGF</ddiu:item><ddiu:item value=""p"">PKL</ddiu:item></ddiu:enum></ddiu:argument>" &
+            "<ddiu:argument arg=""-in""><ddiu:type>INPATH</ddiu:type></ddiu:argument>" &
+            "<ddiu:argument arg=""--name="" no_space=""true""><ddiu:type>INFILE</ddiu:type></ddiu:argument>" &
+            "<ddiu:argument arg=""""><ddiu:type>INDIR</ddiu:type></ddiu:argument>" &
+            "<ddiu:argument arg=""-o""><ddiu:type>OUTFILE</ddiu:type></ddiu:argument>" &
+            "<ddiu:argument arg=""-d""><ddiu:type>OUTDIR</ddiu:type></ddiu:argument>" &
+            "<ddiu:argument arg=""-log""><ddiu:type>LOGPATH</ddiu:type></ddiu:argument>" &
+            "<ddiu:argument arg=""-cfg""><ddiu:type>file</ddiu:type><ddiu:value>/etc/a b.cfg</ddiu:value></ddiu:argument>" &
+            "<ddiu:argument arg=""-v""><ddiu:type>checkbox</ddiu:type><ddiu:value>true</ddiu:value></ddiu:argument>" &
+            "<ddiu:argument arg=""-q""><ddiu:type>checkbox</ddiu:type><ddiu:value>false</ddiu:value></ddiu:argument>" &
+            "<ddiu:argument arg=""-n"" no_print=""true""><ddiu:type>integer</ddiu:type><ddiu:value>7</ddiu:value></ddiu:argument>" &
+            "<ddiu:argument arg=""-t"" print_if_empty=""true""><ddiu:type>string</ddiu:type><ddiu:value></ddiu:value></ddiu:argument>" &
+            "</ddiu:utility></ddiu:daemon_di_utils>")
+        Dim data As String = Path.Combine(m_Folder, "raw data", "x.raw")
+        Dim job As New TestJob(901, m_Folder)
+        job.UseUtilities(xml, xsd, data)
+        job.import_filter = "args"
+        job.import_filter_path = ImportTests.ConverterExe()
+
+        Assert.True(job.ImportGeneric(-1))
+        job.GenericProcess.WaitForExit()
+
+        ' The format comes from the chosen item of the combo the output format names.
+        Assert.Equal("pkl", job.import_filter_output_extension)
+        Assert.Equal("FORMAT=Micromass (.PKL)", job.Format)
+        Dim expected As String = "Command line: " & ImportTests.ConverterExe() & " -f p -in """ & data & """ --name=""x.raw"" """ & Path.GetDirectoryName(data) & """" &
+            " -o """ & Path.GetFileName(job.PeakListPath("pkl")) & """ -d """ & m_Folder & """ -log """ & job.PeakListPath("log") & """" &
+            " -cfg ""/etc/a b.cfg"" -v 7 -t"
+        Assert.Contains(LoggedMessages(), Function(l) l.StartsWith("Event,") AndAlso l.EndsWith(",901,rules,x.raw," & expected))
+    End Sub
+
+    <Fact>
+    Public Sub A_DTA_header_without_a_charge_or_with_charge_0_is_read_as_singly_charged()
+        Dim dta As String = Path.Combine(m_Folder, "z.DTA")
+        File.WriteAllText(dta, "1001.5" & vbLf & "200.1 10" & vbLf & vbLf & "801.4 0" & vbLf & "150.5 3" & vbLf)
+        Dim mgf As String = New TestJob(902, m_Folder).Dta2Mgf(dta)
+        Assert.Equal({"PEPMASS=1001.5", "CHARGE=1+", "PEPMASS=801.4", "CHARGE=1+"},
+                     mgf.Split({vbLf}, StringSplitOptions.None).Where(Function(l) l.StartsWith("PEPMASS=") OrElse l.StartsWith("CHARGE=")))
+    End Sub
+
+    <Fact>
+    Public Sub A_merge_takes_the_files_in_the_order_they_were_added_each_by_its_peak_list_if_cached()
+        Using conn As MascotDBConnection = EmptyMariaDb()
+            Service.modGlobal.strADOConnect = OdbcConnect
+            Service.modGlobal.iOdbcDbEngine = MascotDBConnection.eDbEngine.mySQL
+            Dim zeta As String = Path.Combine(m_Folder, "zeta.mgf")
+            File.WriteAllText(zeta, "BEGIN IONS" & vbLf & "TITLE=zeta" & vbLf & "PEPMASS=700" & vbLf & "100 1" & vbLf & "END IONS")
+            Dim alpha As String = Path.Combine(m_Folder, "alpha.DTA")
+            File.WriteAllText(alpha, "1001.5 2" & vbLf & "200.1 10" & vbLf)
+            Dim raw As String = Path.Combine(m_Folder, "mid.raw")
+            File.WriteAllText(raw, "not a peak list")
+            Dim cached As String = Path.Combine(m_Folder, "mid.mgf")
+            File.WriteAllText(cached, "BEGIN IONS" & vbLf & "TITLE=mid" & vbLf & "PEPMASS=600" & vbLf & "100 1" & vbLf & "END IONS" & vbLf)
+            Dim files As New DaemonFileTable(conn, 903)
+            For Each f In {(zeta, CType(Nothing, String)), (Path.Combine(m_Folder, "gone.mgf"), Nothing), (alpha, Nothing), (raw, cached)}
+                Dim row As New DaemonFileRow
+                row.task_UID = 903
+                row.file_name = f.Item1
+                row.peak_list = f.Item2
+                files.AddNew(row)
+            Next
+
+            Assert.True(New TestJob(903, m_Folder).Merge())
+
+            Dim merged As String = Path.Combine(m_Folder, "merged.mgf")
+            Assert.Equal({"zeta", "alpha.DTA", "mid"},
+                         File.ReadAllLines(merged).Where(Function(l) l.StartsWith("TITLE=")).Select(Function(l) l.Substring(6)))
+            files.Reload()
+            Dim added As DaemonFileRow = files.Cast(Of DaemonFileRow)().OrderBy(Function(r) r.file_number).Last()
+            Assert.Equal(merged, added.peak_list)
+            Assert.Null(added.mascot_task_id)
+        End Using
+    End Sub
+End Class
