@@ -152,9 +152,9 @@ Partial Friend Class clsJob
             Dim my_arg_string As String = argstring.ToString
             g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Begin " & import_filter_description & " processing", t_CurrentResult)
             g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Command line: " & import_filter_path & my_arg_string, t_CurrentResult)
-            ' The executable path is quoted so that folders with spaces still start the right
-            ' program.
-            Dim myProcessInfo As New ProcessStartInfo("""" & import_filter_path & """")
+            ' The executable path goes in unquoted: the process start quotes a path with spaces
+            ' itself, and Mono finds no program at a quoted path.
+            Dim myProcessInfo As New ProcessStartInfo(import_filter_path)
 
             myProcessInfo.CreateNoWindow = True
             myProcessInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -213,7 +213,7 @@ Partial Friend Class clsJob
     End Function
 
     Protected Sub GenericProcOutputHandler(ByVal sendingProcess As Object, ByVal outLine As System.Diagnostics.DataReceivedEventArgs)
-        m_StdOut.WriteLine(outLine.Data)
+        If outLine.Data IsNot Nothing Then m_StdOut.WriteLine(outLine.Data)
     End Sub
 
     ''' <summary>
