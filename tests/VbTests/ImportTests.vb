@@ -88,6 +88,23 @@ Public Class ImportTests
         End Using
     End Function
 
+    ''' <summary>
+    ''' The messages of a task in an event log file, oldest first. (The event table may miss one of
+    ''' two events logged at the same moment by two tasks, so the tests read the file.)
+    ''' </summary>
+    Public Shared Function Logged(ByVal csv As String, ByVal uid As Integer) As List(Of String)
+        Using fs As New FileStream(csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            Using r As New StreamReader(fs, Text.Encoding.Unicode)
+                Return r.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries) _
+                    .Select(Function(l) l.Split({","c}, 7)).Where(Function(f) f.Length = 7 AndAlso f(3) = CStr(uid)).Select(Function(f) f(6)).ToList()
+            End Using
+        End Using
+    End Function
+
+    Private Function Logged(ByVal uid As Integer) As List(Of String)
+        Return Logged(Path.Combine(m_Run.Folder, "appdata", "Mascot_Daemon_Event_Log.csv"), uid)
+    End Function
+
     Private Function WaitForStatus(ByVal status As String, ByVal ParamArray uids As Integer()) As Boolean
         Return EngineRun.WaitUntil(Function() uids.All(Function(u) EngineRun.Task(u).task_status = status), 150)
     End Function
@@ -100,7 +117,7 @@ Public Class ImportTests
         Assert.True(WaitForStatus("completed", 101, 102, 103), m_Run.EngineLog())
 
         For Each t In {(101, "Text converter (MGF file)"), (102, "Text converter (standard output)"), (103, "Text converter (DTA files)")}
-            Dim events As List(Of String) = DistillerRun.Events(t.Item1)
+            Dim events As List(Of String) = Logged(t.Item1)
             Assert.Contains("End processing with " & t.Item2, events)
             Assert.Contains(events, Function(m) m.StartsWith("Search complete: 2 queries, 1 hits"))
             Dim row As DaemonFileRow = DistillerRun.Files(t.Item1).Single()
@@ -111,7 +128,7 @@ Public Class ImportTests
             Assert.Equal(row.file_name, r.input_data_file)
             Assert.StartsWith("SIM", r.accession)
         Next
-        Assert.Contains(DistillerRun.Events(101), Function(m) m.StartsWith("Moved peak list from ") AndAlso m.Contains("renamed.peaks.mgf"))
+        Assert.Contains(Logged(101), Function(m) m.StartsWith("Moved peak list from ") AndAlso m.Contains("renamed.peaks.mgf"))
         ' The merged DTA files are gone from the peak list cache.
         Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(DistillerRun.Files(103).Single().peak_list), "*.DTA"))
     End Sub
@@ -132,11 +149,11 @@ Public Class ImportTests
         Assert.Equal("new", EngineRun.Task(111).task_status)
 
         Assert.True(WaitForStatus("completed", 112, 113, 114, 115), m_Run.EngineLog())
-        Assert.Contains("(MDS1165) Text converter (standard output) exited without error message, presume crashed", DistillerRun.Events(112))
-        Assert.Contains(DistillerRun.Events(113), Function(m) m.StartsWith("(MDS1190) No peak list found at ") AndAlso m.EndsWith("/ms1only.peaks.mgf"))
-        Assert.Contains("(MDS1164) No output from Text converter (MGF file)", DistillerRun.Events(113))
-        Assert.Contains("(MDS1163) Zero length output from Text converter (standard output)", DistillerRun.Events(114))
-        Assert.Contains("(MDS1163) Zero length output from Text converter (DTA files)", DistillerRun.Events(115))
+        Assert.Contains("(MDS1165) Text converter (standard output) exited without error message, presume crashed", Logged(112))
+        Assert.Contains(Logged(113), Function(m) m.StartsWith("(MDS1190) No peak list found at ") AndAlso m.EndsWith("/ms1only.peaks.mgf"))
+        Assert.Contains("(MDS1164) No output from Text converter (MGF file)", Logged(113))
+        Assert.Contains("(MDS1163) Zero length output from Text converter (standard output)", Logged(114))
+        Assert.Contains("(MDS1163) Zero length output from Text converter (DTA files)", Logged(115))
         For Each uid As Integer In {112, 113, 114, 115}
             Dim unsearched As DaemonFileRow = DistillerRun.Files(uid).First()
             Assert.Null(unsearched.peak_list)
@@ -157,7 +174,7 @@ Public Class ImportTests
         RunTask(121, "fields", "TextConverter-stdout", {raw}, filterFields:=Net.WebUtility.HtmlEncode(fields))
         Assert.True(WaitForStatus("completed", 121), m_Run.EngineLog())
 
-        Dim events As List(Of String) = DistillerRun.Events(121)
+        Dim events As List(Of String) = Logged(121)
         Assert.Contains("Command line: " & ConverterExe() & " -in """ & raw & """ -minint 50", events)
         Assert.Contains("End processing with Intense peaks", events)
         Dim peaks As String = File.ReadAllText(DistillerRun.Files(121).Single().peak_list)
@@ -176,7 +193,7 @@ Public Class ImportTests
         Dim r As DaemonResultRow = Results(131).Single()
         Assert.EndsWith("/131 merge/merged.mgf", r.input_data_file)
         Assert.StartsWith("SIM", r.accession)
-        Dim events As List(Of String) = DistillerRun.Events(131)
+        Dim events As List(Of String) = Logged(131)
         Assert.Contains("Merged 3 data files into " & r.input_data_file, events)
         Assert.Contains(events, Function(m) m.StartsWith("Search complete: 6 queries"))
         Assert.Equal({"m1.mgf 1", "m1.mgf 2", "m2.mgf 1", "m2.mgf 2", "m3.mgf 1", "m3.mgf 2"},
@@ -204,7 +221,7 @@ Public Class ImportTests
         RunTask(143, "merge monitor", "--- None ---", Nothing, merge:=True, schedule:="monitor", monitorFolder:=Path.Combine(m_Run.Folder, "monitor"))
 
         Assert.True(WaitForStatus("paused", 141), m_Run.EngineLog())
-        Assert.Contains("(MDS1147) Data files can only be merged for MS/MS search", DistillerRun.Events(141))
+        Assert.Contains("(MDS1147) Data files can only be merged for MS/MS search", Logged(141))
         Assert.Empty(Results(141))
 
         Assert.True(WaitForStatus("completed", 142), m_Run.EngineLog())
@@ -213,7 +230,7 @@ Public Class ImportTests
         Assert.True(EngineRun.WaitUntil(Function() Results(143).Where(Function(r) r.result_url IsNot Nothing).Count = 2, 120), m_Run.EngineLog())
         Assert.Equal(watched, Results(143).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
         For Each uid As Integer In {142, 143}
-            Assert.DoesNotContain(DistillerRun.Events(uid), Function(m) m.StartsWith("Merged "))
+            Assert.DoesNotContain(Logged(uid), Function(m) m.StartsWith("Merged "))
         Next
         EngineRun.SetRequest(143, "Pause")
     End Sub
@@ -272,15 +289,6 @@ Public Class ImportRuleTests
         End If
     End Sub
 
-    Private Shared Function LoggedMessages() As List(Of String)
-        Dim csv As String = Path.Combine(TestDb.AppData(), "Mascot_Daemon_Event_Log.csv")
-        Using fs As New FileStream(csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            Using r As New StreamReader(fs, Text.Encoding.Unicode)
-                Return r.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).ToList()
-            End Using
-        End Using
-    End Function
-
     <Fact>
     Public Sub The_command_line_is_built_from_the_utility_s_arguments_in_their_order()
         Dim xsd As String = Path.Combine(m_Folder, "daemon_di_utils_1.xsd")
@@ -319,7 +327,7 @@ Public Class ImportRuleTests
         Dim expected As String = "Command line: " & ImportTests.ConverterExe() & " -f p -in """ & data & """ --name=""x.raw"" """ & Path.GetDirectoryName(data) & """" &
             " -o """ & Path.GetFileName(job.PeakListPath("pkl")) & """ -d """ & m_Folder & """ -log """ & job.PeakListPath("log") & """" &
             " -cfg ""/etc/a b.cfg"" -v 7 -t"
-        Assert.Contains(LoggedMessages(), Function(l) l.StartsWith("Event,") AndAlso l.EndsWith(",901,rules,x.raw," & expected))
+        Assert.Contains(expected, ImportTests.Logged(Path.Combine(TestDb.AppData(), "Mascot_Daemon_Event_Log.csv"), 901))
     End Sub
 
     <Fact>
