@@ -5,7 +5,7 @@ Imports MascotLib
 Imports MascotLib.Utilities
 
 ''' <summary>
-''' The engine run of EngineRun with the Distiller try harness (stubs/Distiller/Try) as its
+''' The engine run of EngineRun with the Distiller try harness (tests/DistillerTry) as its
 ''' program: the engine's own initialisation runs the licence check, which refuses the host; the
 ''' harness then takes the host stand-in as licensed in the engine's process, as TestForDistiller
 ''' would after a licensed probe.
@@ -14,7 +14,7 @@ Public Class DistillerRun
     Inherits EngineRun
 
     Public Sub New()
-        MyBase.New("stubs/Distiller/Try", "DistillerTry.exe")
+        MyBase.New("tests/DistillerTry", "DistillerTry.exe")
         Assert.True(WaitUntil(Function() Events(0).Any(Function(m) m.StartsWith("Try harness: ")), 30), "harness did not take the host: " & EngineLog())
     End Sub
 

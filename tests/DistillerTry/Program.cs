@@ -1,4 +1,4 @@
-// TRY HARNESS, not part of the engine: runs the daemon engine (Service1.Main of Service.exe, loaded
+// TEST HARNESS (tests/VbTests/DistillerTests.vb), not part of the engine: runs the daemon engine (Service1.Main of Service.exe, loaded
 // into this process) with the Distiller host stand-in taken as licensed, so that a Distiller task
 // can be tried. The engine's own licence check stays as it is and runs: at its initialisation
 // TestForDistiller asks the host's API, which refuses every licence, and reports the host
