@@ -156,6 +156,8 @@ Public Class MascotLog
                 sEventType = "Warning"
         End Select
   
+        ' One event at a time: the file lines stay whole and MAX+1 event numbers never clash.
+        SyncLock GetType(MascotLog)
         If Not m_twLogFile Is Nothing Then
             m_twLogFile.WriteLine(sEventType & _
                                   "," & CStr(TimeOfDay) & _
@@ -225,6 +227,7 @@ Public Class MascotLog
                 End Try
             End Using
         End If
+        End SyncLock
     End Sub
 
     Public Sub AddEvent(ByRef Category As eEventLevel, _
