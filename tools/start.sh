@@ -30,7 +30,7 @@ rm -rf "$run/registry"
 cp -r settings/registry "$run/registry"
 [ -d settings/appdata ] && cp -rn settings/appdata/. "$run/appdata/"
 find "$run/registry" -name values.xml -exec sed -i \
-  -e "s|@PORT@|$port|g" -e "s|@RUN@|$run|g" -e "s|@ENGINE@|$engine|g" -e "s|@DATABASE@|$database|g" {} +
+  -e "s|@PORT@|$port|g" -e "s|@RUN@|$run|g" -e "s|@REPO@|$here|g" -e "s|@ENGINE@|$engine|g" -e "s|@DATABASE@|$database|g" {} +
 
 export LD_LIBRARY_PATH="$here/stubs/native/lib${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 export MONO_IOMAP=all MONO_REGISTRY_PATH="$run/registry"

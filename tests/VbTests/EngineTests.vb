@@ -40,7 +40,7 @@ Public Class EngineRun
         Dim registry As String = Path.Combine(Folder, "registry")
         CopyFolder(Path.Combine(RepoRoot(), "settings", "registry"), registry)
         For Each sValues As String In Directory.GetFiles(registry, "values.xml", SearchOption.AllDirectories)
-            File.WriteAllText(sValues, File.ReadAllText(sValues).Replace("@PORT@", CStr(Port)).Replace("@RUN@", Folder) _
+            File.WriteAllText(sValues, File.ReadAllText(sValues).Replace("@PORT@", CStr(Port)).Replace("@RUN@", Folder).Replace("@REPO@", RepoRoot()) _
                               .Replace("@ENGINE@", "2").Replace("@DATABASE@", Text.RegularExpressions.Regex.Match(OdbcConnect, "Database=[^;]*;").Value))
         Next
 

@@ -20,13 +20,10 @@ Public Class ImportTests
 
     Public Sub New(ByVal run As EngineRun)
         m_Run = run
-        ' As the start command does: the utilities file and its schema in the app data folder, and
-        ' the converter's path under the name of each filter.
+        ' As the start command does: the utilities file and its schema in the app data folder (the
+        ' converter's path under the name of each filter comes with settings/registry).
         For Each f As String In {"daemon_di_utils.xml", "daemon_di_utils_1.xsd"}
             File.Copy(Path.Combine(RepoRoot(), "settings", "appdata", f), Path.Combine(run.Folder, "appdata", f), True)
-        Next
-        For Each filter As String In {"TextConverter-MGF", "TextConverter-stdout", "TextConverter-DTA"}
-            SetPreference(filter, ConverterExe())
         Next
         SetPreference("TextConverter-Missing", Path.Combine(run.Folder, "no such converter.exe"))
     End Sub
