@@ -25,7 +25,7 @@ Public Class EngineRun
     End Sub
 
     ''' <summary>The same run with another program of this build as the engine (the Distiller try harness).</summary>
-    Protected Sub New(ByVal engineProject As String, ByVal engineExe As String)
+    Protected Sub New(ByVal engineProject As String, ByVal engineExe As String, Optional ByVal serverArgs As String = "")
         Folder = Path.Combine(Path.GetTempPath(), "daemon-engine-" & Guid.NewGuid().ToString("N"))
         For Each sub_ As String In {"appdata/MGF", "data", "server", "monitor"}
             Directory.CreateDirectory(Path.Combine(Folder, sub_))
@@ -43,15 +43,25 @@ Public Class EngineRun
             File.WriteAllText(sValues, File.ReadAllText(sValues).Replace("@PORT@", CStr(Port)).Replace("@RUN@", Folder).Replace("@REPO@", RepoRoot()) _
                               .Replace("@ENGINE@", "2").Replace("@DATABASE@", Text.RegularExpressions.Regex.Match(OdbcConnect, "Database=[^;]*;").Value))
         Next
+        Configure(registry)
 
         EmptyMariaDb().Dispose()
         AddParameterSet()
 
-        m_Server = Start(BuildOutput("stubs/SearchServer", "SearchServer.exe"), Port & " """ & Path.Combine(Folder, "server") & """", "server.log", registry)
+        m_Server = Start(BuildOutput("stubs/SearchServer", "SearchServer.exe"), Port & " """ & Path.Combine(Folder, "server") & """ " & serverArgs, "server.log", registry)
         Assert.True(WaitUntil(Function() Answers("client.pl?version"), 30), "search server stand-in did not start")
         Engine = Start(BuildOutput(engineProject, engineExe), "-debug", "engine.log", registry)
-        Assert.True(WaitUntil(Function() EventLogged(0, "Engine initialised"), 60), "engine did not initialise: " & EngineLog())
+        Assert.True(WaitUntil(Function() Initialised(), 60), "engine did not initialise: " & EngineLog())
     End Sub
+
+    ''' <summary>Settings of a run of another kind, written into its registry folder before the programs start.</summary>
+    Protected Overridable Sub Configure(ByVal registry As String)
+    End Sub
+
+    ''' <summary>Whether the engine has initialised (its event in the event table).</summary>
+    Protected Overridable Function Initialised() As Boolean
+        Return EventLogged(0, "Engine initialised")
+    End Function
 
     Private Shared Sub CopyFolder(ByVal src As String, ByVal dst As String)
         Directory.CreateDirectory(dst)
@@ -124,8 +134,8 @@ Public Class EngineRun
     End Function
 
     ''' <summary>The parameter set "ms2": an MS/MS search of SwissProt, title from tags.</summary>
-    Public Shared Sub AddParameterSet()
-        Using conn As MascotDBConnection = Db()
+    Public Shared Sub AddParameterSet(Optional ByVal other As MascotDBConnection = Nothing)
+        Using conn As MascotDBConnection = If(other, Db())
             Dim p As New DaemonParamsRow
             p.parameter_set_label = "ms2"
             p.COM = "<taskname> <datafilename>"
