@@ -152,7 +152,7 @@ Partial Friend Class clsJob
                         ' A count of 2 splits only at the first "=", so "COM=a=b" gives the key
                         ' "COM" and the value "a=b".
                         parms = sr.ReadLine.Split("=".ToCharArray, 2)
-                        If IsArray(parms) Then
+                        If IsArray(parms) AndAlso parms.Length = 2 Then
                             ' Keys are upper-cased so later lookups ignore case. When a key
                             ' repeats, the last value read wins.
                             If params.ContainsKey(UCase(parms(0))) Then
@@ -393,7 +393,7 @@ Partial Friend Class clsJob
                             ' Split each line at the "=" symbol, max 2 split, rest of line may be "="
                             parms = val.Split("=".ToCharArray, 2)
 
-                            If IsArray(parms) Then
+                            If IsArray(parms) AndAlso parms.Length = 2 Then
                                 If parms.Length = 2 And parms(0) = "QUANTITATION" Then
                                     quant_method = parms(1)
                                 End If

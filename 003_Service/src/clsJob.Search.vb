@@ -282,11 +282,16 @@ Partial Friend Class clsJob
     End Sub
 
     ''' <summary>
-    ''' Follow-up: the file is searched again fu_number fu_interval(s) from now, with a new result
-    ''' row. True when the file row was rescheduled.
+    ''' Follow-up: the file is searched again one fu_interval from now, with a new result row, up to
+    ''' fu_number repeats (counted by its result rows). True when the file row was rescheduled.
     ''' </summary>
     Protected Function RepeatLater() As Boolean
-        Dim n As Integer = Math.Max(1, fu_number)
+        Dim n As Integer = 1
+        Using c As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
+            Dim done As New DaemonResultTable(c)
+            done.LoadResultsForTask(uID)
+            If done.Where(Function(r) r.input_data_file = t_CurrentResult.input_data_file).Count() > fu_number Then Return False
+        End Using
         Dim dueAt As Date
         Select Case fu_interval
             Case "minutes" : dueAt = Now.AddMinutes(n)
@@ -297,6 +302,7 @@ Partial Friend Class clsJob
         t_CurrentFile.next_action = dueAt
         t_CurrentFile.mascot_task_id = Nothing
         t_CurrentFile.result_number = Nothing
+        t_CurrentFile.file_comment = secondary_search_title
         Using c As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
             If Not TryToUpdateRow(New DaemonFileTable(c, uID), t_CurrentFile) Then Return False
         End Using
