@@ -114,6 +114,16 @@ Public Class EngineRun
         Return cond()
     End Function
 
+    ''' <summary>Sets one column of a task, as a user's update of its row would.</summary>
+    Public Shared Sub SetTaskField(ByVal uid As Integer, ByVal column As String, ByVal value As Object)
+        Using conn As MascotDBConnection = Db()
+            Dim cmd As New Odbc.OdbcCommand("update Mascot_Daemon_Tasks set " & column & " = ? where task_UID = ?", conn.GetMascotDB)
+            cmd.Parameters.AddWithValue("value", value)
+            cmd.Parameters.AddWithValue("uid", uid)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Public Shared Function Db() As MascotDBConnection
         Return New MascotDBConnection(OdbcConnect, MascotDBConnection.eDbEngine.mySQL)
     End Function

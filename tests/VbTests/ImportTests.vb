@@ -56,15 +56,6 @@ Public Class ImportTests
         Return f
     End Function
 
-    Private Shared Sub SetTaskField(ByVal uid As Integer, ByVal column As String, ByVal value As Object)
-        Using conn As MascotDBConnection = EngineRun.Db()
-            Dim cmd As New Odbc.OdbcCommand("update Mascot_Daemon_Tasks set " & column & " = ? where task_UID = ?", conn.GetMascotDB)
-            cmd.Parameters.AddWithValue("value", value)
-            cmd.Parameters.AddWithValue("uid", uid)
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>A batch task queued as the GUI writes it, with the fields the GUI sets for import and merging.</summary>
     Private Shared Sub RunTask(ByVal uid As Integer, ByVal label As String, ByVal filter As String, ByVal files As String(),
                                Optional ByVal merge As Boolean = False, Optional ByVal filterFields As String = Nothing,
@@ -72,8 +63,8 @@ Public Class ImportTests
                                Optional ByVal monitorFolder As String = Nothing)
         EngineRun.AddTask(uid, label, "new", Nothing, schedule:=schedule, parameterSet:=parameterSet, importFilter:=filter,
                           monitorFolder:=monitorFolder, files:=files)
-        SetTaskField(uid, "merge_data_files", If(merge, 1, 0))
-        If filterFields IsNot Nothing Then SetTaskField(uid, "filter_fields", filterFields)
+        EngineRun.SetTaskField(uid, "merge_data_files", If(merge, 1, 0))
+        If filterFields IsNot Nothing Then EngineRun.SetTaskField(uid, "filter_fields", filterFields)
         EngineRun.SetRequest(uid, "Run")
     End Sub
 

@@ -42,21 +42,12 @@ Public Class SearchJobTests
         Return "http://127.0.0.1:" & run.Port & "/cgi/"
     End Function
 
-    Public Shared Sub SetTaskField(ByVal uid As Integer, ByVal column As String, ByVal value As Object)
-        Using conn As MascotDBConnection = EngineRun.Db()
-            Dim cmd As New Odbc.OdbcCommand("update Mascot_Daemon_Tasks set " & column & " = ? where task_UID = ?", conn.GetMascotDB)
-            cmd.Parameters.AddWithValue("value", value)
-            cmd.Parameters.AddWithValue("uid", uid)
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     ''' <summary>A task's command for one stage (PreTask, PreSearch, PostSearch, PostTask) with its wait and halt.</summary>
     Private Shared Sub SetCommand(ByVal uid As Integer, ByVal stage As String, ByVal command As String, ByVal wait As Boolean, ByVal halt As Boolean)
         Dim column As String = Regex.Replace(stage, "(.)([A-Z])", "$1_$2").ToLower()
-        SetTaskField(uid, column & "_command", command)
-        SetTaskField(uid, column & "_wait", If(wait, 1, 0))
-        SetTaskField(uid, column & "_halt", If(halt, 1, 0))
+        EngineRun.SetTaskField(uid, column & "_command", command)
+        EngineRun.SetTaskField(uid, column & "_wait", If(wait, 1, 0))
+        EngineRun.SetTaskField(uid, column & "_halt", If(halt, 1, 0))
     End Sub
 
     Public Shared Function Results(ByVal uid As Integer, Optional ByVal conn As MascotDBConnection = Nothing) As List(Of DaemonResultRow)
@@ -99,7 +90,7 @@ Public Class SearchJobTests
         SetCommand(41, "PreSearch", record & " PreSearch <datafilename> <datafilepath>", True, True)
         SetCommand(41, "PostSearch", record & " PostSearch <resulturl> <resultfilepath> <resultfilename> ""<exportfilepath>""", True, True)
         SetCommand(41, "PostTask", record & " PostTask <taskname>", True, True)
-        SetTaskField(41, "export_fields", "export_format=CSV")
+        EngineRun.SetTaskField(41, "export_fields", "export_format=CSV")
         EngineRun.SetRequest(41, "Run")
 
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.EventLogged(41, "Task completed"), 120), m_Run.EngineLog())
@@ -260,7 +251,7 @@ Public Class SecurityTests
     Public Sub With_security_on_the_task_logs_in_sends_its_session_on_every_request_and_searches_as_the_user_it_names()
         EngineRun.AddTask(81, "as admin", "new", Nothing, files:={m_Run.WriteMgf("admin.mgf", 501.25)})
         EngineRun.AddTask(82, "as daemon", "new", Nothing, files:={m_Run.WriteMgf("daemon.mgf", 702.5)})
-        SearchJobTests.SetTaskField(82, "mascot_user_id", "2")
+        EngineRun.SetTaskField(82, "mascot_user_id", "2")
         EngineRun.SetRequest(81, "Run")
         EngineRun.SetRequest(82, "Run")
 
@@ -302,7 +293,7 @@ Public Class SecurityTests
 
             File.WriteAllText(users, original.Replace(admin, "admin|admin|1|0|Administrator|admin@localhost|19"))
             EngineRun.AddTask(93, "not as another", "new", Nothing, files:={m_Run.WriteMgf("r3.mgf", 501.25)})
-            SearchJobTests.SetTaskField(93, "mascot_user_id", "2")
+            EngineRun.SetTaskField(93, "mascot_user_id", "2")
             EngineRun.SetRequest(93, "Run")
             Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(93).task_status = "completed", 120), m_Run.EngineLog())
             Assert.Contains("User admin may not search as another user; searching as admin", SearchJobTests.LoggedInTable(93))
