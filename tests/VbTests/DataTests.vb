@@ -98,6 +98,12 @@ Public Class DataTests
 
     <Fact>
     Public Sub Events_logged_with_Log2Table_reach_the_event_table()
+        ' Tests of the engine's classes may leave the engine's log of this process open on the same
+        ' CSV file; it is reopened by whoever needs it next.
+        If Utilities.g_Log IsNot Nothing Then
+            Utilities.g_Log.Close()
+            Utilities.g_Log = Nothing
+        End If
         Using conn As MascotDBConnection = EmptyMariaDb()
             Dim log As New MascotLog(True, OdbcConnect, MascotDBConnection.eDbEngine.mySQL)
             log.Open(FileAccess.Write)
