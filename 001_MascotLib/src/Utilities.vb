@@ -204,7 +204,7 @@ Public Module Utilities
 
         Try
             Dim RetVal As Integer = 0
-            Dim processStartInfo As New System.Diagnostics.ProcessStartInfo(CmdLine)
+            Dim processStartInfo As New System.Diagnostics.ProcessStartInfo(CmdLine.Trim(""""c, "'"c)) ' a quoted program path is found by its path without the quotes
             processStartInfo.WindowStyle = WindowType
 
             If Not String.IsNullOrEmpty(Args) Then

@@ -20,12 +20,4 @@ Public Class ServiceInterCommunication
             Return Service1.RunningAsService
         End Get
     End Property
-
-    ''' <summary>
-    ''' The singleton lives as long as the engine, so a client that waits between calls still
-    ''' reaches the same object.
-    ''' </summary>
-    Public Overrides Function InitializeLifetimeService() As Object
-        Return Nothing
-    End Function
 End Class

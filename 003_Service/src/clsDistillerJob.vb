@@ -15,8 +15,8 @@ Imports quasanix.mascot_daemon
 ''' searched like any peak list. The search status is recorded in the sample's project, and after
 ''' the search the project is quantitated (DistillerRunner.RunQuantitation) when the parameter set
 ''' asks for QUANTITATION.
-''' filter_options holds "key=value" pairs separated by ";" or line breaks; the one read here is
-''' QuantRange (the range of queries to quantitate, "first" or "first-last"; -1, the default, is all).
+''' The range of queries to quantitate ("first" or "first-last"; none is all) is the task's
+''' QuantRange, the twelfth comma-separated field of filter_options (GUIHelper.GetTaskQuantRange).
 ''' </summary>
 Friend Class clsDistillerJob
     Inherits clsJob
@@ -42,18 +42,12 @@ Friend Class clsDistillerJob
 
     ''' <summary>
     ''' Runs on every pass for the file, before anything is imported: the host must be there. It
-    ''' sets the sample's project path (once the file row has its sample number) and starts a fresh
-    ''' search status for it. False pauses the task.
+    ''' starts a fresh search status for the sample. False pauses the task.
     ''' </summary>
     Protected Overrides Function InitialiseDistiller() As Boolean
         If Not DistillerAvailable OrElse Not File.Exists(DistillerExecutable) Then
             g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "Mascot Distiller program not found at " & DistillerExecutable, t_CurrentResult)
             Return False
-        End If
-        If GetFieldOrDefault(t_CurrentFile.sample_number, 0) > 0 Then
-            rover_path = MungFilePath(my_data_path, "rov")
-        Else
-            rover_path = ""
         End If
         StatusInfo = New DISTILLER_STATUS_INFO
         Return True
@@ -204,7 +198,6 @@ Friend Class clsDistillerJob
     ''' when the project cannot be written.
     ''' </summary>
     Protected Overrides Function UpdateDistillerSearchStatus(ByRef Status As modGlobal.DISTILLER_STATUS_INFO) As Boolean
-        If GetFieldOrDefault(t_CurrentFile.sample_number, 0) > 0 Then rover_path = MungFilePath(my_data_path, "rov")
         Try
             Using oProject As New mdroapi.Project
                 oProject.Open(rover_path, 0)
@@ -232,13 +225,11 @@ Friend Class clsDistillerJob
             g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "No Mascot Distiller project or program to quantitate " & sProject, t_CurrentResult)
             Return False
         End If
-        Dim sRange As String = ""
-        If Not ParseKeyValueLines(Replace(filter_options, ";", vbLf)).TryGetValue("QuantRange", sRange) Then sRange = "-1"
         m_QuantProgress = ""
         m_QuantRunner = New DistillerRunner(myDistillerPath)
         m_QuantRunner.AddProgressEventHandler(AddressOf QuantitationProgress)
         g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Begin quantitation (" & quant_method & ") of " & sProject, t_CurrentResult)
-        m_QuantTask = m_QuantRunner.RunQuantitation(sProject, System.Threading.CancellationToken.None, sRange.Trim)
+        m_QuantTask = m_QuantRunner.RunQuantitation(sProject, System.Threading.CancellationToken.None, GUIHelper.GetTaskQuantRange(uID, strADOConnect, iOdbcDbEngine).Trim)
         my_job_quanting = True
         Return True
     End Function

@@ -566,7 +566,7 @@ Partial Friend Class clsJob
                                         ' half is therefore sent as "0.5" even on a machine whose
                                         ' locale writes "0,5".
                                         Select Case CType(oParamSet, DaemonDataRecord).Field(s).Type
-                                            Case eDaemonDataFieldType.eInteger, eDaemonDataFieldType.eInteger
+                                            Case eDaemonDataFieldType.eInteger, eDaemonDataFieldType.eShort
                                                 header.Append(CInt(o).ToString(CultureInfo.InvariantCulture))
                                             Case eDaemonDataFieldType.eSingle
                                                 header.Append(CSng(o).ToString(CultureInfo.InvariantCulture))

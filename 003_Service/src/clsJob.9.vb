@@ -20,7 +20,7 @@ Partial Friend Class clsJob
         ' A MascotException from the launch is logged below and turns into a return of 0, so 0
         ' does not by itself show the program ran.
         Try
-            Dim ret_val As Integer = Utilities._ExecCmd(CmdLine.Trim(""""c, "'"c), Args, WaitForFinish, WindowType) ' a quoted program path is found by its path without the quotes
+            Dim ret_val As Integer = Utilities._ExecCmd(CmdLine, Args, WaitForFinish, WindowType)
             ' A non-zero code is logged only when the call waited for the program; otherwise the
             ' value is passed back unlogged.
             If WaitForFinish And ret_val <> 0 Then

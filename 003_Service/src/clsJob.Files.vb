@@ -50,7 +50,8 @@ Partial Friend Class clsJob
 
     ''' <summary>
     ''' Per-file set-up for t_CurrentFile: its local path and name, its cached peak list (so no
-    ''' import runs again), and the import flags of the previous file cleared.
+    ''' import runs again), the project of a Distiller sample (also after a restart mid search),
+    ''' and the import flags of the previous file cleared.
     ''' </summary>
     Protected Sub PrepDataPathParams()
         my_data_path = GetLocalName(GetFieldOrDefault(t_CurrentFile.file_name, ""))
@@ -68,6 +69,7 @@ Partial Friend Class clsJob
         SaveStdOut = False
         SpecialProcessing = ""
         original_path = ""
+        rover_path = If(GetFieldOrDefault(t_CurrentFile.sample_number, 0) > 0, MungFilePath(my_data_path, "rov"), "")
         m_sLastSearchProgress = ""
     End Sub
 

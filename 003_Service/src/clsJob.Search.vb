@@ -198,15 +198,10 @@ Partial Friend Class clsJob
 
         Dim r As Dictionary(Of String, String) = ParseKeyValueLines(sDoc)
         Dim g = Function(k As String) If(r.ContainsKey(k), r(k), "")
-        res.lines = sDoc.Split(New Char() {ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
-        res.file = If(g("file") <> "", g("file"), sFile)
-        res.release = g("release")
         res.queries = CInt(Val(g("queries")))
         res.num_hits = CInt(Val(g("num_hits")))
         res.h1 = g("h1")
         res.h1_text = g("h1_text")
-        res.reptype = g("reptype")
-        res.sigscoreprot = Val(g("sigscoreprot"))
         res.resultsperlscript = "master_results.pl"
         res.resultsUrl = task_mascot_url & res.resultsperlscript & "?file=" & sFile
         res.exportpath = ""
@@ -286,7 +281,6 @@ Partial Friend Class clsJob
     ''' fu_number repeats (counted by its result rows). True when the file row was rescheduled.
     ''' </summary>
     Protected Function RepeatLater() As Boolean
-        Dim n As Integer = 1
         Using c As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
             Dim done As New DaemonResultTable(c)
             done.LoadResultsForTask(uID)
@@ -294,10 +288,10 @@ Partial Friend Class clsJob
         End Using
         Dim dueAt As Date
         Select Case fu_interval
-            Case "minutes" : dueAt = Now.AddMinutes(n)
-            Case "hours" : dueAt = Now.AddHours(n)
-            Case "weeks" : dueAt = Now.AddDays(7 * n)
-            Case Else : dueAt = Now.AddDays(n)
+            Case "minutes" : dueAt = Now.AddMinutes(1)
+            Case "hours" : dueAt = Now.AddHours(1)
+            Case "weeks" : dueAt = Now.AddDays(7)
+            Case Else : dueAt = Now.AddDays(1)
         End Select
         t_CurrentFile.next_action = dueAt
         t_CurrentFile.mascot_task_id = Nothing
