@@ -94,17 +94,13 @@ namespace mdroapi
     /// </summary>
     public class Project : IDisposable
     {
-        const int FlagReadOnly = 1, FlagOverwrite = 4;
+        const int FlagOverwrite = 4;
         const int StatusUnknown = -1, StatusInProgress = 0, StatusCompleted = 1, StatusCancelled = 2, StatusError = 3;
         const int PeakListFormatMGF = 0;
-        static readonly Dictionary<int, string> Streams = new Dictionary<int, string>
-        {
-            { 0, "ProcOpts" }, { 1, "PeakLists" }, { 2, "SearchStatus" }, { 4, "Rover" }
-        };
+        static readonly Dictionary<int, string> Streams = new Dictionary<int, string> { { 2, "SearchStatus" } };
 
         private string dataFile_;
         private ProjectFile project_;
-        private bool readOnly_;
         private Process process_;
         private bool cancelled_;
         private string processingError_ = "";
@@ -127,13 +123,11 @@ namespace mdroapi
             if (File.Exists(projectPath) && (flags & FlagOverwrite) == 0) throw new IOException(projectPath + " exists");
             project_ = ProjectFile.New(projectPath, dataFile_, sample);
             project_.Save();
-            readOnly_ = false;
         }
 
         public void Open(string projectPath, int flags)
         {
             project_ = ProjectFile.Load(projectPath);
-            readOnly_ = (flags & FlagReadOnly) != 0;
         }
 
         public string ReadStream(int stream)
@@ -144,7 +138,6 @@ namespace mdroapi
         /// <summary>Replaces the stream's lines and saves the project.</summary>
         public void WriteStream(int stream, string text)
         {
-            if (readOnly_) throw new UnauthorizedAccessException(Project_().Path + " is open read-only");
             // Reloaded first, so that what the host program wrote meanwhile is kept.
             project_ = ProjectFile.Load(Project_().Path);
             project_.SetSection(StreamName(stream), (text ?? "").Replace("\r", "").Split('\n'));

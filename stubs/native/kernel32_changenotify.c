@@ -31,12 +31,6 @@
 
 #define FILE_NOTIFY_CHANGE_FILE_NAME   0x001
 #define FILE_NOTIFY_CHANGE_DIR_NAME    0x002
-#define FILE_NOTIFY_CHANGE_ATTRIBUTES  0x004
-#define FILE_NOTIFY_CHANGE_SIZE        0x008
-#define FILE_NOTIFY_CHANGE_LAST_WRITE  0x010
-#define FILE_NOTIFY_CHANGE_LAST_ACCESS 0x020
-#define FILE_NOTIFY_CHANGE_CREATION    0x040
-#define FILE_NOTIFY_CHANGE_SECURITY    0x100
 
 /* One watched folder tree: the inotify descriptor (the handle) and the folder of each watch. */
 typedef struct watcher {
@@ -55,15 +49,9 @@ static pthread_mutex_t g_lock = PTHREAD_MUTEX_INITIALIZER;
 static uint32_t mask_for(uint32_t filter)
 {
     uint32_t m = 0;
-    if (filter & (FILE_NOTIFY_CHANGE_FILE_NAME | FILE_NOTIFY_CHANGE_DIR_NAME | FILE_NOTIFY_CHANGE_CREATION))
-        m |= IN_CREATE | IN_DELETE | IN_MOVED_FROM | IN_MOVED_TO;
-    if (filter & (FILE_NOTIFY_CHANGE_SIZE | FILE_NOTIFY_CHANGE_LAST_WRITE))
-        m |= IN_MODIFY | IN_CLOSE_WRITE;
-    if (filter & (FILE_NOTIFY_CHANGE_ATTRIBUTES | FILE_NOTIFY_CHANGE_SECURITY))
-        m |= IN_ATTRIB;
-    if (filter & FILE_NOTIFY_CHANGE_LAST_ACCESS)
-        m |= IN_ACCESS;
-    /* New sub-folders must be seen to be watched in turn. */
+    if (filter & (FILE_NOTIFY_CHANGE_FILE_NAME | FILE_NOTIFY_CHANGE_DIR_NAME))
+        m |= IN_DELETE | IN_MOVED_FROM;
+    /* New names, and new sub-folders that must be seen to be watched in turn. */
     return m | IN_CREATE | IN_MOVED_TO;
 }
 
