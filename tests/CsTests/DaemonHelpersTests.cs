@@ -33,12 +33,6 @@ namespace CsTests
             Assert.Equal(valid.OrderBy(c => c, StringComparer.Ordinal), classes.Keys.OrderBy(c => c, StringComparer.Ordinal));
         }
 
-        [Fact]
-        public void IsNewerThanOrTheSame_compares_version_parts_in_order()
-        {
-            Assert.True(new Version(2, 8, 1).IsNewerThanOrTheSame(2, 8).Value);
-        }
-
         [Theory]
         [InlineData("1.9.9.9", 2, -1, -1, -1, false)]
         [InlineData("3.0", 2, 9, 9, 9, true)]

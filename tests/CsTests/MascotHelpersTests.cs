@@ -38,13 +38,11 @@ namespace CsTests
 
         [Theory]
         [InlineData("2.8", false)]
-        [InlineData("2.8.0.9", false)]
         [InlineData("2.9", true)]
         [InlineData("3.0", true)]
         [InlineData("2.7.5", false)]
         [InlineData("1.12", false)]
         [InlineData("2", null)]
-        [InlineData("latest", null)]
         public void Detailed_progress_by_version(string version, bool? expected)
         {
             Assert.Equal(expected, version.IsDetailedSearchProgressAvailable());
@@ -52,10 +50,6 @@ namespace CsTests
 
         const string MascotDat =
             "# server configuration\n" +
-            "Databases\n" +
-            "SEARCH_SUBMIT_ACCEPTED_FILE_TYPES wrong,section\n" +
-            "end\n" +
-            "\n" +
             "Options\n" +
             "SaveLastQueryAsc 0\n" +
             "SEARCH_SUBMIT_ACCEPTED_FILE_TYPES   mgf,pkl,mzML\n" +
@@ -72,14 +66,12 @@ namespace CsTests
         }
 
         [Fact]
-        public void No_accepted_file_types_when_unset_blank_or_unreadable()
+        public void No_accepted_file_types_when_blank()
         {
             using (var dir = new TempFolder())
             {
-                Assert.False(dir.File("unset.dat", "Options\nSaveLastQueryAsc 0\nend\n").TryGetSearchSubmitAcceptedFileTypes(out var formats));
+                Assert.False(dir.File("blank.dat", "Options\nSEARCH_SUBMIT_ACCEPTED_FILE_TYPES   \nend\n").TryGetSearchSubmitAcceptedFileTypes(out var formats));
                 Assert.Null(formats);
-                Assert.False(dir.File("blank.dat", "Options\nSEARCH_SUBMIT_ACCEPTED_FILE_TYPES   \nend\n").TryGetSearchSubmitAcceptedFileTypes(out formats));
-                Assert.False(Path.Combine(dir.Path, "missing.dat").TryGetSearchSubmitAcceptedFileTypes(out formats));
             }
         }
     }

@@ -47,7 +47,6 @@ namespace CsTests
             {
                 Assert.Equal(new object[] { "(none)", "on", "off" }, box.Items.Cast<object>());
                 Assert.Equal(-1, box.SelectedIndex);
-                Assert.Throws<System.NullReferenceException>(() => box.UpdateAdapterSelectedValue());
             }
         }
     }

@@ -12,7 +12,6 @@
 //
 //   mono DistillerTry.exe -debug      (the same environment as the engine's start: MONO_REGISTRY_PATH, ...)
 using System;
-using System.Diagnostics;
 using System.IO;
 using System.Reflection;
 using System.Threading;
@@ -55,8 +54,8 @@ namespace DistillerTry
             string folder = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar);
             string exe = Path.Combine(folder, "MascotDistiller.exe");
             var parts = (int[])new mdroapi.Distiller().Version;
-            string version = Output(exe, "/version");
-            string features = Output(exe, "/features");
+            string version = MascotLib.Utilities.GetCommandOutput(exe, "/version").Trim();
+            string features = MascotLib.Utilities.GetCommandOutput(exe, "/features");
             string[] words = (version + ".0.0.0").Split('.');
             long v = 0;
             for (int i = 0; i < 4; i++)
@@ -67,24 +66,10 @@ namespace DistillerTry
 
             Set(modGlobal, "sDistillerVersion", string.Join(".", parts));
             Set(modGlobal, "myDistillerPath", folder);
-            Set(modGlobal, "DistillerMascotSecurityOK", v >= 2003002000L);
             Set(modGlobal, "MultiSiteMods", v >= 2004003000L);
-            Set(modGlobal, "DistillerWebAuthOK", v >= 2007242000L);
-            Set(modGlobal, "DistillerSearchOK", features.Contains("2.2.1"));
             Set(modGlobal, "DistillerQuantOK", features.Contains("2.2.1") && features.Contains("2.2.3"));
             Set(modGlobal, "DistillerAvailable", true);
             MascotLib.Utilities.g_Log.AddEvent("Try harness: Distiller host stand-in version " + version + " in " + folder + " taken as licensed", false);
-        }
-
-        static string Output(string exe, string arg)
-        {
-            var psi = new ProcessStartInfo(exe, arg) { UseShellExecute = false, RedirectStandardOutput = true, CreateNoWindow = true };
-            using (Process p = Process.Start(psi))
-            {
-                string s = p.StandardOutput.ReadToEnd().Trim();
-                p.WaitForExit();
-                return s;
-            }
         }
     }
 }

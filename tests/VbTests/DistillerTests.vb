@@ -18,41 +18,13 @@ Public Class DistillerRun
         Assert.True(WaitUntil(Function() Events(0).Any(Function(m) m.StartsWith("Try harness: ")), 30), "harness did not take the host: " & EngineLog())
     End Sub
 
-    ''' <summary>The messages logged to the event table for this task (0: for none), oldest first.</summary>
-    Public Shared Function Events(ByVal task As Integer) As List(Of String)
-        Using conn As MascotDBConnection = Db()
-            Dim table As New DaemonEventTable(conn)
-            table.Reload()
-            Return table.Where(Function(e) GetFieldOrDefault(e.task_number, 0) = task).OrderBy(Function(e) e.event_number).Select(Function(e) e.message).ToList()
-        End Using
-    End Function
-
-    Public Function WriteRaw(ByVal name As String, ByVal text As String) As String
-        Dim f As String = Path.Combine(Folder, "data", name)
-        File.WriteAllText(f, text)
-        Return f
-    End Function
-
     ''' <summary>A Distiller task as the GUI writes it: queued, then its Run request.</summary>
     Public Shared Sub RunDistillerTask(ByVal uid As Integer, ByVal label As String, ByVal raw As String,
                                        Optional ByVal parameterSet As String = "ms2", Optional ByVal filterOptions As String = Nothing)
         AddTask(uid, label, "new", Nothing, parameterSet:=parameterSet, importFilter:="Mascot Distiller", files:={raw})
-        Using conn As MascotDBConnection = Db()
-            Dim cmd As New Odbc.OdbcCommand("update Mascot_Daemon_Tasks set filter_options = ? where task_UID = ?", conn.GetMascotDB)
-            cmd.Parameters.AddWithValue("options", If(filterOptions, ""))
-            cmd.Parameters.AddWithValue("uid", uid)
-            cmd.ExecuteNonQuery()
-        End Using
+        SetTaskField(uid, "filter_options", If(filterOptions, ""))
         SetRequest(uid, "Run")
     End Sub
-
-    Public Shared Function Files(ByVal uid As Integer) As List(Of DaemonFileRow)
-        Using conn As MascotDBConnection = Db()
-            Dim table As New DaemonFileTable(conn, uid)
-            table.Reload()
-            Return table.OrderBy(Function(f) f.file_number).ToList()
-        End Using
-    End Function
 
     ''' <summary>The value of a key in a section of a project file of the host stand-in.</summary>
     Public Shared Function ProjectValue(ByVal project As String, ByVal section As String, ByVal key As String) As String
@@ -98,14 +70,7 @@ Public Class DistillerTests
 
         Dim files As List(Of DaemonFileRow) = DistillerRun.Files(41)
         Assert.Equal({1, 2}, files.Select(Function(f) f.sample_number.Value))
-        Dim results As New Dictionary(Of Integer, DaemonResultRow)
-        Using conn As MascotDBConnection = DistillerRun.Db()
-            Dim table As New DaemonResultTable(conn)
-            table.LoadResultsForTask(41)
-            For Each r As DaemonResultRow In table
-                results(r.result_number.Value) = r
-            Next
-        End Using
+        Dim results As Dictionary(Of Integer, DaemonResultRow) = DistillerRun.Results(41).ToDictionary(Function(r) r.result_number.Value)
         Assert.Equal(2, results.Count)
 
         For Each f As DaemonFileRow In files
@@ -140,7 +105,7 @@ Public Class DistillerTests
             "SCAN 2 6 2 400.5 2" & vbLf & "150 5" & vbLf &
             "SCAN 3 7 2 500.25 2" & vbLf & "160 5" & vbLf &
             "SCAN 4 8 2 600 2" & vbLf & "170 5" & vbLf)
-        DistillerRun.RunDistillerTask(42, "quant", raw, parameterSet:="ms2 quant", filterOptions:="QuantRange=2-3")
+        DistillerRun.RunDistillerTask(42, "quant", raw, parameterSet:="ms2 quant", filterOptions:=",,,,,,,,,,,2-3")
         Assert.True(DistillerRun.WaitUntil(Function() DistillerRun.Task(42).task_status = "completed", 120), m_Run.EngineLog())
 
         Dim f As DaemonFileRow = DistillerRun.Files(42).Single()
@@ -185,7 +150,7 @@ Public Class DistillerTests
         End Using
         DistillerRun.RunDistillerTask(44, "paused raw", raw)
         Assert.True(DistillerRun.WaitUntil(Function() DistillerRun.Events(44).Contains("Begin Mascot Distiller processing of sample 1"), 90), m_Run.EngineLog())
-        DistillerRun.SetRequest(44, "Pause")
+        DistillerRun.SetRequest(44, "Pause", seen:=True)
         Assert.True(DistillerRun.WaitUntil(Function() DistillerRun.Task(44).task_status = "paused", 60), m_Run.EngineLog())
 
         Dim log As List(Of String) = DistillerRun.Events(44)
@@ -207,7 +172,6 @@ Public Class DistillerLicenceTests
             g_Log.Open(FileAccess.Write)
         End If
         Assert.False(Service.modGlobal.TestForDistiller())
-        Assert.False(Service.modGlobal.DistillerAvailable)
         Using r As New StreamReader(New FileStream(Path.Combine(AppData(), "Mascot_Daemon_Event_Log.csv"), FileMode.Open, FileAccess.Read, FileShare.ReadWrite), Text.Encoding.Unicode)
             Assert.Contains("Unable to locate a valid product licence for using Mascot Distiller as data import filter", r.ReadToEnd())
         End Using

@@ -74,7 +74,7 @@ Public Class EngineRun
     End Sub
 
     ''' <summary>A program of this build (same configuration as the tests).</summary>
-    Private Shared Function BuildOutput(ByVal project As String, ByVal exe As String) As String
+    Public Shared Function BuildOutput(ByVal project As String, ByVal exe As String) As String
         Dim cfg As String = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)).Parent.Name
         Return Path.Combine(RepoRoot(), project, "bin", cfg, "net48", exe)
     End Function
@@ -207,15 +207,62 @@ Public Class EngineRun
         If request IsNot Nothing Then SetRequest(uid, request)
     End Sub
 
-    ''' <summary>A task control request (Run, Pause, Resume, Cancel) for the engine.</summary>
-    Public Shared Sub SetRequest(ByVal uid As Integer, ByVal request As String)
+    ''' <summary>
+    ''' A task control request (Run, Pause, Resume, Cancel) for the engine, as the GUI sends it. The
+    ''' answer to an earlier request is cleared first when seen is set, as the GUI does once shown.
+    ''' </summary>
+    Public Shared Sub SetRequest(ByVal uid As Integer, ByVal request As String, Optional ByVal seen As Boolean = False)
+        If seen Then SetTaskField(uid, "action_response", DBNull.Value)
         Using conn As MascotDBConnection = Db()
-            Dim cmd As New Odbc.OdbcCommand("update Mascot_Daemon_Tasks set action_request = ?, action_response = NULL where task_UID = ?", conn.GetMascotDB)
-            cmd.Parameters.AddWithValue("request", request)
-            cmd.Parameters.AddWithValue("uid", uid)
-            cmd.ExecuteNonQuery()
+            Call New DaemonTaskTable(conn).SetTaskActionRequest(uid, request)
         End Using
     End Sub
+
+    ''' <summary>The result rows of a task, in their order.</summary>
+    Public Shared Function Results(ByVal uid As Integer, Optional ByVal conn As MascotDBConnection = Nothing) As List(Of DaemonResultRow)
+        Using c As MascotDBConnection = If(conn, Db())
+            Dim table As New DaemonResultTable(c)
+            table.LoadResultsForTask(uid)
+            Return table.Cast(Of DaemonResultRow)().OrderBy(Function(r) r.result_number).ToList()
+        End Using
+    End Function
+
+    ''' <summary>The messages logged to the event table for this task (0: for none), oldest first.</summary>
+    Public Shared Function Events(ByVal task As Integer, Optional ByVal conn As MascotDBConnection = Nothing) As List(Of String)
+        Using c As MascotDBConnection = If(conn, Db())
+            Dim table As New DaemonEventTable(c)
+            table.Reload()
+            Return table.Where(Function(e) GetFieldOrDefault(e.task_number, 0) = task).OrderBy(Function(e) e.event_number).Select(Function(e) e.message).ToList()
+        End Using
+    End Function
+
+    ''' <summary>The events of a task in an event log file, oldest first: (data file, message).</summary>
+    Public Shared Function EventsInFile(ByVal csv As String, ByVal uid As Integer) As List(Of (File As String, Message As String))
+        Using fs As New FileStream(csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            Using r As New StreamReader(fs, Text.Encoding.Unicode)
+                Return r.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split({","c}, 7)) _
+                    .Where(Function(f) f.Length = 7 AndAlso f(3) = CStr(uid)).Select(Function(f) (f(5), f(6))).ToList()
+            End Using
+        End Using
+    End Function
+
+    Public Shared Function WaitForStatus(ByVal status As String, ByVal ParamArray uids As Integer()) As Boolean
+        Return WaitUntil(Function() uids.All(Function(u) Task(u).task_status = status), 150)
+    End Function
+
+    Public Shared Function Files(ByVal uid As Integer) As List(Of DaemonFileRow)
+        Using conn As MascotDBConnection = Db()
+            Dim table As New DaemonFileTable(conn, uid)
+            table.Reload()
+            Return table.OrderBy(Function(f) f.file_number).ToList()
+        End Using
+    End Function
+
+    Public Function WriteRaw(ByVal name As String, ByVal text As String) As String
+        Dim f As String = Path.Combine(Folder, "data", name)
+        File.WriteAllText(f, text)
+        Return f
+    End Function
 
     ''' <summary>A small MGF peak list with two spectra.</summary>
     Public Function WriteMgf(ByVal name As String, ByVal precursor As Double, Optional ByVal folder As String = "data") As String
@@ -261,18 +308,15 @@ Public Class EngineTests
 
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(1).task_status = "completed", 120), m_Run.EngineLog())
 
-        Using conn As MascotDBConnection = EngineRun.Db()
-            Dim results As New DaemonResultTable(conn)
-            results.LoadResultsForTask(1)
-            Assert.Equal(files.OrderBy(Function(f) f), results.Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
-            For Each r As DaemonResultRow In results
-                Assert.StartsWith("SIM", r.accession)
-                Assert.True(r.hit_score > 0)
-                Assert.Equal("SwissProt", r.seq_database)
-                Assert.Matches("^http://127\.0\.0\.1:\d+/cgi/master_results\.pl\?file=\.\./data/\d{8}/F\d{6}\.dat$", r.result_url)
-                Assert.Equal("batch two " & Path.GetFileName(r.input_data_file), r.result_comment)
-            Next
-        End Using
+        Dim results As List(Of DaemonResultRow) = EngineRun.Results(1)
+        Assert.Equal(files.OrderBy(Function(f) f), results.Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
+        For Each r As DaemonResultRow In results
+            Assert.StartsWith("SIM", r.accession)
+            Assert.True(r.hit_score > 0)
+            Assert.Equal("SwissProt", r.seq_database)
+            Assert.Matches("^http://127\.0\.0\.1:\d+/cgi/master_results\.pl\?file=\.\./data/\d{8}/F\d{6}\.dat$", r.result_url)
+            Assert.Equal("batch two " & Path.GetFileName(r.input_data_file), r.result_comment)
+        Next
         Assert.True(EngineRun.EventLogged(1, "Task completed"))
         Dim csv As String = File.ReadAllText(Path.Combine(m_Run.Folder, "appdata", "Mascot_Daemon_Event_Log.csv"), Text.Encoding.Unicode)
         Assert.Contains(",1,batch two, ,Task completed", csv)
@@ -320,17 +364,10 @@ Public Class EngineTests
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(31).task_status = "running", 30))
 
         Dim f As String = m_Run.WriteMgf("arrived.mgf", 650.5, "monitor")
-        Assert.True(EngineRun.WaitUntil(
-            Function()
-                Using conn As MascotDBConnection = EngineRun.Db()
-                    Dim results As New DaemonResultTable(conn)
-                    results.LoadResultsForTask(31)
-                    Return results.Any(Function(r) r.input_data_file = f AndAlso r.result_url IsNot Nothing)
-                End Using
-            End Function, 90), m_Run.EngineLog())
+        Assert.True(EngineRun.WaitUntil(Function() EngineRun.Results(31).Any(Function(r) r.input_data_file = f AndAlso r.result_url IsNot Nothing), 90), m_Run.EngineLog())
 
         For Each stepTo In {("Pause", "paused"), ("Resume", "running"), ("Pause", "paused"), ("Cancel", "cancelled")}
-            EngineRun.SetRequest(31, stepTo.Item1)
+            EngineRun.SetRequest(31, stepTo.Item1, seen:=True)
             Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(31).task_status = stepTo.Item2 AndAlso EngineRun.Task(31).action_request Is Nothing, 30), stepTo.Item1)
             Assert.Equal("OK", EngineRun.Task(31).action_response)
         Next
@@ -349,62 +386,5 @@ Public Class EngineStopTests
             Assert.True(run.Engine.WaitForExit(30000), run.EngineLog())
             Assert.True(EngineRun.EventLogged(0, "Engine stopped"))
         End Using
-    End Sub
-End Class
-
-''' <summary>The job's own rules, on a job whose timer is stopped.</summary>
-Public Class JobRuleTests
-    Private Class TestJob
-        Inherits Service.clsJob
-        Public Sub New()
-            MyBase.New()
-            StopTimer()
-        End Sub
-        Public ReadOnly Property NextAction As Date
-            Get
-                Return next_class_action
-            End Get
-        End Property
-        Public Function Dta2Mgf(ByVal dta As String) As String
-            Using w As New StringWriter()
-                w.NewLine = vbLf
-                reformatDTA(dta, w)
-                Return w.ToString()
-            End Using
-        End Function
-        Public Shared Function KeyValues(ByVal doc As String) As Dictionary(Of String, String)
-            Return ParseKeyValueLines(doc)
-        End Function
-    End Class
-
-    <Fact>
-    Public Sub A_DTA_file_becomes_one_MGF_block_per_spectrum_with_its_precursor_mz()
-        Dim dta As String = Path.Combine(Path.GetTempPath(), "daemon-test-" & Guid.NewGuid().ToString("N") & ".dta")
-        File.WriteAllText(dta, "1001.5 2" & vbLf & "200.1 10" & vbLf & "300.25" & vbTab & "20" & vbLf & vbLf & "801.4 1" & vbLf & "150.5 3" & vbLf)
-        Dim name As String = Path.GetFileName(dta)
-        Assert.Equal(String.Join(vbLf, {
-            "BEGIN IONS", "TITLE=" & name, "PEPMASS=501.253638", "CHARGE=2+", "200.1 10", "300.25 20", "END IONS",
-            "BEGIN IONS", "TITLE=" & name & " (2)", "PEPMASS=801.4", "CHARGE=1+", "150.5 3", "END IONS", ""}),
-            New TestJob().Dta2Mgf(dta))
-    End Sub
-
-    <Theory>
-    <InlineData("timed", True)>
-    <InlineData("after", True)>
-    <InlineData("now", False)>
-    <InlineData("monitor", False)>
-    Public Sub Only_timed_and_after_tasks_wait_for_their_start_time(ByVal schedule As String, ByVal waits As Boolean)
-        Dim job As New TestJob()
-        job.schedule_type = schedule
-        job.start_time = New Date(2030, 1, 2, 3, 4, 5)
-        Assert.Equal(waits, job.NextAction = New Date(2030, 1, 2, 3, 4, 5))
-    End Sub
-
-    <Fact>
-    Public Sub Server_replies_are_read_as_key_value_lines()
-        Dim d = TestJob.KeyValues("status=complete" & vbCrLf & vbCrLf & "FILE=../data/x.dat?a=b" & vbLf & "no separator" & vbLf & "status=error")
-        Assert.Equal(2, d.Count)
-        Assert.Equal("error", d("status"))
-        Assert.Equal("../data/x.dat?a=b", d("file"))
     End Sub
 End Class

@@ -25,35 +25,11 @@ Public Class ImportTests
         For Each f As String In {"daemon_di_utils.xml", "daemon_di_utils_1.xsd"}
             File.Copy(Path.Combine(RepoRoot(), "settings", "appdata", f), Path.Combine(run.Folder, "appdata", f), True)
         Next
-        SetPreference("TextConverter-Missing", Path.Combine(run.Folder, "no such converter.exe"))
+        SecureEngineRun.SetValue(Path.Combine(run.Folder, "registry"), "mascotdaemon/preferences", "TextConverter-Missing", Path.Combine(run.Folder, "no such converter.exe"))
     End Sub
 
     Public Shared Function ConverterExe() As String
-        Dim cfg As String = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)).Parent.Name
-        Return Path.Combine(RepoRoot(), "stubs", "Converter", "bin", cfg, "net48", "Converter.exe")
-    End Function
-
-    ''' <summary>A value of Preferences in the run's registry (a user's edit of its values.xml).</summary>
-    Private Sub SetPreference(ByVal name As String, ByVal value As String)
-        Dim sValues As String = Path.Combine(m_Run.Folder, "registry", "LocalMachine", "software", "quasanix", "mascotdaemon", "preferences", "values.xml")
-        Dim doc As New Xml.XmlDocument()
-        doc.Load(sValues)
-        Dim v As Xml.XmlElement = CType(doc.SelectSingleNode("/values/value[@name='" & name & "']"), Xml.XmlElement)
-        If v Is Nothing Then
-            v = doc.CreateElement("value")
-            v.SetAttribute("name", name)
-            v.SetAttribute("type", "string")
-            doc.DocumentElement.AppendChild(v)
-        End If
-        v.InnerText = value
-        doc.Save(sValues & ".new")
-        File.Copy(sValues & ".new", sValues, True)
-    End Sub
-
-    Private Function WriteRaw(ByVal name As String, ByVal text As String) As String
-        Dim f As String = Path.Combine(m_Run.Folder, "data", name)
-        File.WriteAllText(f, text)
-        Return f
+        Return EngineRun.BuildOutput("stubs/Converter", "Converter.exe")
     End Function
 
     ''' <summary>A batch task queued as the GUI writes it, with the fields the GUI sets for import and merging.</summary>
@@ -68,64 +44,35 @@ Public Class ImportTests
         EngineRun.SetRequest(uid, "Run")
     End Sub
 
-    Private Shared Function Results(ByVal uid As Integer) As List(Of DaemonResultRow)
-        Using conn As MascotDBConnection = EngineRun.Db()
-            Dim table As New DaemonResultTable(conn)
-            table.LoadResultsForTask(uid)
-            Return table.Cast(Of DaemonResultRow)().ToList()
-        End Using
-    End Function
-
-    ''' <summary>
-    ''' The messages of a task in an event log file, oldest first. (The event table may miss one of
-    ''' two events logged at the same moment by two tasks, so the tests read the file.)
-    ''' </summary>
-    Public Shared Function Logged(ByVal csv As String, ByVal uid As Integer) As List(Of String)
-        Using fs As New FileStream(csv, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            Using r As New StreamReader(fs, Text.Encoding.Unicode)
-                Return r.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries) _
-                    .Select(Function(l) l.Split({","c}, 7)).Where(Function(f) f.Length = 7 AndAlso f(3) = CStr(uid)).Select(Function(f) f(6)).ToList()
-            End Using
-        End Using
-    End Function
-
-    Private Function Logged(ByVal uid As Integer) As List(Of String)
-        Return Logged(Path.Combine(m_Run.Folder, "appdata", "Mascot_Daemon_Event_Log.csv"), uid)
-    End Function
-
-    Private Function WaitForStatus(ByVal status As String, ByVal ParamArray uids As Integer()) As Boolean
-        Return EngineRun.WaitUntil(Function() uids.All(Function(u) EngineRun.Task(u).task_status = status), 150)
-    End Function
-
     <Fact>
     Public Sub Import_tasks_search_the_peak_list_of_each_kind_of_converter_output()
-        RunTask(101, "renamed", "TextConverter-MGF", {WriteRaw("renamed.txt", RawData)})
-        RunTask(102, "stdout", "TextConverter-stdout", {WriteRaw("stdout.txt", RawData)})
-        RunTask(103, "dta", "TextConverter-DTA", {WriteRaw("dta.txt", RawData)})
-        Assert.True(WaitForStatus("completed", 101, 102, 103), m_Run.EngineLog())
+        RunTask(101, "renamed", "TextConverter-MGF", {m_Run.WriteRaw("renamed.txt", RawData)})
+        RunTask(102, "stdout", "TextConverter-stdout", {m_Run.WriteRaw("stdout.txt", RawData)})
+        RunTask(103, "dta", "TextConverter-DTA", {m_Run.WriteRaw("dta.txt", RawData)})
+        Assert.True(EngineRun.WaitForStatus("completed", 101, 102, 103), m_Run.EngineLog())
 
         For Each t In {(101, "Text converter (MGF file)"), (102, "Text converter (standard output)"), (103, "Text converter (DTA files)")}
-            Dim events As List(Of String) = Logged(t.Item1)
+            Dim events As List(Of String) = EngineRun.Events(t.Item1)
             Assert.Contains("End processing with " & t.Item2, events)
             Assert.Contains(events, Function(m) m.StartsWith("Search complete: 2 queries, 1 hits"))
-            Dim row As DaemonFileRow = DistillerRun.Files(t.Item1).Single()
+            Dim row As DaemonFileRow = EngineRun.Files(t.Item1).Single()
             Dim peaks As String = File.ReadAllText(row.peak_list)
             Assert.Equal(2, Text.RegularExpressions.Regex.Matches(peaks, "BEGIN IONS").Count)
             Assert.Contains("PEPMASS=612.8" & vbLf & "CHARGE=3+", peaks.Replace(vbCrLf, vbLf))
-            Dim r As DaemonResultRow = Results(t.Item1).Single()
+            Dim r As DaemonResultRow = EngineRun.Results(t.Item1).Single()
             Assert.Equal(row.file_name, r.input_data_file)
             Assert.StartsWith("SIM", r.accession)
         Next
-        Assert.Contains(Logged(101), Function(m) m.StartsWith("Moved peak list from ") AndAlso m.Contains("renamed.peaks.mgf"))
+        Assert.Contains(EngineRun.Events(101), Function(m) m.StartsWith("Moved peak list from ") AndAlso m.Contains("renamed.peaks.mgf"))
         ' The merged DTA files are gone from the peak list cache.
-        Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(DistillerRun.Files(103).Single().peak_list), "*.DTA"))
+        Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(EngineRun.Files(103).Single().peak_list), "*.DTA"))
     End Sub
 
     <Fact>
     Public Sub A_missing_converter_is_refused_and_one_that_fails_or_writes_nothing_leaves_its_file_unsearched()
-        Dim good As String = WriteRaw("good.txt", RawData)
-        Dim bad As String = WriteRaw("bad.txt", "SCAN 1 MS2 500.1" & vbLf & "200 10" & vbLf)
-        Dim empty As String = WriteRaw("ms1only.txt", "SCAN 1 MS1" & vbLf & "500.1 10" & vbLf)
+        Dim good As String = m_Run.WriteRaw("good.txt", RawData)
+        Dim bad As String = m_Run.WriteRaw("bad.txt", "SCAN 1 MS2 500.1" & vbLf & "200 10" & vbLf)
+        Dim empty As String = m_Run.WriteRaw("ms1only.txt", "SCAN 1 MS1" & vbLf & "500.1 10" & vbLf)
         RunTask(111, "missing", "TextConverter-Missing", {good})
         RunTask(112, "fails", "TextConverter-stdout", {bad, good})
         RunTask(113, "nothing renamed", "TextConverter-MGF", {empty})
@@ -136,52 +83,52 @@ Public Class ImportTests
         Assert.Equal("Error 9017: Import filter TextConverter-Missing not found", EngineRun.Task(111).action_response)
         Assert.Equal("new", EngineRun.Task(111).task_status)
 
-        Assert.True(WaitForStatus("completed", 112, 113, 114, 115), m_Run.EngineLog())
-        Assert.Contains("(MDS1165) Text converter (standard output) exited without error message, presume crashed", Logged(112))
-        Assert.Contains(Logged(113), Function(m) m.StartsWith("(MDS1190) No peak list found at ") AndAlso m.EndsWith("/ms1only.peaks.mgf"))
-        Assert.Contains("(MDS1164) No output from Text converter (MGF file)", Logged(113))
-        Assert.Contains("(MDS1163) Zero length output from Text converter (standard output)", Logged(114))
-        Assert.Contains("(MDS1163) Zero length output from Text converter (DTA files)", Logged(115))
+        Assert.True(EngineRun.WaitForStatus("completed", 112, 113, 114, 115), m_Run.EngineLog())
+        Assert.Contains("(MDS1165) Text converter (standard output) exited without error message, presume crashed", EngineRun.Events(112))
+        Assert.Contains(EngineRun.Events(113), Function(m) m.StartsWith("(MDS1190) No peak list found at ") AndAlso m.EndsWith("/ms1only.peaks.mgf"))
+        Assert.Contains("(MDS1164) No output from Text converter (MGF file)", EngineRun.Events(113))
+        Assert.Contains("(MDS1163) Zero length output from Text converter (standard output)", EngineRun.Events(114))
+        Assert.Contains("(MDS1163) Zero length output from Text converter (DTA files)", EngineRun.Events(115))
         For Each uid As Integer In {112, 113, 114, 115}
-            Dim unsearched As DaemonFileRow = DistillerRun.Files(uid).First()
+            Dim unsearched As DaemonFileRow = EngineRun.Files(uid).First()
             Assert.Null(unsearched.peak_list)
             Assert.Null(unsearched.mascot_task_id)
         Next
         ' The task goes on with its next file.
-        Assert.Equal({good}, Results(112).Where(Function(r) r.result_url IsNot Nothing).Select(Function(r) r.input_data_file))
+        Assert.Equal({good}, EngineRun.Results(112).Where(Function(r) r.result_url IsNot Nothing).Select(Function(r) r.input_data_file))
     End Sub
 
     <Fact>
     Public Sub A_task_s_filter_fields_take_the_place_of_the_utility_in_the_XML()
-        Dim raw As String = WriteRaw("fields.txt", RawData)
+        Dim raw As String = m_Run.WriteRaw("fields.txt", RawData)
         Dim fields As String = "<ddiu:utility name=""TextConverter-stdout"" xmlns:ddiu=""http://www.quasanix.com/xmlns/schema/daemon_di_utils_1"">" &
             "<ddiu:description>Intense peaks</ddiu:description><ddiu:output_format><ddiu:format>MGF</ddiu:format></ddiu:output_format>" &
             "<ddiu:save_stdout>true</ddiu:save_stdout><ddiu:argument arg=""-in""><ddiu:type>INPATH</ddiu:type></ddiu:argument>" &
             "<ddiu:argument arg=""-minint""><ddiu:type>float</ddiu:type><ddiu:value>50</ddiu:value></ddiu:argument></ddiu:utility>"
         ' The GUI keeps them HTML-encoded.
         RunTask(121, "fields", "TextConverter-stdout", {raw}, filterFields:=Net.WebUtility.HtmlEncode(fields))
-        Assert.True(WaitForStatus("completed", 121), m_Run.EngineLog())
+        Assert.True(EngineRun.WaitForStatus("completed", 121), m_Run.EngineLog())
 
-        Dim events As List(Of String) = Logged(121)
+        Dim events As List(Of String) = EngineRun.Events(121)
         Assert.Contains("Command line: " & ConverterExe() & " -in """ & raw & """ -minint 50", events)
         Assert.Contains("End processing with Intense peaks", events)
-        Dim peaks As String = File.ReadAllText(DistillerRun.Files(121).Single().peak_list)
+        Dim peaks As String = File.ReadAllText(EngineRun.Files(121).Single().peak_list)
         Assert.Contains("200.1 100", peaks)
         Assert.DoesNotContain("300.2 5", peaks)
         Assert.DoesNotContain("250.15 40", peaks)
-        Assert.StartsWith("SIM", Results(121).Single().accession)
+        Assert.StartsWith("SIM", EngineRun.Results(121).Single().accession)
     End Sub
 
     <Fact>
     Public Sub A_merging_batch_task_searches_one_peak_list_of_all_its_files()
         Dim files = {m_Run.WriteMgf("m1.mgf", 501.25), m_Run.WriteMgf("m2.mgf", 702.5), m_Run.WriteMgf("m3.mgf", 803.75)}
         RunTask(131, "merge", "--- None ---", files, merge:=True)
-        Assert.True(WaitForStatus("completed", 131), m_Run.EngineLog())
+        Assert.True(EngineRun.WaitForStatus("completed", 131), m_Run.EngineLog())
 
-        Dim r As DaemonResultRow = Results(131).Single()
+        Dim r As DaemonResultRow = EngineRun.Results(131).Single()
         Assert.EndsWith("/131 merge/merged.mgf", r.input_data_file)
         Assert.StartsWith("SIM", r.accession)
-        Dim events As List(Of String) = Logged(131)
+        Dim events As List(Of String) = EngineRun.Events(131)
         Assert.Contains("Merged 3 data files into " & r.input_data_file, events)
         Assert.Contains(events, Function(m) m.StartsWith("Search complete: 6 queries"))
         Assert.Equal({"m1.mgf 1", "m1.mgf 2", "m2.mgf 1", "m2.mgf 2", "m3.mgf 1", "m3.mgf 2"},
@@ -191,15 +138,10 @@ Public Class ImportTests
     <Fact>
     Public Sub Merging_is_refused_for_a_non_MS_MS_search_and_left_out_for_a_single_file_or_a_monitor_task()
         Using conn As MascotDBConnection = EngineRun.Db()
-            Dim p As New DaemonParamsRow
+            Dim p As DaemonParamsRow = New DaemonParamsTable(conn).GetParameterSetWithLabel("ms2")
             p.parameter_set_label = "pmf"
-            p.DB = "SwissProt"
             p.SEARCH = "PMF"
-            p.FORMAT = "Mascot generic"
-            p.CLE = "Trypsin"
-            p.MASS = "Monoisotopic"
             p.TOL = 50
-            p.TOLU = "ppm"
             Call New DaemonParamsTable(conn).AddNew(p)
         End Using
         Dim one As String = m_Run.WriteMgf("single.mgf", 555.5)
@@ -208,19 +150,19 @@ Public Class ImportTests
         Dim watched = {m_Run.WriteMgf("w1.mgf", 610.5, "monitor"), m_Run.WriteMgf("w2.mgf", 620.5, "monitor")}
         RunTask(143, "merge monitor", "--- None ---", Nothing, merge:=True, schedule:="monitor", monitorFolder:=Path.Combine(m_Run.Folder, "monitor"))
 
-        Assert.True(WaitForStatus("paused", 141), m_Run.EngineLog())
-        Assert.Contains("(MDS1147) Data files can only be merged for MS/MS search", Logged(141))
-        Assert.Empty(Results(141))
+        Assert.True(EngineRun.WaitForStatus("paused", 141), m_Run.EngineLog())
+        Assert.Contains("(MDS1147) Data files can only be merged for MS/MS search", EngineRun.Events(141))
+        Assert.Empty(EngineRun.Results(141))
 
-        Assert.True(WaitForStatus("completed", 142), m_Run.EngineLog())
-        Assert.Equal({one}, Results(142).Select(Function(r) r.input_data_file))
+        Assert.True(EngineRun.WaitForStatus("completed", 142), m_Run.EngineLog())
+        Assert.Equal({one}, EngineRun.Results(142).Select(Function(r) r.input_data_file))
 
-        Assert.True(EngineRun.WaitUntil(Function() Results(143).Where(Function(r) r.result_url IsNot Nothing).Count = 2, 120), m_Run.EngineLog())
-        Assert.Equal(watched, Results(143).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
+        Assert.True(EngineRun.WaitUntil(Function() EngineRun.Results(143).Where(Function(r) r.result_url IsNot Nothing).Count = 2, 120), m_Run.EngineLog())
+        Assert.Equal(watched, EngineRun.Results(143).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
         For Each uid As Integer In {142, 143}
-            Assert.DoesNotContain(Logged(uid), Function(m) m.StartsWith("Merged "))
+            Assert.DoesNotContain(EngineRun.Events(uid), Function(m) m.StartsWith("Merged "))
         Next
-        EngineRun.SetRequest(143, "Pause")
+        EngineRun.SetRequest(143, "Pause", seen:=True)
     End Sub
 End Class
 
@@ -315,7 +257,18 @@ Public Class ImportRuleTests
         Dim expected As String = "Command line: " & ImportTests.ConverterExe() & " -f p -in """ & data & """ --name=""x.raw"" """ & Path.GetDirectoryName(data) & """" &
             " -o """ & Path.GetFileName(job.PeakListPath("pkl")) & """ -d """ & m_Folder & """ -log """ & job.PeakListPath("log") & """" &
             " -cfg ""/etc/a b.cfg"" -v 7 -t"
-        Assert.Contains(expected, ImportTests.Logged(Path.Combine(TestDb.AppData(), "Mascot_Daemon_Event_Log.csv"), 901))
+        Assert.Contains(expected, EngineRun.EventsInFile(Path.Combine(TestDb.AppData(), "Mascot_Daemon_Event_Log.csv"), 901).Select(Function(e) e.Message))
+    End Sub
+
+    <Fact>
+    Public Sub A_DTA_file_becomes_one_MGF_block_per_spectrum_with_its_precursor_mz()
+        Dim dta As String = Path.Combine(m_Folder, "two.dta")
+        File.WriteAllText(dta, "1001.5 2" & vbLf & "200.1 10" & vbLf & "300.25" & vbTab & "20" & vbLf & vbLf & "801.4 1" & vbLf & "150.5 3" & vbLf)
+        Dim name As String = Path.GetFileName(dta)
+        Assert.Equal(String.Join(vbLf, {
+            "BEGIN IONS", "TITLE=" & name, "PEPMASS=501.253638", "CHARGE=2+", "200.1 10", "300.25 20", "END IONS",
+            "BEGIN IONS", "TITLE=" & name & " (2)", "PEPMASS=801.4", "CHARGE=1+", "150.5 3", "END IONS", ""}),
+            New TestJob(904, m_Folder).Dta2Mgf(dta))
     End Sub
 
     <Fact>

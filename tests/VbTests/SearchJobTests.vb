@@ -50,36 +50,6 @@ Public Class SearchJobTests
         EngineRun.SetTaskField(uid, column & "_halt", If(halt, 1, 0))
     End Sub
 
-    Public Shared Function Results(ByVal uid As Integer, Optional ByVal conn As MascotDBConnection = Nothing) As List(Of DaemonResultRow)
-        Using c As MascotDBConnection = If(conn, EngineRun.Db())
-            Dim table As New DaemonResultTable(c)
-            table.LoadResultsForTask(uid)
-            Return table.Cast(Of DaemonResultRow)().OrderBy(Function(r) r.result_number).ToList()
-        End Using
-    End Function
-
-    Private Shared Function WaitForStatus(ByVal status As String, ByVal ParamArray uids As Integer()) As Boolean
-        Return EngineRun.WaitUntil(Function() uids.All(Function(u) EngineRun.Task(u).task_status = status), 120)
-    End Function
-
-    ''' <summary>The events of a task in the run's event log file, oldest first: (data file, message).</summary>
-    Public Shared Function LoggedInFile(ByVal folder As String, ByVal uid As Integer) As List(Of (File As String, Message As String))
-        Using fs As New FileStream(Path.Combine(folder, "appdata", "Mascot_Daemon_Event_Log.csv"), FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            Using r As New StreamReader(fs, Text.Encoding.Unicode)
-                Return r.ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split({","c}, 7)) _
-                    .Where(Function(f) f.Length = 7 AndAlso f(3) = CStr(uid)).Select(Function(f) (f(5), f(6))).ToList()
-            End Using
-        End Using
-    End Function
-
-    Public Shared Function LoggedInTable(ByVal uid As Integer, Optional ByVal conn As MascotDBConnection = Nothing) As List(Of String)
-        Using c As MascotDBConnection = If(conn, EngineRun.Db())
-            Dim events As New DaemonEventTable(c)
-            events.Reload()
-            Return events.Where(Function(e) GetFieldOrDefault(e.task_number, 0) = uid).OrderBy(Function(e) e.event_number).Select(Function(e) e.message).ToList()
-        End Using
-    End Function
-
     <Fact>
     Public Sub User_commands_run_at_their_four_stages_with_their_tags_replaced_and_the_export_written()
         Dim record As String = Script("cmd", "record.sh", "commands.txt", 0)
@@ -94,7 +64,7 @@ Public Class SearchJobTests
         EngineRun.SetRequest(41, "Run")
 
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.EventLogged(41, "Task completed"), 120), m_Run.EngineLog())
-        Dim r As DaemonResultRow = Results(41).Single()
+        Dim r As DaemonResultRow = EngineRun.Results(41).Single()
         Dim calls As String() = CallLines("commands.txt")
         Assert.Equal(4, calls.Length)
         Assert.Equal("PreTask commands ms2", calls(0))
@@ -127,40 +97,41 @@ Public Class SearchJobTests
             EngineRun.SetRequest(uid, "Run")
         Next
 
-        Assert.True(WaitForStatus("paused", 51, 52, 53, 54), m_Run.EngineLog())
-        Assert.True(WaitForStatus("completed", 55, 56), m_Run.EngineLog())
+        Assert.True(EngineRun.WaitForStatus("paused", 51, 52, 53, 54), m_Run.EngineLog())
+        Assert.True(EngineRun.WaitForStatus("completed", 55, 56), m_Run.EngineLog())
         For uid As Integer = 51 To 55
-            Assert.Contains("Return value from " & fail & " was 3", LoggedInTable(uid))
+            Assert.Contains("Return value from " & fail & " was 3", EngineRun.Events(uid))
         Next
         ' Paused before any search, before the first search, after the first search, after the last.
-        Assert.Empty(Results(51))
-        Assert.Null(Results(52).Single().result_url)
-        Assert.Single(Results(53), Function(r) r.result_url IsNot Nothing)
-        Assert.Equal(2, Results(54).Where(Function(r) r.result_url IsNot Nothing).Count())
-        Assert.StartsWith("SIM", Results(55).Single().accession)
+        Assert.Empty(EngineRun.Results(51))
+        Assert.Null(EngineRun.Results(52).Single().result_url)
+        Assert.Single(EngineRun.Results(53), Function(r) r.result_url IsNot Nothing)
+        Assert.Equal(2, EngineRun.Results(54).Where(Function(r) r.result_url IsNot Nothing).Count())
+        Assert.StartsWith("SIM", EngineRun.Results(55).Single().accession)
         ' The task that does not wait is searched while its command still sleeps.
-        Assert.StartsWith("SIM", Results(56).Single().accession)
+        Assert.StartsWith("SIM", EngineRun.Results(56).Single().accession)
         Assert.DoesNotContain("NoWait", CallLines("halt.txt"))
     End Sub
 
     <Fact>
     Public Sub A_search_the_server_fails_leaves_error_and_the_servers_error_text_in_its_result()
         Using conn As MascotDBConnection = EngineRun.Db()
-            Dim p As New DaemonParamsRow With {.parameter_set_label = "missing db", .COM = "<datafilename>", .DB = "NoSuchDB", .SEARCH = "MIS",
-                                                .FORMAT = "Mascot generic", .CLE = "Trypsin", .MASS = "Monoisotopic", .CHARGE = "2+"}
+            Dim p As DaemonParamsRow = New DaemonParamsTable(conn).GetParameterSetWithLabel("ms2")
+            p.parameter_set_label = "missing db"
+            p.DB = "NoSuchDB"
             Call New DaemonParamsTable(conn).AddNew(p)
         End Using
         EngineRun.AddTask(61, "failing", "new", "Run", parameterSet:="missing db", files:={m_Run.WriteMgf("fails.mgf", 501.25)})
 
-        Assert.True(WaitForStatus("completed", 61), m_Run.EngineLog())
-        Dim r As DaemonResultRow = Results(61).Single()
+        Assert.True(EngineRun.WaitForStatus("completed", 61), m_Run.EngineLog())
+        Dim r As DaemonResultRow = EngineRun.Results(61).Single()
         Dim sText As String = ""
         Assert.True(GetHttpDocWrapper(BaseUrl(m_Run) & "client.pl?last_error&task_id=" & r.mascot_task_id, False, sText, "test"))
         Assert.StartsWith("Error 101: database NoSuchDB", sText)
         Assert.Equal("<error>", r.accession)
         Assert.Equal(sText, r.title_text)
         Assert.Null(r.result_url)
-        Assert.Contains("Search failed: " & sText, LoggedInTable(61))
+        Assert.Contains("Search failed: " & sText, EngineRun.Events(61))
     End Sub
 
     <Fact>
@@ -183,9 +154,9 @@ Public Class SearchJobTests
 
         Assert.True(EngineRun.WaitUntil(Function() Enumerable.Range(71, 3).All(Function(u) EngineRun.EventLogged(u, "Task completed")), 120), m_Run.EngineLog())
         For uid As Integer = 71 To 73
-            Dim inFile = LoggedInFile(m_Run.Folder, uid)
-            Assert.Equal(inFile.Select(Function(e) e.Message), LoggedInTable(uid))
-            For Each r As DaemonResultRow In Results(uid)
+            Dim inFile = EngineRun.EventsInFile(Path.Combine(m_Run.Folder, "appdata", "Mascot_Daemon_Event_Log.csv"), uid)
+            Assert.Equal(inFile.Select(Function(e) e.Message), EngineRun.Events(uid))
+            For Each r As DaemonResultRow In EngineRun.Results(uid)
                 Dim last As String = inFile.Last(Function(e) e.File = Path.GetFileName(r.input_data_file)).Message
                 Assert.EndsWith(" " & last, r.event_log_message)
             Next
@@ -256,11 +227,11 @@ Public Class SecurityTests
         EngineRun.SetRequest(82, "Run")
 
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.EventLogged(81, "Task completed") AndAlso EngineRun.EventLogged(82, "Task completed"), 120), m_Run.EngineLog())
-        Dim admin = m_Run.ResultFile(SearchJobTests.Results(81).Single())
-        Dim daemon = m_Run.ResultFile(SearchJobTests.Results(82).Single())
+        Dim admin = m_Run.ResultFile(EngineRun.Results(81).Single())
+        Dim daemon = m_Run.ResultFile(EngineRun.Results(82).Single())
         Assert.Equal(("admin", ""), (admin("user"), admin("userid")))
         Assert.Equal(("admin", "2"), (daemon("user"), daemon("userid")))
-        Assert.Contains("Searching as user daemon", SearchJobTests.LoggedInTable(82))
+        Assert.Contains("Searching as user daemon", EngineRun.Events(82))
 
         ' Each request of the searches carries a session, and each session that fetched a result is logged out.
         Dim log As String() = File.ReadAllLines(Path.Combine(m_Run.Folder, "server.log"))
@@ -284,25 +255,25 @@ Public Class SecurityTests
             File.WriteAllText(users, original.Replace(admin, "admin|other|1|0|Administrator|admin@localhost|all"))
             EngineRun.AddTask(91, "wrong password", "new", "Run", files:={m_Run.WriteMgf("r1.mgf", 501.25)})
             Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(91).task_status = "paused", 60), m_Run.EngineLog())
-            Assert.Contains("(MDS1169) A user name and password are required to login to this Mascot Server", SearchJobTests.LoggedInTable(91))
+            Assert.Contains("(MDS1169) A user name and password are required to login to this Mascot Server", EngineRun.Events(91))
 
             File.WriteAllText(users, original.Replace(admin, "admin|admin|1|0|Administrator|admin@localhost|1,2"))
             EngineRun.AddTask(92, "not permitted", "new", "Run", files:={m_Run.WriteMgf("r2.mgf", 501.25)})
             Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(92).task_status = "paused", 60), m_Run.EngineLog())
-            Assert.Contains("User admin is not permitted to use the daemon on " & SearchJobTests.BaseUrl(m_Run), SearchJobTests.LoggedInTable(92))
+            Assert.Contains("User admin is not permitted to use the daemon on " & SearchJobTests.BaseUrl(m_Run), EngineRun.Events(92))
 
             File.WriteAllText(users, original.Replace(admin, "admin|admin|1|0|Administrator|admin@localhost|19"))
             EngineRun.AddTask(93, "not as another", "new", Nothing, files:={m_Run.WriteMgf("r3.mgf", 501.25)})
             EngineRun.SetTaskField(93, "mascot_user_id", "2")
             EngineRun.SetRequest(93, "Run")
             Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(93).task_status = "completed", 120), m_Run.EngineLog())
-            Assert.Contains("User admin may not search as another user; searching as admin", SearchJobTests.LoggedInTable(93))
-            Assert.Equal("1", m_Run.ResultFile(SearchJobTests.Results(93).Single())("userid"))
+            Assert.Contains("User admin may not search as another user; searching as admin", EngineRun.Events(93))
+            Assert.Equal("1", m_Run.ResultFile(EngineRun.Results(93).Single())("userid"))
         Finally
             File.WriteAllText(users, original)
         End Try
-        Assert.Empty(SearchJobTests.Results(91))
-        Assert.Empty(SearchJobTests.Results(92))
+        Assert.Empty(EngineRun.Results(91))
+        Assert.Empty(EngineRun.Results(92))
     End Sub
 End Class
 
@@ -320,9 +291,8 @@ Public Class LocalExecutionTests
         m_Run = run
         Dim install As String = Path.Combine(run.Folder, "install")
         If Not Directory.Exists(install) Then
-            Dim cfg As String = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)).Parent.Name
             Dim args As String() = {Path.Combine(RepoRoot(), "stubs", "SearchServer", "make-local-install.sh"), install,
-                                    Path.Combine(run.Folder, "server"), Path.Combine(RepoRoot(), "stubs", "SearchServer", "bin", cfg, "net48")}
+                                    Path.Combine(run.Folder, "server"), Path.GetDirectoryName(EngineRun.BuildOutput("stubs/SearchServer", "SearchServer.exe"))}
             Dim p As Process = Process.Start("/bin/sh", """" & String.Join(""" """, args) & """")
             p.WaitForExit()
             Assert.Equal(0, p.ExitCode)
@@ -335,10 +305,10 @@ Public Class LocalExecutionTests
         EngineRun.AddTask(101, "local", "new", "Run", files:={m_Run.WriteMgf("local.mgf", 501.25)})
 
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.EventLogged(101, "Task completed"), 120), m_Run.EngineLog())
-        Dim events As List(Of String) = SearchJobTests.LoggedInTable(101)
+        Dim events As List(Of String) = EngineRun.Events(101)
         Assert.Contains("Search submitted at command line", events)
         Assert.Contains(events, Function(m) m.StartsWith("Search complete: 2 queries, 1 hits"))
-        Dim r As DaemonResultRow = SearchJobTests.Results(101).Single()
+        Dim r As DaemonResultRow = EngineRun.Results(101).Single()
         Assert.StartsWith("SIM", r.accession)
         Assert.Equal("admin", m_Run.ResultFile(r)("user"))
         Assert.DoesNotContain(File.ReadAllLines(Path.Combine(m_Run.Folder, "server.log")), Function(l) l.Contains("nph-mascot"))
@@ -399,11 +369,11 @@ Public Class Engine5Tests
             tasks.SetTaskActionRequest(uid, "Run")
         End Using
 
-        Assert.True(EngineRun.WaitUntil(Function() SearchJobTests.LoggedInTable(uid, m_Run.Db5()).Contains("Task completed"), 120), m_Run.EngineLog())
+        Assert.True(EngineRun.WaitUntil(Function() EngineRun.Events(uid, m_Run.Db5()).Contains("Task completed"), 120), m_Run.EngineLog())
         Using conn As MascotDBConnection = m_Run.Db5()
             Assert.Equal("completed", New DaemonTaskTable(conn).GetTask(uid).task_status)
         End Using
-        Dim results As List(Of DaemonResultRow) = SearchJobTests.Results(uid, m_Run.Db5())
+        Dim results As List(Of DaemonResultRow) = EngineRun.Results(uid, m_Run.Db5())
         Assert.Equal(files.OrderBy(Function(f) f), results.Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
         For Each r As DaemonResultRow In results
             Assert.StartsWith("SIM", r.accession)

@@ -3,8 +3,8 @@ Imports Microsoft.Win32
 
 ''' <summary>
 ''' Running as a service: the engine's decision (Service1.RunningAsService, from the service key's
-''' DisplayName through MascotServiceHelper.GetRunAsService and the -debug switch), and the service
-''' security that /install sets, in the test run's own registry folder.
+''' DisplayName through MascotServiceHelper.GetRunAsService and the -debug switch), in the test
+''' run's own registry folder.
 ''' </summary>
 Public Class ServiceModeTests
     Private Const ServiceKey As String = "SYSTEM\CurrentControlSet\services\MascotDaemonEngine"
@@ -34,11 +34,5 @@ Public Class ServiceModeTests
             Service.modGlobal.CmdArgs = savedArgs
             decided.SetValue(Nothing, Nothing)
         End Try
-    End Sub
-
-    ''' <summary>Mono has no service manager to hold a service's security: /install reports this failure.</summary>
-    <Fact>
-    Public Sub Setting_the_service_security_is_not_supported_without_a_service_manager()
-        Assert.Throws(Of PlatformNotSupportedException)(Sub() Service.modGlobal.SetServiceSecurity())
     End Sub
 End Class

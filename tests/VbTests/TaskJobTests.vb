@@ -16,34 +16,8 @@ Public Class TaskJobTests
         m_Run = run
     End Sub
 
-    ''' <summary>Sets task columns the fixture's AddTask leaves out (before the Run request).</summary>
-    Friend Shared Sub SetTaskColumns(ByVal uid As Integer, ByVal ParamArray columns As Object())
-        Using conn As MascotDBConnection = EngineRun.Db()
-            For i As Integer = 0 To columns.Length - 1 Step 2
-                Dim cmd As New Odbc.OdbcCommand("update Mascot_Daemon_Tasks set " & CStr(columns(i)) & " = ? where task_UID = ?", conn.GetMascotDB)
-                cmd.Parameters.AddWithValue("value", columns(i + 1))
-                cmd.Parameters.AddWithValue("uid", uid)
-                cmd.ExecuteNonQuery()
-            Next
-        End Using
-    End Sub
-
-    Friend Shared Function Results(ByVal uid As Integer) As List(Of DaemonResultRow)
-        Using conn As MascotDBConnection = EngineRun.Db()
-            Dim r As New DaemonResultTable(conn)
-            r.LoadResultsForTask(uid)
-            Return r.OrderBy(Function(x) x.result_number).ToList()
-        End Using
-    End Function
-
     Friend Shared Function Searched(ByVal uid As Integer, ByVal file As String) As List(Of DaemonResultRow)
-        Return Results(uid).Where(Function(r) r.input_data_file = file AndAlso r.result_url IsNot Nothing).ToList()
-    End Function
-
-    Private Shared Function FileRows(ByVal uid As Integer) As Integer
-        Using conn As MascotDBConnection = EngineRun.Db()
-            Return New DaemonFileTable(conn, uid).Reload()
-        End Using
+        Return EngineRun.Results(uid).Where(Function(r) r.input_data_file = file AndAlso r.result_url IsNot Nothing).ToList()
     End Function
 
     Private Function WriteMgfQueries(ByVal relPath As String, ByVal queries As Integer) As String
@@ -69,12 +43,14 @@ Public Class TaskJobTests
         Dim orphanFile As String = WriteMgfQueries("data/orphan.mgf", 3)
         Dim startAt As Date = Now.AddSeconds(25)
         EngineRun.AddTask(41, "timed", "new", Nothing, schedule:="timed", files:={timedFile})
-        SetTaskColumns(41, "start_time", startAt)
+        EngineRun.SetTaskField(41, "start_time", startAt)
         EngineRun.AddTask(42, "after timed", "new", Nothing, schedule:="after", files:={afterFile})
-        SetTaskColumns(42, "start_time", Now, "start_after", "41 timed")
+        EngineRun.SetTaskField(42, "start_time", Now)
+        EngineRun.SetTaskField(42, "start_after", "41 timed")
         ' A task named in start_after that does not exist is not running: the task starts at once.
         EngineRun.AddTask(43, "after nothing", "new", Nothing, schedule:="after", files:={orphanFile})
-        SetTaskColumns(43, "start_time", Now, "start_after", "999 deleted")
+        EngineRun.SetTaskField(43, "start_time", Now)
+        EngineRun.SetTaskField(43, "start_after", "999 deleted")
         For Each uid As Integer In {41, 42, 43}
             EngineRun.SetRequest(uid, "Run")
         Next
@@ -82,8 +58,8 @@ Public Class TaskJobTests
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(43).task_status = "completed", 60), m_Run.EngineLog())
         Assert.Single(Searched(43, orphanFile))
         EngineRun.WaitUntil(Function() Now >= startAt.AddSeconds(-2), 30)
-        Assert.Empty(Results(41))
-        Assert.Empty(Results(42))
+        Assert.Empty(EngineRun.Results(41))
+        Assert.Empty(EngineRun.Results(42))
         Assert.Equal("running", EngineRun.Task(41).task_status)
 
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(42).task_status = "completed", 90), m_Run.EngineLog())
@@ -102,11 +78,12 @@ Public Class TaskJobTests
         Dim flatOld As String = WriteMgfQueries("flat/old.mgf", 2)
         Dim flatSub As String = WriteMgfQueries("flat/sub/ignored.mgf", 2)
         EngineRun.AddTask(51, "new files, sub-folders", "new", Nothing, schedule:="monitor", monitorFolder:=Path.GetDirectoryName(deep))
-        SetTaskColumns(51, "sub_directories", 1, "new_files_only", 1)
+        EngineRun.SetTaskField(51, "sub_directories", 1)
+        EngineRun.SetTaskField(51, "new_files_only", 1)
         EngineRun.AddTask(52, "all files, one folder", "new", Nothing, schedule:="monitor", monitorFolder:=flat)
         EngineRun.SetRequest(51, "Run")
         EngineRun.SetRequest(52, "Run")
-        Assert.True(EngineRun.WaitUntil(Function() Searched(52, flatOld).Any() AndAlso FileRows(51) = 2, 60), m_Run.EngineLog())
+        Assert.True(EngineRun.WaitUntil(Function() Searched(52, flatOld).Any() AndAlso EngineRun.Files(51).Count = 2, 60), m_Run.EngineLog())
 
         ' Files copied in while the tasks run: one of another pattern, one growing for longer than
         ' the size check delay (LockedOutDelay 5 s), searched once with all its queries.
@@ -123,11 +100,11 @@ Public Class TaskJobTests
         Assert.True(EngineRun.WaitUntil(Function() Searched(51, grown).Any() AndAlso Searched(51, fresh).Any(), 90), m_Run.EngineLog())
         Threading.Thread.Sleep(8000)
 
-        Assert.Equal({fresh, grown}.OrderBy(Function(f) f), Results(51).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
+        Assert.Equal({fresh, grown}.OrderBy(Function(f) f), EngineRun.Results(51).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
         Assert.EndsWith("(6 queries)", Searched(51, grown).Single().title_text)
-        Assert.Equal({flatOld}, Results(52).Select(Function(r) r.input_data_file))
+        Assert.Equal({flatOld}, EngineRun.Results(52).Select(Function(r) r.input_data_file))
         For Each uid As Integer In {51, 52}
-            EngineRun.SetRequest(uid, "Pause")
+            EngineRun.SetRequest(uid, "Pause", seen:=True)
         Next
     End Sub
 
@@ -139,23 +116,27 @@ Public Class TaskJobTests
         EngineRun.AddTask(61, "follower", "new", "Run", schedule:="follower")
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(61).task_status = "running", 30))
         EngineRun.AddTask(62, "leader", "new", Nothing, fuTask:="61 follower", files:={weak, strong})
-        SetTaskColumns(62, "fu_score", 50)
+        EngineRun.SetTaskField(62, "fu_score", 50)
         EngineRun.AddTask(63, "repeated", "new", Nothing, files:={again})
-        SetTaskColumns(63, "follow_up", 1, "fu_repeat", 1, "fu_number", 1, "fu_interval", "minutes", "fu_score", 50)
+        EngineRun.SetTaskField(63, "follow_up", 1)
+        EngineRun.SetTaskField(63, "fu_repeat", 1)
+        EngineRun.SetTaskField(63, "fu_number", 1)
+        EngineRun.SetTaskField(63, "fu_interval", "minutes")
+        EngineRun.SetTaskField(63, "fu_score", 50)
         EngineRun.SetRequest(62, "Run")
         EngineRun.SetRequest(63, "Run")
 
         ' 10 queries score at least 100, one query at most 46 (the stand-in's rule).
         Assert.True(EngineRun.WaitUntil(Function() Searched(61, weak).Any() AndAlso EngineRun.Task(62).task_status = "completed", 90), m_Run.EngineLog())
-        Assert.Equal({strong, weak}, Results(62).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
-        Assert.Equal({weak}, Results(61).Select(Function(r) r.input_data_file))
+        Assert.Equal({strong, weak}, EngineRun.Results(62).Select(Function(r) r.input_data_file).OrderBy(Function(f) f))
+        Assert.Equal({weak}, EngineRun.Results(61).Select(Function(r) r.input_data_file))
         Assert.Equal("running", EngineRun.Task(61).task_status)
 
         Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(63).task_status = "completed", 150), m_Run.EngineLog())
         Dim runs As List(Of DaemonResultRow) = Searched(63, again)
         Assert.Equal(2, runs.Count)
         Assert.True((runs(1).submitted.Value - runs(0).returned.Value).TotalSeconds >= 55)
-        EngineRun.SetRequest(61, "Pause")
+        EngineRun.SetRequest(61, "Pause", seen:=True)
     End Sub
 
     <Fact>
@@ -219,7 +200,7 @@ Public Class TaskJobTests
                      Searched(71, titled).Single().result_comment)
         Assert.EndsWith("(3 queries)", Searched(72, masses).Single().title_text)
         Assert.True(EngineRun.EventLogged(73, "Decoy search not allowed with spectral library"))
-        Assert.Empty(Results(73))
+        Assert.Empty(EngineRun.Results(73))
     End Sub
 End Class
 
