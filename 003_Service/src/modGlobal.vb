@@ -707,7 +707,7 @@ Err_Handler:
                     GetMascotExecutablePath = ""
                     Exit Function
                 End If
-                If IO.File.Exists(IO.Path.Combine(mascot_exec_path, "..\cgi\nph-mascot.exe")) Then
+                If IO.File.Exists(IO.Path.Combine(mascot_exec_path, "..", "cgi", "nph-mascot.exe")) Then
                     mascot_exec_path = IO.Directory.GetParent(mascot_exec_path).ToString()
                 Else
                     GetMascotExecutablePath = ""

@@ -13,8 +13,8 @@
 //     /peaklist "<file>"    writes the peak list (MGF) of the project's sample to <file> and records
 //                           it in the project's [PeakLists] (the host API starts this)
 //     /quantitate ["<range>"]  quantitates the project's sample into its [Quantitation]: every query
-//                           of its peak list, or those numbered <first>[-<last>] (1-based; "-1" and
-//                           "0" mean all, as does no value)
+//                           of its peak list, or those numbered <first>[-<last>] (1-based; no
+//                           value means all)
 //     /e "<file>"           on failure the error text is written there
 //     /logfile "<file>"     a line per step is appended there; /loglevel "<n>" is accepted
 //     /outputProgress "1"   prints "Progress: <step>%, <total>%,,<StepName>" lines on standard output
@@ -145,7 +145,7 @@ namespace DistillerStandIn
         {
             List<RawQuery> queries = RawData.Queries(sample);
             int first = 1, last = queries.Count;
-            if (range != "" && range != "-1" && range != "0")
+            if (range != "")
             {
                 string[] bits = range.Split('-');
                 bool ok = bits.Length <= 2 && int.TryParse(bits[0], out first);

@@ -11,9 +11,8 @@
 //   Each request is handled by the last segment of its URL path; a path containing /data/ is a result file.
 //
 // LOCAL PROGRAMS: the same SearchServer.exe, copied under these names, is the "local install" the
-// engine pipes a search to (modGlobal.GetMascotExecutablePath, clsJob.ExecMascot). The build lays them
-// out in bin/<cfg>/net48/local/; make-local-install.sh <installDir> <stateFolder> copies them to a folder
-// and writes <installDir>/state-folder.txt (the state folder they share with the server):
+// engine pipes a search to (modGlobal.GetMascotExecutablePath, clsJob.ExecMascot).
+// make-local-install.sh <installDir> <stateFolder> copies them to a folder and writes <installDir>/state-folder.txt (the state folder they share with the server):
 //   x-cgi/ms-status.exe                  exit 0 while the server (server.txt's port) answers, else 1
 //   bin/ms-searchcontrol.exe --status --taskID "<id>"   prints the task's status lines (does not advance it)
 //   cgi/nph-mascot.exe 1 --taskID <id> [--sessionID <sid>]   reads the multipart search on standard input
@@ -59,11 +58,10 @@
 // GET  <BaseUrl>/../data/<yyyyMMdd>/F<nnnnnn>.dat   the result file: key=value lines file=, release=,
 //   title=, database=, search=, format=, task_id=, user=, userid=, peaklist=, date=, queries=, peaks=,
 //   num_hits=, h1=, h1_text=, h1_mass=, h1_score=, h1_db= (h lines only when num_hits=1), reptype=,
-//   sigscoreprot=, resultsperlscript=, param_<NAME>= for every form field sent, resultsurl=.
+//   sigscoreprot=, resultsperlscript=, param_<NAME>= for every form field sent.
 //   The top hit is computed from the peak list by the rule in Search.MakeResult (h1=SIM<checksum of the
 //   precursor masses>, h1_mass=sum of neutral masses, h1_score=10 x queries + checksum mod 37,
 //   sigscoreprot=20 + 2 x queries); 0 queries give num_hits=0 and no h lines.
-// GET  master_results.pl?file=<file>        a small HTML page of the result (404 when there is none)
 // GET  export_dat_2.pl?file=<file>&[sessionID=<sid>&]<export fields>
 //   multipart/mixed reply with one part, "Content-Disposition: attachment; filename=F<nnnnnn>.<ext>",
 //   holding the result as CSV (default), XML (export_format=XML) or key=value lines (export_format=MascotDAT);
@@ -186,7 +184,6 @@ namespace SearchServerStandIn
         static User SessionUser(Dictionary<string, string> q, HttpListenerRequest req)
         {
             string sid = Get(q, "sessionID");
-            if (sid == "" && req.Cookies["sessionID"] != null) sid = req.Cookies["sessionID"].Value;
             return state.SessionUser(sid);
         }
 
@@ -210,7 +207,6 @@ namespace SearchServerStandIn
                     case "login.pl": Login(ctx, q); return;
                     case "get_params.pl": GetParams(ctx, q); return;
                     case "export_dat_2.pl": ExportDat(ctx, q); return;
-                    case "master_results.pl": MasterResults(ctx, q); return;
                     case "ms-geterror.exe":
                         int n;
                         if (int.TryParse(Decode(query).Trim(), out n)) Text(ctx, Search.ErrorText(n));
@@ -314,18 +310,11 @@ namespace SearchServerStandIn
             if (show == "MS_STATUSXML")
             {
                 bool fatal = state.Fatal;
-                int running = state.Locked(() => Directory.GetFiles(Path.Combine(state.Folder, "tasks"), "*.task")
-                    .Count(f => { string s; return State.ReadKeyValues(f).TryGetValue("status", out s) && (s == "queued" || s == "running"); }));
                 var sb = new StringBuilder("<?xml version=\"1.0\" encoding=\"UTF-8\"?>\n");
                 sb.Append("<msst:status xmlns:msst=\"urn:search-server-stand-in:status\">\n");
                 sb.Append("  <msst:errorcode>").Append(fatal ? 327 : 0).Append("</msst:errorcode>\n");
                 sb.Append("  <msst:errorstring>").Append(fatal ? "The server is not functioning (state folder holds 'fatal')" : "").Append("</msst:errorstring>\n");
-                sb.Append("  <msst:version>").Append(Search.Xml(version)).Append("</msst:version>\n");
-                sb.Append("  <msst:security>").Append(security ? 1 : 0).Append("</msst:security>\n");
-                sb.Append("  <msst:searches_in_progress>").Append(running).Append("</msst:searches_in_progress>\n");
-                sb.Append("  <msst:databases>\n");
-                foreach (string db in state.Databases()) sb.Append("    <msst:database name=\"").Append(Search.Xml(db)).Append("\"/>\n");
-                sb.Append("  </msst:databases>\n</msst:status>\n");
+                sb.Append("</msst:status>\n");
                 Reply(ctx, 200, "text/xml; charset=utf-8", sb.ToString());
             }
             else if (show == "MS_USERS")
@@ -388,18 +377,6 @@ namespace SearchServerStandIn
             string text = full == null ? null : state.Locked(() => File.Exists(full) ? File.ReadAllText(full) : null);
             if (text == null) Html(ctx, 404, "Not Found", "<p>No result file " + Search.Xml(path) + "</p>");
             else Text(ctx, text);
-        }
-
-        static void MasterResults(HttpListenerContext ctx, Dictionary<string, string> q)
-        {
-            string file = Get(q, "file");
-            var r = ReadResult(file);
-            if (r == null) { Html(ctx, 404, "Fatal Error", "<p>No result file " + Search.Xml(file) + "</p>"); return; }
-            var sb = new StringBuilder("<table>\n");
-            foreach (var kv in r)
-                sb.Append("<tr><th>").Append(Search.Xml(kv.Key)).Append("</th><td>").Append(Search.Xml(kv.Value)).Append("</td></tr>\n");
-            sb.Append("</table>\n");
-            Html(ctx, 200, "Search results: " + Get(r, "title") + " (" + file + ")", sb.ToString());
         }
 
         static void ExportDat(HttpListenerContext ctx, Dictionary<string, string> q)

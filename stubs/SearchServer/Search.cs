@@ -317,9 +317,7 @@ namespace SearchServerStandIn
                     return text;
                 };
 
-                bool securityOn;
-                string v;
-                securityOn = State.ReadKeyValues(st.ServerFile).TryGetValue("security", out v) && v == "1";
+                bool securityOn = st.SecurityOn;
                 if (securityOn && user == null)
                     return fail(ErrNotLoggedIn, ErrorText(ErrNotLoggedIn));
                 string userId = req.One("USERID");
@@ -404,12 +402,7 @@ namespace SearchServerStandIn
             var lines = new List<KeyValuePair<string, string>>();
             lines.Add(new KeyValuePair<string, string>("file", file));
             string pending = st.PendingResultFile(task["task_id"]);
-            foreach (string l in File.ReadAllLines(pending))
-            {
-                int eq = l.IndexOf('=');
-                if (eq > 0) lines.Add(new KeyValuePair<string, string>(l.Substring(0, eq), l.Substring(eq + 1)));
-            }
-            lines.Add(new KeyValuePair<string, string>("resultsurl", "master_results.pl?file=" + file));
+            lines.AddRange(State.ReadKeyValues(pending));
             State.WriteKeyValues(st.ResolveDataPath(file), lines);
             File.Delete(pending);
             task["status"] = "complete";

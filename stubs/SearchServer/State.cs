@@ -39,12 +39,8 @@ namespace SearchServerStandIn
         public const int TaskDaemonClient = 19;
         public const int TaskSpoofOtherUser = 22;
 
-        // The security task numbers this stand-in knows; with security off every one is permitted.
-        public static readonly int[] AllTaskNumbers =
-        {
-            1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 22, 23, 24, 25, 26, 27,
-            30, 31, 32, 33, 34, 35, 36, 37, 38, 50, 51, 52, 53, 54, 55, 60
-        };
+        // The security task numbers the engine asks about; with security off every one is permitted.
+        public static readonly int[] AllTaskNumbers = { TaskDaemonClient, TaskSpoofOtherUser };
 
         const string DefaultUsers =
             "# name|password|user id|user type|full name|email|tasks (comma-separated security task numbers, or all)\n" +

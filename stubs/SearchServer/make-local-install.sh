@@ -18,8 +18,5 @@ cp "$out/SearchServer.exe" "$install/x-cgi/ms-status.exe"
 cp "$out/SearchServer.exe" "$install/bin/ms-searchcontrol.exe"
 cp "$out/SearchServer.exe" "$install/cgi/nph-mascot.exe"
 chmod +x "$install/x-cgi/ms-status.exe" "$install/bin/ms-searchcontrol.exe" "$install/cgi/nph-mascot.exe"
-# The engine tests for <MonitorFolder>\..\cgi\nph-mascot.exe with Windows separators; on Linux that is one
-# file name inside bin/, so a link of that name points it at the real program.
-ln -sf ../cgi/nph-mascot.exe "$install/bin/..\\cgi\\nph-mascot.exe"
 echo "$state" > "$install/state-folder.txt"
 echo "local install in $install (state folder $state); MonitorFolder=$install/bin"
