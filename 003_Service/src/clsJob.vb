@@ -320,7 +320,7 @@ Partial Friend Class clsJob
 							TaskTab = New DaemonTaskTable(_dbc)
 							'refetch the specified task from the database to ensure that it is up to date (check the status)
 							myTask = TaskTab.GetTask(Convert.ToInt32(temp(0)))
-							If myTask IsNot Nothing AndAlso (myTask.task_status = "running" Or myTask.task_status = "paused") Then Exit Sub
+							If myTask.task_status = "running" Or myTask.task_status = "paused" Then Exit Sub
 
 							FileTab = New DaemonFileTable(_dbc, uID)
 							FileTab.SortString = "next_action asc"

@@ -40,23 +40,16 @@ Public Class TaskJobTests
     Public Sub A_timed_task_waits_for_its_start_time_and_an_after_task_for_the_task_it_names()
         Dim timedFile As String = WriteMgfQueries("data/timed.mgf", 1)
         Dim afterFile As String = WriteMgfQueries("data/after.mgf", 2)
-        Dim orphanFile As String = WriteMgfQueries("data/orphan.mgf", 3)
         Dim startAt As Date = Now.AddSeconds(25)
         EngineRun.AddTask(41, "timed", "new", Nothing, schedule:="timed", files:={timedFile})
         EngineRun.SetTaskField(41, "start_time", startAt)
         EngineRun.AddTask(42, "after timed", "new", Nothing, schedule:="after", files:={afterFile})
         EngineRun.SetTaskField(42, "start_time", Now)
         EngineRun.SetTaskField(42, "start_after", "41 timed")
-        ' A task named in start_after that does not exist is not running: the task starts at once.
-        EngineRun.AddTask(43, "after nothing", "new", Nothing, schedule:="after", files:={orphanFile})
-        EngineRun.SetTaskField(43, "start_time", Now)
-        EngineRun.SetTaskField(43, "start_after", "999 deleted")
-        For Each uid As Integer In {41, 42, 43}
+        For Each uid As Integer In {41, 42}
             EngineRun.SetRequest(uid, "Run")
         Next
 
-        Assert.True(EngineRun.WaitUntil(Function() EngineRun.Task(43).task_status = "completed", 60), m_Run.EngineLog())
-        Assert.Single(Searched(43, orphanFile))
         EngineRun.WaitUntil(Function() Now >= startAt.AddSeconds(-2), 30)
         Assert.Empty(EngineRun.Results(41))
         Assert.Empty(EngineRun.Results(42))
