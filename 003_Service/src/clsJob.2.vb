@@ -112,7 +112,7 @@ Partial Friend Class clsJob
                     filter_fields = System.Net.WebUtility.HtmlDecode(filter_fields)
                 End If
 
-                If filter_fields <> "" Then oUtilXmlAccess.SetUtilityOuterXML(import_filter, filter_fields)
+                oUtilXmlAccess.SetUtilityOuterXML(import_filter, filter_fields)
 
             End If
 

@@ -40,6 +40,9 @@ Public Class ImportTests
         EngineRun.AddTask(uid, label, "new", Nothing, schedule:=schedule, parameterSet:=parameterSet, importFilter:=filter,
                           monitorFolder:=monitorFolder, files:=files)
         EngineRun.SetTaskField(uid, "merge_data_files", If(merge, 1, 0))
+        Dim utilities As New UtilXmlAccess(Path.Combine(RepoRoot(), "settings", "appdata", "daemon_di_utils.xml"), Path.Combine(RepoRoot(), "settings", "appdata", "daemon_di_utils_1.xsd"))
+        ' The GUI puts the filter's whole utility, HTML-encoded, into filter_fields.
+        If filterFields Is Nothing AndAlso utilities.UtilityNames.Contains(filter) Then filterFields = Net.WebUtility.HtmlEncode(utilities.GetUtilityOuterXML(filter))
         If filterFields IsNot Nothing Then EngineRun.SetTaskField(uid, "filter_fields", filterFields)
         EngineRun.SetRequest(uid, "Run")
     End Sub
