@@ -22,7 +22,7 @@ Partial Friend Class clsJob
         ' line.
         helperArg = "?1"
         ReDim spoofable(0)
-        StartTimer(CDbl(Math.Max(CShort(1), timer_tick_delay)) * 1000)
+        StartTimer(CDbl(timer_tick_delay) * 1000)
     End Sub
 
     ''' <summary>

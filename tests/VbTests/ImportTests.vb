@@ -215,6 +215,8 @@ Public Class ImportRuleTests
 
     Public Sub New()
         m_Folder = Path.Combine(TestDb.AppData(), "rules " & Guid.NewGuid().ToString("N"))
+        ' The job's timer interval, which LoadPreferences sets in the engine.
+        Service.modGlobal.timer_tick_delay = 10
         Directory.CreateDirectory(m_Folder)
         If g_Log Is Nothing Then
             g_Log = New MascotLog(False)
