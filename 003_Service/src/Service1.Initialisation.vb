@@ -1,12 +1,11 @@
-Imports System.IO
 Imports MascotLib
 
 Partial Public Class Service1
 
     ''' <summary>
-    ''' The first ticks of tmrRefresh: read the preferences (and with them the database), make the
-    ''' peak list root, look for the Distiller host, then load the running and paused tasks. Until
-    ''' this has succeeded TaskIndex stays 0 and the next tick tries again.
+    ''' The first ticks of tmrRefresh: read the preferences (and with them the database), look for
+    ''' the Distiller host, then load the running and paused tasks. Until this has succeeded
+    ''' TaskIndex stays 0 and the next tick tries again.
     ''' </summary>
     Private Sub DoInitialisation()
         If Not LoadPreferences() Then
@@ -14,14 +13,6 @@ Partial Public Class Service1
                            "Initialisation failed; it is tried again at the next task check", False)
             Return
         End If
-
-        Try
-            If Not Directory.Exists(peak_list_root) Then Directory.CreateDirectory(peak_list_root)
-        Catch ex As Exception
-            g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, " ", " ",
-                           "Unable to create peak list folder " & peak_list_root & ": " & ex.Message, False)
-            Return
-        End Try
 
         Try
             DistillerAvailable = TestForDistiller()
