@@ -8,14 +8,10 @@ namespace quasanix.mascot_daemon
         /// <summary>
         /// Free bytes available to the current user on the drive that holds the path. The drive is
         /// the mounted volume with the longest root the full path starts with ("C:\" on Windows,
-        /// the mount point on Unix). Throws for an empty path or when no drive holds it.
+        /// the mount point on Unix). Throws when no drive holds it.
         /// </summary>
         public static long GetDiskFreeSpace(string path)
         {
-            if (String.IsNullOrEmpty(path))
-            {
-                throw new ArgumentException("No path given", "path");
-            }
             var comparison = Path.DirectorySeparatorChar == '\\' ? StringComparison.OrdinalIgnoreCase : StringComparison.Ordinal;
             var fullPath = WithSeparator(Path.GetFullPath(path));
             DriveInfo drive = null;
