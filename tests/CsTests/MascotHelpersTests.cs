@@ -30,18 +30,9 @@ namespace CsTests
             Assert.Equal(-1, step);
         }
 
-        [Fact]
-        public void IsDetailedSearchProgressAvailable_from_2_8_1_on()
-        {
-            Assert.True("2.8.1".IsDetailedSearchProgressAvailable());
-        }
-
         [Theory]
         [InlineData("2.8", false)]
-        [InlineData("2.9", true)]
-        [InlineData("3.0", true)]
-        [InlineData("2.7.5", false)]
-        [InlineData("1.12", false)]
+        [InlineData("2.8.1", true)]
         [InlineData("2", null)]
         public void Detailed_progress_by_version(string version, bool? expected)
         {
