@@ -171,8 +171,12 @@ Public Class DistillerLicenceTests
             g_Log = New MascotLog(False)
             g_Log.Open(FileAccess.Write)
         End If
+        Dim logFile As String = Path.Combine(AppData(), "Mascot_Daemon_Event_Log.csv")
+        ' Only what this check writes counts, not a line an earlier run left.
+        Dim before As Long = New FileInfo(logFile).Length
         Assert.False(Service.modGlobal.TestForDistiller())
-        Using r As New StreamReader(New FileStream(Path.Combine(AppData(), "Mascot_Daemon_Event_Log.csv"), FileMode.Open, FileAccess.Read, FileShare.ReadWrite), Text.Encoding.Unicode)
+        Using r As New StreamReader(New FileStream(logFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), Text.Encoding.Unicode)
+            r.BaseStream.Seek(before, SeekOrigin.Begin)
             Assert.Contains("Unable to locate a valid product licence for using Mascot Distiller as data import filter", r.ReadToEnd())
         End Using
     End Sub
