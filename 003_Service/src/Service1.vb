@@ -628,8 +628,7 @@ Partial Public Class Service1
                     Return 'quit
                 End If
             Catch ex As Exception
-                MessageBox.Show(String.Format("The service failed to {0}. Are you logged in as an administrator?", stage) & vbNewLine & vbNewLine & ex.Message, "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return 'quit
+                MessageBox.Show(String.Format("The service failed to {0}. Are you logged in as an administrator?", stage), "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
