@@ -435,6 +435,10 @@ Public Module Utilities
             Try
                 Dim LockFile As New StreamReader(IO.Path.Combine(AppDataPath, sFileName))
                 LockFile.Close()
+                'The running copy also locks the first byte; the lock takes a handle open for writing
+                Using LockProbe As New FileStream(IO.Path.Combine(AppDataPath, sFileName), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
+                    LockProbe.Lock(0, 1)
+                End Using
             Catch ex As Exception
                 'If we failed to open the file to read, there is another copy of daemon/engine
                 Return True
@@ -445,6 +449,7 @@ Public Module Utilities
             UserLock = New StreamWriter(IO.Path.Combine(AppDataPath, sFileName))
             UserLock.WriteLine(pID.ToString)
             UserLock.Flush()
+            UserLock.BaseStream.Lock(0, 1)
 
             Select Case sExe
                 Case "MascotDaemon"

@@ -372,6 +372,18 @@ Public Class EngineTests
             Assert.Equal("OK", EngineRun.Task(31).action_response)
         Next
     End Sub
+
+    <Fact>
+    Public Sub A_second_engine_on_the_running_engine_s_app_data_folder_is_told_to_exit()
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\QuasaNix\MascotDaemon\Preferences")
+            key.SetValue("AppDataPath", Path.Combine(m_Run.Folder, "appdata"))
+            Try
+                Assert.True(NeedToExit("MascotDaemonEngine", Process.GetCurrentProcess().Id))
+            Finally
+                key.SetValue("AppDataPath", AppData())
+            End Try
+        End Using
+    End Sub
 End Class
 
 ''' <summary>The engine stops on request over IPC, as MascotServiceHelper (001) asks it to.</summary>
