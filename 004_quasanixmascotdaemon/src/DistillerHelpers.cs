@@ -93,6 +93,7 @@ namespace quasanix.mascot_daemon
                     // on duplicate keys.
                     foreach(mdroDataSourceFormat_e format_ in ((mdroDataSourceFormat_e)format).GetType().GetEnumValues())
                     {
+                        if(!folderMdroFormats_.ContainsKey(format_))
                         folderMdroFormats_.Add(format_, (bool)mdroExtType.GetMethod("IsFileFolder", BindingFlags.Public |
                         BindingFlags.Static).Invoke(null, new object[] { format_ }));
                     }
