@@ -35,8 +35,8 @@ namespace quasanix.mascot_daemon
         /// </summary>
         public void UpdateAdapterSelectedValue()
         {
-            // Throws if nothing is selected.
-            var selectedValue = this.SelectedItem.ToString();
+            // Nothing selected is saved the same as "(none)".
+            var selectedValue = this.SelectedItem == null ? "(none)" : this.SelectedItem.ToString();
             if (selectedValue != "(none)")
             {
                 this.Adapter.SelectedValue = selectedValue;

@@ -39,7 +39,7 @@ namespace CsTests
         }
 
         [Fact]
-        public void MLComboBox_offers_none_first_and_leaves_an_unknown_saved_value_unselected()
+        public void MLComboBox_offers_none_first_and_leaves_an_unknown_saved_value_unselected_which_saves_as_none()
         {
             var adapter = Adapters()[1];
             adapter.SelectedValue = "sometimes";
@@ -47,6 +47,8 @@ namespace CsTests
             {
                 Assert.Equal(new object[] { "(none)", "on", "off" }, box.Items.Cast<object>());
                 Assert.Equal(-1, box.SelectedIndex);
+                box.UpdateAdapterSelectedValue();
+                Assert.Equal("", adapter.SelectedValue);
             }
         }
     }
