@@ -175,6 +175,7 @@ public class ms_distiller_data : ms_errors {
 
   public virtual bool loadXmlStream(string xmlSchemaPath, ms_input_string_stream xmlStream) {
     bool ret = (SwigDerivedClassHasMethod("loadXmlStream", swigMethodTypes14) ? msparserPINVOKE.ms_distiller_data_loadXmlStreamSwigExplicitms_distiller_data(swigCPtr, xmlSchemaPath, ms_input_string_stream.getCPtr(xmlStream)) : msparserPINVOKE.ms_distiller_data_loadXmlStream(swigCPtr, xmlSchemaPath, ms_input_string_stream.getCPtr(xmlStream)));
+    if (msparserPINVOKE.SWIGPendingException.Pending) throw msparserPINVOKE.SWIGPendingException.Retrieve();
     return ret;
   }
 

@@ -145,6 +145,7 @@ public class ms_distiller_master_project : ms_errors {
 
   public virtual bool loadXmlStream(string xmlSchemaPath, ms_input_string_stream xmlStream) {
     bool ret = (SwigDerivedClassHasMethod("loadXmlStream", swigMethodTypes6)) ? msparserPINVOKE.ms_distiller_master_project_loadXmlStreamSwigExplicitms_distiller_master_project(swigCPtr, xmlSchemaPath, ms_input_string_stream.getCPtr(xmlStream)) : msparserPINVOKE.ms_distiller_master_project_loadXmlStream(swigCPtr, xmlSchemaPath, ms_input_string_stream.getCPtr(xmlStream));
+    if (msparserPINVOKE.SWIGPendingException.Pending) throw msparserPINVOKE.SWIGPendingException.Retrieve();
     return ret;
   }
 

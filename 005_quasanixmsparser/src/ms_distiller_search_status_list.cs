@@ -93,6 +93,7 @@ public class ms_distiller_search_status_list : ms_errors {
 
   public bool loadXmlStream(string xmlSchemaPath, ms_input_string_stream xmlStream) {
     bool ret = msparserPINVOKE.ms_distiller_search_status_list_loadXmlStream(swigCPtr, xmlSchemaPath, ms_input_string_stream.getCPtr(xmlStream));
+    if (msparserPINVOKE.SWIGPendingException.Pending) throw msparserPINVOKE.SWIGPendingException.Retrieve();
     return ret;
   }
 
