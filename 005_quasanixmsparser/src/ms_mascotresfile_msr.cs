@@ -119,11 +119,11 @@ public class ms_mascotresfile_msr : ms_mascotresfilebase {
 
   /// <summary>
   /// A zero pointer means no results file for that id, and this returns null. The wrapper built
-  /// here does not own its object, so this class's Dispose never deletes it.
+  /// here does not own its object, so its Dispose never deletes it.
   /// </summary>
   public override ms_mascotresfilebase getResfile(int id) {
     IntPtr cPtr = msparserPINVOKE.ms_mascotresfile_msr_getResfile(swigCPtr, id);
-    ms_mascotresfile_msr ret = (cPtr == IntPtr.Zero) ? null : new ms_mascotresfile_msr(cPtr, false);
+    ms_mascotresfilebase ret = (cPtr == IntPtr.Zero) ? null : new ms_mascotresfilebase(cPtr, false);
     return ret;
   }
 
