@@ -1,5 +1,5 @@
 -- Database of the daemon engine, MariaDB (engine 2, through ODBC).
--- Columns and types follow the row classes of 001_MascotLib; keys are handed out by the code (MAX+1, label).
+-- Columns and types follow the row classes of MascotLib; keys are handed out by the code (MAX+1, label).
 -- Every other column is nullable: inserts name only the fields that are set.
 CREATE TABLE IF NOT EXISTS Mascot_Daemon_Tasks (
   task_UID INT NOT NULL PRIMARY KEY,

@@ -1,6 +1,6 @@
 -- Database of the daemon engine, the embedded engine 5 (the VistaDB stand-in on SQLite).
 -- Dates are TEXT: the code writes them as 'yyyy/MM/dd HH:mm:ss' and reads them back through Convert.
--- Columns and types follow the row classes of 001_MascotLib; keys are handed out by the code (MAX+1, label).
+-- Columns and types follow the row classes of MascotLib; keys are handed out by the code (MAX+1, label).
 -- Every other column is nullable: inserts name only the fields that are set.
 CREATE TABLE IF NOT EXISTS Mascot_Daemon_Tasks (
   task_UID INTEGER NOT NULL PRIMARY KEY,

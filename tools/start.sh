@@ -14,7 +14,7 @@ port=${DAEMON_PORT:-8765}
 run=$(mkdir -p "${DAEMON_RUN:-$here/run}" && cd "${DAEMON_RUN:-$here/run}" && pwd)
 engine=${DAEMON_ENGINE:-2}
 cd "$here"
-[ -f 003_Service/src/bin/Debug/net48/Service.exe ] || dotnet build Daemon.slnx -nologo -v q
+[ -f Service/src/bin/Debug/net48/Service.exe ] || dotnet build Daemon.slnx -nologo -v q
 make -s -C stubs/native
 
 if [ "$engine" = 5 ]; then
@@ -43,10 +43,10 @@ for i in $(seq 1 30); do curl -s "http://127.0.0.1:$port/cgi/client.pl?version" 
 cd "$run"
 if [ -n "${DAEMON_SERVICE:-}" ]; then
   key="$run/registry/LocalMachine/system/currentcontrolset/services/mascotdaemonengine"
-  mkdir -p "$key" && sed "s|@EXE@|$here/003_Service/src/bin/Debug/net48/Service.exe|" "$here/settings/service/values.xml" > "$key/values.xml"
-  mono-service --no-daemon -l:"$run/service.lock" "$here/003_Service/src/bin/Debug/net48/Service.exe"
+  mkdir -p "$key" && sed "s|@EXE@|$here/Service/src/bin/Debug/net48/Service.exe|" "$here/settings/service/values.xml" > "$key/values.xml"
+  mono-service --no-daemon -l:"$run/service.lock" "$here/Service/src/bin/Debug/net48/Service.exe"
 elif [ -n "${DISPLAY:-}" ]; then
-  mono "$here/003_Service/src/bin/Debug/net48/Service.exe" -debug
+  mono "$here/Service/src/bin/Debug/net48/Service.exe" -debug
 else
-  xvfb-run -a mono "$here/003_Service/src/bin/Debug/net48/Service.exe" -debug
+  xvfb-run -a mono "$here/Service/src/bin/Debug/net48/Service.exe" -debug
 fi

@@ -1,5 +1,5 @@
 // Stand-in for the provider of the embedded database engine 5, which can't be had here.
-// It offers only the members that 002_MascotDataAccess calls (VistaDBConnection, VistaDBCommand,
+// It offers only the members that MascotDataAccess calls (VistaDBConnection, VistaDBCommand,
 // VistaDBDataAdapter) and hands every statement on to SQLite through Mono.Data.Sqlite.
 // The engine speaks a T-SQL dialect: "select top N ..." is turned into SQLite's "limit N".
 using System.Data;

@@ -1,5 +1,5 @@
 /* STAND-IN for the Windows folder change notification calls of kernel32 that the engine declares
- * (003 modGlobal.vb) and uses to watch a monitor task's folder (clsJob.MonitorPrep):
+ * (Service modGlobal.vb) and uses to watch a monitor task's folder (clsJob.MonitorPrep):
  *   HANDLE FindFirstChangeNotificationA(LPCSTR path, BOOL watchSubtree, DWORD filter)
  *   BOOL   FindNextChangeNotification(HANDLE h)
  *   BOOL   FindCloseChangeNotification(HANDLE h)

@@ -1,5 +1,5 @@
 /* STAND-IN for mpr (the Windows network-drive library) with the one call the code makes:
- * WNetGetUniversalName (001 UNCPath). Here nothing is a mapped network drive: every local path
+ * WNetGetUniversalName (MascotLib UNCPath). Here nothing is a mapped network drive: every local path
  * answers ERROR_NOT_CONNECTED ("no network name"), as Windows does for a path on a local disk,
  * and the caller then keeps the local path. A null path is ERROR_INVALID_PARAMETER.
  *

@@ -5,7 +5,7 @@ using Xunit;
 
 namespace CsTests
 {
-    /// <summary>Search progress parsing and the accepted file types of a server's mascot.dat (through 005).</summary>
+    /// <summary>Search progress parsing and the accepted file types of a server's mascot.dat (through quasanix.msparser).</summary>
     public class MascotHelpersTests
     {
         [Fact]

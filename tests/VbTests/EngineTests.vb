@@ -21,7 +21,7 @@ Public Class EngineRun
     Private ReadOnly m_Server As Process
 
     Public Sub New()
-        Me.New("003_Service/src", "Service.exe")
+        Me.New("Service/src", "Service.exe")
     End Sub
 
     ''' <summary>The same run with another program of this build as the engine (the Distiller try harness).</summary>
@@ -386,7 +386,7 @@ Public Class EngineTests
     End Sub
 End Class
 
-''' <summary>The engine stops on request over IPC, as MascotServiceHelper (001) asks it to.</summary>
+''' <summary>The engine stops on request over IPC, as MascotServiceHelper (MascotLib) asks it to.</summary>
 Public Class EngineStopTests
     <Fact>
     Public Sub The_running_engine_answers_over_IPC_and_stops_when_asked()

@@ -173,7 +173,7 @@ Public Class SecureEngineRun
     Inherits EngineRun
 
     Public Sub New()
-        MyBase.New("003_Service/src", "Service.exe", "--security")
+        MyBase.New("Service/src", "Service.exe", "--security")
     End Sub
 
     Protected Overrides Sub Configure(ByVal registry As String)
