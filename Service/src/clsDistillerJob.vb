@@ -5,7 +5,7 @@ Imports quasanix.mascot_daemon
 
 ''' <summary>
 ''' The job Service1 creates for every task when the Distiller host is available. It is a clsJob
-''' whose Distiller hooks (clsJob.9.vb: InitialiseDistiller, CreateNewDistillerEntries,
+''' whose Distiller hooks (clsJob.DistillerHooks.vb: InitialiseDistiller, CreateNewDistillerEntries,
 ''' ImportDistiller, ServiceDistiller, UpdateDistillerSearchStatus, DistillerQuantitateInit,
 ''' DistillerQuantitateService, DestroyDistillerObjects) are overridden here; a task without the
 ''' Distiller import filter runs exactly as under clsJob.
