@@ -4,8 +4,8 @@ using System;
 using System.Runtime.InteropServices;
 
 /// <summary>
-/// The rest of the native entry points that the built wrapper classes call (msparserPINVOKE.cs
-/// declares the first of them). Each is named "CSharp_" + its managed name in the native library;
+/// The native entry points that the built wrapper classes call (msparserPINVOKE.cs holds the
+/// exception plumbing and the entry points of the quantitation classes). Each is named "CSharp_" + its managed name in the native library;
 /// a wrapper handle passes as HandleRef, an enum as int.
 /// </summary>
 partial class msparserPINVOKE {
