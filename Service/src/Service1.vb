@@ -158,7 +158,7 @@ Partial Public Class Service1
                             If job.IsLocalTask(False) And (task_status = "running" Or task_status = "paused") Then
                                 Dim peaklistcache As Object = Path.Combine(peak_list_root, uID & " " & task_label)
                                 If Not (Directory.Exists(peaklistcache)) Then
-                                    'ensure that there is a local cache (10.3.2)
+                                    'ensure that there is a local cache
                                     Dim e As Exception = Nothing
                                     Try
                                         Directory.CreateDirectory(peaklistcache)
@@ -451,7 +451,7 @@ Partial Public Class Service1
                     'create the task specific peak list directory
                     Dim peak_list_path = Path.Combine(peak_list_root, String.Format("{0} {1}", .task_UID.Value, .task_label))
                     If Not (Directory.Exists(peak_list_path)) Then
-                        'ensure that there is a local cache (10.3.2)
+                        'ensure that there is a local cache
                         Dim e As Exception = Nothing
                         Try
                             Directory.CreateDirectory(peak_list_path)

@@ -343,7 +343,7 @@ err_Renamed:
     If ext <> "" Then sFile &= "." & ext
 
 
-    'MONMD-372 explores whether peaklists are being overwritten erroneously when
+    'This explores whether peaklists are being overwritten erroneously when
     'remote systems upload them - this could avoid the issue.
     'Note the peak list cache directory name is no longer specific to this executable
     'as it is shared across all executables (Engine, Archive Results utility, Mascot Server 2.8
@@ -404,7 +404,7 @@ err_Renamed:
       Return True
     End If
 
-    'we commented this out, but MDM-851 because we are using it with CGI (and therefore do not
+    'we commented this out, but because we are using it with CGI (and therefore do not
     'require authentication), the CGI response would be empty for successful logins which are
     'no longer using cookies but using session IDs since Mascot 2.0
     If sContent = "" Then

@@ -443,10 +443,9 @@ Partial Friend Class clsJob
 
 				' A mascot_task_id means the file was already submitted. Switching to searching
 				' sends the next pass to SearchRunning, so the search is not submitted twice.
-				If (GetFieldOrDefault(t_CurrentFile.mascot_task_id, "") <> "") Then '#3 IN KEY DECISION
+				If (GetFieldOrDefault(t_CurrentFile.mascot_task_id, "") <> "") Then
 
 					'search has previously been submitted before the daemon restarted. we will require the search title later when parsing the peaklist. This is off-key
-					'(task number 4 in key decision)
 
 					' Reset this in case it was left set
 					merge_data_files = False
@@ -461,14 +460,12 @@ Partial Friend Class clsJob
 					Exit Sub
 				End If
 
-				'task number 5 in key decision
 				sFormat = ""
 				' set up the peak list path (and any filters that are required)
 				' If we are doing a repeat search (and require filtered queries) then set filtered_pkl path.
 				my_intermediate = GetFieldOrDefault(t_CurrentFile.intermediate, "")
 				If my_intermediate <> "" Then
 
-					'task number 18 in key decision
 					If Left(my_intermediate, 2) = "--" Then
 						upload_path = ""
 						upload_content = my_intermediate
@@ -488,9 +485,7 @@ Partial Friend Class clsJob
 						End If
 					End If
 
-					'task number 16 in key decision
 					Select Case import_filter
-						'task number 6 in key decision
 						Case "--- None ---"
 							If upload_path > "" Then
 
@@ -503,7 +498,6 @@ Partial Friend Class clsJob
 							Else
 								upload_path = my_data_path
 							End If
-							'task number 7 in key decision
 						Case "Mascot Distiller"
 							If Not InitialiseDistiller() Then
 								g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Pausing task because of Distiller problem", t_CurrentResult)
@@ -527,8 +521,7 @@ Partial Friend Class clsJob
 
 							End If
 
-							'#11  in key decision
-							If t_CurrentFile.sample_number.Value <> 0 AndAlso upload_path = "" Then '' got here from 10 in key decision
+							If t_CurrentFile.sample_number.Value <> 0 AndAlso upload_path = "" Then
 
 								' True ends this pass here. False releases the Distiller objects
 								' and continues with whatever upload_path now holds.
@@ -539,7 +532,6 @@ Partial Friend Class clsJob
 
 							End If
 						Case Else
-							' task number 12 in key decision
 							If upload_path = "" Then
 
 								If ImportGeneric(-1) Then
@@ -552,7 +544,6 @@ Partial Friend Class clsJob
 				End If
 			End If
 
-			'17
 			If merge_data_files Then
 
 				' Files being merged are not submitted one by one. The row is saved and the pass
@@ -570,7 +561,6 @@ Partial Friend Class clsJob
 
 				Exit Sub
 			End If
-			'13
 			bAllOK = False
 			If upload_content > "" Then
 				bAllOK = True
@@ -583,7 +573,7 @@ Partial Friend Class clsJob
 				End If
 			End If
 
-			'14 in key decision (monitor tasks only)
+			'monitor tasks only
 			If Not bAllOK Then
 				If (GetFieldOrDefault(t_CurrentFile.intermediate, "")) <> "" Then
 					'Keep retrying the same search. We may be doing tag replace or other conditional search
@@ -629,7 +619,6 @@ Partial Friend Class clsJob
 				End If
 			End If
 
-			'16
 			MakeMime()
 
 			' End of preformatting 

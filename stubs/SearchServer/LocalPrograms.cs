@@ -1,5 +1,5 @@
 // Stand-in for the search server (part of stubs/SearchServer, see Program.cs for the protocol):
-// the three programs of a "local install" (the engine's local execution, job 14). They are
+// the three programs of a "local install" (the engine's local execution). They are
 // SearchServer.exe copied as x-cgi/ms-status.exe, bin/ms-searchcontrol.exe and cgi/nph-mascot.exe, and
 // find the state folder they share with the running server in <installDir>/state-folder.txt.
 using System;

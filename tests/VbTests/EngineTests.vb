@@ -289,7 +289,7 @@ Public Class EngineRun
 End Class
 
 ''' <summary>
-''' The engine's jobs of issue 5, each run by the engine process on input made for it and checked
+''' The engine's jobs, each run by the engine process on input made for it and checked
 ''' in the database and the log it writes.
 ''' </summary>
 Public Class EngineTests

@@ -4,7 +4,7 @@ Imports MascotLib
 Imports MascotLib.Utilities
 
 ''' <summary>
-''' Jobs 8 and 9 of the plan on the engine run of EngineRun: data import through the external
+''' On the engine run of EngineRun: data import through the external
 ''' converter of settings/appdata/daemon_di_utils.xml (the stand-in of stubs/Converter, its path the
 ''' registry preference named like the filter), per-task filter fields, and merged searches.
 ''' </summary>

@@ -5,7 +5,7 @@ Imports MascotLib
 Imports MascotLib.Utilities
 
 ''' <summary>
-''' Items 5–10 of issue 6 on engine runs of EngineRun: user commands, results (export, a failed
+''' On engine runs of EngineRun: user commands, results (export, a failed
 ''' search's error text), event logging, security, local execution and engine 5, each on tasks and
 ''' files made for the test and checked in the database, the log and the files the programs write.
 ''' </summary>
@@ -208,7 +208,7 @@ Public Class SecureEngineRun
     End Function
 End Class
 
-''' <summary>Item 8: login, session id, permission to use the daemon, searching as another user.</summary>
+''' <summary>Login, session id, permission to use the daemon, searching as another user.</summary>
 Public Class SecurityTests
     Implements IClassFixture(Of SecureEngineRun)
 
@@ -278,7 +278,7 @@ Public Class SecurityTests
 End Class
 
 ''' <summary>
-''' Item 9: with CommandLineMode AutoDetect (the engine's default) and the stand-in's local install
+''' With CommandLineMode AutoDetect (the engine's default) and the stand-in's local install
 ''' registered under MonitorFolder, a search is piped to the install's cgi program, with the session
 ''' of the secured stand-in, and polled over HTTP as usual.
 ''' </summary>
@@ -344,7 +344,7 @@ Public Class Engine5Run
     End Function
 End Class
 
-''' <summary>Item 10: the batch search on engine 5.</summary>
+''' <summary>The batch search on engine 5.</summary>
 Public Class Engine5Tests
     Implements IClassFixture(Of Engine5Run)
 

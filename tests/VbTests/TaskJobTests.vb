@@ -3,7 +3,7 @@ Imports MascotDataAccess
 Imports MascotLib
 
 ''' <summary>
-''' The engine's task kinds of issue 6, items 1–4 (timed and "after" tasks, monitor tasks, follower
+''' The engine's task kinds (timed and "after" tasks, monitor tasks, follower
 ''' tasks and follow-up, search parameters from the parameters table), each run by the engine
 ''' process of the EngineRun fixture on input made for it.
 ''' </summary>
@@ -206,7 +206,7 @@ Public Class ParFileEngineRun
     End Sub
 End Class
 
-''' <summary>Item 4 with ParametersFromFile=1: parameter_set is the path of a KEY=value file.</summary>
+''' <summary>Search parameters with ParametersFromFile=1: parameter_set is the path of a KEY=value file.</summary>
 Public Class ParFileTaskTests
     Implements IClassFixture(Of ParFileEngineRun)
 
