@@ -72,7 +72,7 @@ Partial Class clsJob
                 If hWatched = 1 Then
                     hWatched = 0
                 End If
-                If hWatched = -1 Then
+                If hWatched = INVALID_HANDLE_VALUE Then
                     hWatched = 0
                 End If
             End If
@@ -101,7 +101,7 @@ Partial Class clsJob
                                 ' 1/1/2001 1:01:01 AM marks a row as never due. Every selection
                                 ' loop skips rows at or before it, so with new_files_only the
                                 ' files found on the first run are recorded but never searched.
-                                .next_action = #1/1/2001 1:01:01 AM#
+                                .next_action = dtYearZero
                             Else
                                 .next_action = Now
                                 If IO.Directory.Exists(chosen_file) Then
@@ -147,7 +147,7 @@ Partial Class clsJob
                         .task_UID = uID
                         .file_name = file_name
                         If FirstTime And new_files_only Then
-                            .next_action = #1/1/2001 1:01:01 AM#
+                            .next_action = dtYearZero
                         Else
                             .next_action = Now
                             If IO.Directory.Exists(chosen_file) Then
@@ -181,7 +181,7 @@ TableEnd:
             ' OADate values count in days, so this sets a default next action one day ahead.
             next_class_action = Date.FromOADate(Now.ToOADate + 1)
             For Each nDataFile In the_files
-                If nDataFile.next_action.Value > #1/1/2001 1:01:01 AM# Then
+                If nDataFile.next_action.Value > dtYearZero Then
                     Dim tNow = Date.Now
                     Dim tCheck = tNow
                     If nDataFile.size_checked.HasValue Then
@@ -237,7 +237,7 @@ ExitPrep:
             the_files.SortString = "next_action asc"
             the_files.Reload()
             For Each nDataFile In the_files
-                If nDataFile.next_action > #1/1/2001 1:01:01 AM# Then
+                If nDataFile.next_action > dtYearZero Then
                     ' Rows with a cached intermediate or peak list need no raw file on disk.
                     If GetFieldOrDefault(nDataFile.intermediate, "") > "" Or GetFieldOrDefault(nDataFile.peak_list, "") > "" Then
                         next_class_action = nDataFile.next_action
@@ -258,7 +258,7 @@ ExitPrep:
                         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1156) " & nDataFile.file_name & " does not exist", False)
                         ' A missing file is parked with the never-due date so it is not picked
                         ' again.
-                        nDataFile.next_action = #1/1/2001 1:01:01 AM#
+                        nDataFile.next_action = dtYearZero
                         If TryToUpdateRow(the_files, nDataFile) = False Then
                             ' A failed update returns False and leaves next_class_action one day
                             ' ahead, without the follower_action_delay cap.
@@ -297,7 +297,7 @@ TableEnd:
             the_files.SortString = "next_action asc"
             the_files.Reload()
             For Each nDataFile In the_files
-                If nDataFile.next_action > #1/1/2001 1:01:01 AM# Then
+                If nDataFile.next_action > dtYearZero Then
                     If import_filter = "ABSciexMSDC" And Right$(UCase$(nDataFile.file_name), 5) <> ".WIFF" Then
                         bSuccess = True
                         ' next_class_action is only set when a file is chosen. Otherwise it keeps
@@ -312,7 +312,7 @@ TableEnd:
                         Exit For
                     Else
                         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1157) " & nDataFile.file_name & " does not exist or is empty", False)
-                        nDataFile.next_action = #1/1/2001 1:01:01 AM#
+                        nDataFile.next_action = dtYearZero
                         If TryToUpdateRow(the_files, nDataFile) = False Then
                             GoTo TableEnd
                         End If

@@ -346,7 +346,7 @@ Partial Friend Class clsJob
         End If
 
         If upload_path = "" Then
-            t_CurrentFile.next_action = #1/1/2001 1:01:01 AM#
+            t_CurrentFile.next_action = dtYearZero
             Using oCn As MascotDBConnection = New MascotDBConnection(strADOConnect, iOdbcDbEngine)
                 If Not TryToUpdateRow(New DaemonFileTable(oCn, uID), t_CurrentFile) Then
                     ServiceGeneric = AbandonGeneric()

@@ -410,8 +410,8 @@ Partial Friend Class clsJob
 
 							.task_UID = uID
 							.input_data_file = UNCPath.GetUNCPath(my_data_path).UNCName
-							.returned = #1/1/2001 1:01:01 AM#
-							.submitted = #1/1/2001 1:01:01 AM#
+							.returned = dtYearZero
+							.submitted = dtYearZero
 							If auto_print Then
 								.auto_print = True
 							Else
@@ -548,7 +548,7 @@ Partial Friend Class clsJob
 
 				' Files being merged are not submitted one by one. The row is saved and the pass
 				' ends.
-				t_CurrentFile.next_action = #1/1/2001 1:01:01 AM#
+				t_CurrentFile.next_action = dtYearZero
 				Using _dbc As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
 					If Not TryToUpdateRow(New DaemonFileTable(_dbc, uID), t_CurrentFile) Then
 						merge_data_files = False
@@ -588,7 +588,7 @@ Partial Friend Class clsJob
 							g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1145) No output from " & import_filter_description & " (check parameters)", t_CurrentResult)
 					End Select
 				End If
-				t_CurrentFile.next_action = #1/1/2001 1:01:01 AM#
+				t_CurrentFile.next_action = dtYearZero
 				Using _dbc As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
 					If Not TryToUpdateRow(New DaemonFileTable(_dbc, uID), t_CurrentFile) Then
 						g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Pausing task because of a task database problem", t_CurrentResult)

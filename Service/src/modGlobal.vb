@@ -222,7 +222,7 @@ Module modGlobal
             End If
             'Set up the defaults
             InetTimeOut = 300
-            InetAccessType = 0
+            InetAccessType = MascotLib.daemonInetAccessType.NoProxy
             InetProxy = ""
             InetProtocolMinor = 0
             myAppDataPath = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "QuasaNix", "Mascot Daemon")
@@ -241,7 +241,7 @@ Module modGlobal
 
             insight_integration = 0 ' Default is no Insight integration - only export mgf
             use_batch_mode = 1  ' Assume batch mode is available in the Mascot server 
-            command_line_mode = 1
+            command_line_mode = daemonCommandLineMode.AutoDetect
             peak_list_encoding = System.Text.Encoding.Default.CodePage
 
             'parse in the settings from the registry 
@@ -339,7 +339,7 @@ Module modGlobal
 
             'construct the connecting string from the ODBC parameters
             iOdbcDbEngine = od.engine
-            If iOdbcDbEngine = 5 Then
+            If iOdbcDbEngine = MascotDataAccess.MascotDBConnection.eDbEngine.VistaDB Then
                 Dim vistaDBconnectionString As New System.Text.StringBuilder
                 vistaDBconnectionString.Append("data source='")
                 vistaDBconnectionString.Append(od.database)
