@@ -18,7 +18,7 @@ Partial Friend Class clsJob
         Dim wait, halt As Boolean
         Dim return_code, pos As Integer
         Dim vals As String()
-        Dim line As String
+        Dim result_file_name As String
         Dim second_ptr, outfile_ptr As Short
         Dim errmsg As String
         Dim parameters As String = String.Empty
@@ -102,14 +102,14 @@ Partial Friend Class clsJob
 
                         outfile_ptr = InStrRev(filename, "/")
                         If outfile_ptr > 0 Then
-                            line = Right(filename, Len(filename) - outfile_ptr)
+                            result_file_name = Right(filename, Len(filename) - outfile_ptr)
                         Else
-                            line = filename
+                            result_file_name = filename
                         End If
 
                         pos = InStr(1, cmd, "<resultfilename>", CompareMethod.Text)
                         If pos > 0 Then
-                            cmd = Left(cmd, pos - 1) & line & Right(cmd, Len(cmd) - pos + 1 - Len("<resultfilename>"))
+                            cmd = Left(cmd, pos - 1) & result_file_name & Right(cmd, Len(cmd) - pos + 1 - Len("<resultfilename>"))
                         End If
 
 
@@ -159,12 +159,12 @@ Partial Friend Class clsJob
                     ' extract the unquoted command
                     second_ptr = InStr(2, cmd, " ", CompareMethod.Text)
                     If (second_ptr > 0) And (second_ptr < Len(cmd)) Then
-                        Dim vtmp = Split(cmd, " ", 2, CompareMethod.Text)
-                        If Len(Trim(vtmp(0))) > 0 Then
-                            cmd = Trim(vtmp(0))
+                        Dim cmd_parts = Split(cmd, " ", 2, CompareMethod.Text)
+                        If Len(Trim(cmd_parts(0))) > 0 Then
+                            cmd = Trim(cmd_parts(0))
                         End If
-                        If Len(Trim(vtmp(1))) > 0 Then
-                            parameters = Trim(vtmp(1))
+                        If Len(Trim(cmd_parts(1))) > 0 Then
+                            parameters = Trim(cmd_parts(1))
                         End If
                     End If
                 End If
@@ -194,7 +194,7 @@ Partial Friend Class clsJob
         '
         Dim no_space As Boolean = False
         Dim print_if_empty As Boolean = False
-        Dim bp As String
+        Dim arg_separator As String
         Dim v As String
         Dim s As String
 
@@ -234,12 +234,12 @@ Partial Friend Class clsJob
                     ' with no space in between (internal default is they
                     ' have a space in between)
                     ' Or there is no param
-                    bp = ""
+                    arg_separator = ""
                 Else
                     ' Has a param, separated by a space
-                    bp = " "
+                    arg_separator = " "
                 End If
-                s = " " & node.Attributes.GetNamedItem("arg").Value & bp & sValue
+                s = " " & node.Attributes.GetNamedItem("arg").Value & arg_separator & sValue
             End If
         End If
         GenericArgString = s

@@ -8,7 +8,7 @@ Partial Class clsJob
     Protected Function MonitorPrep() As Boolean
         Dim bSuccess As Boolean
         Dim file_name As String
-        Dim head_files = New StringDictionary
+        Dim monitor_folders = New StringDictionary
         Dim file_size As Integer
         Dim chosen_file As String
         Dim watch_path As String
@@ -78,11 +78,11 @@ Partial Class clsJob
             End If
             ' Build a list of all files in the directory that match the filter
             If InStr(monitor_directory, "*") > 0 Or InStr(monitor_directory, "?") > 0 Then
-                ExpandFolder(monitor_directory & DirSepChar & "*", head_files)
+                ExpandFolder(monitor_directory & DirSepChar & "*", monitor_folders)
             Else
-                head_files.Add(monitor_directory, monitor_directory)
+                monitor_folders.Add(monitor_directory, monitor_directory)
             End If
-            For Each chosen_file In head_files.Values
+            For Each chosen_file In monitor_folders.Values
                 FindFile(chosen_file, monitor_filename, monitor_list, new_file_list, sub_directories, DataFileIsFolder())
             Next chosen_file
             ' In this branch an existing row is looked up before one is added, so a file already
@@ -224,7 +224,7 @@ ExitPrep:
     End Function
     Protected Function FollowerPrep() As Boolean
         Dim bSuccess As Boolean
-        On Error GoTo sub_exit
+        On Error GoTo ErrorHandler
         Dim strError As String
 
         bSuccess = False
@@ -274,7 +274,7 @@ ExitPrep:
         FirstTime = False
         GoTo TableEnd
 
-sub_exit:
+ErrorHandler:
         strError = "(MDS1030) " & Err.Number & ": " & Err.Description
         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", strError, False)
         ' After an error, the next try comes after follower_action_delay seconds instead of a day.
@@ -285,7 +285,7 @@ TableEnd:
     End Function
     Protected Function BatchPrep() As Boolean
         Dim bSuccess As Boolean
-        On Error GoTo sub_exit
+        On Error GoTo ErrorHandler
         Dim strError As String
 
         Console.WriteLine(Now & " " & uID & " Enter BatchPrep")
@@ -323,7 +323,7 @@ TableEnd:
         FirstTime = False
         GoTo TableEnd
 
-sub_exit:
+ErrorHandler:
         strError = "(MDS1031) " & Err.Number & ": " & Err.Description
         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", strError, False)
 
@@ -344,14 +344,14 @@ TableEnd:
     End Function
     Protected Sub MakeMime()
         Dim strError As String
-        Dim strSwap() As String
+        Dim tag_parts() As String
         Dim InStrIdx As Integer
         Dim strMimeBuf As text.StringBuilder
         strMimeBuf = New text.StringBuilder
 
         Console.WriteLine(Now & " " & uID & " Enter MakeMime")
 
-        On Error GoTo sub_exit
+        On Error GoTo ErrorHandler
 
         With t_CurrentFile
             If .file_comment Is Nothing Then
@@ -373,17 +373,17 @@ TableEnd:
             my_search_title = ""
         End If
 
-        For Each node In tag_list
+        For Each tag_entry In tag_list
             ' Each tag entry is a placeholder and its value joined by Chr(0). Only the first
             ' case-insensitive match is replaced. For example, "ab<T>cd" with "<T>"+Chr(0)+"42"
             ' gives "ab42cd". Tags apply in list order, so text inserted by one tag can be matched
             ' by a later one.
-            strSwap = Split(node, Chr(0))
-            InStrIdx = InStr(1, my_search_title, strSwap(0), CompareMethod.Text)
+            tag_parts = Split(tag_entry, Chr(0))
+            InStrIdx = InStr(1, my_search_title, tag_parts(0), CompareMethod.Text)
             If InStrIdx > 0 Then
-                my_search_title = Left$(my_search_title, InStrIdx - 1) & strSwap(1) & Right$(my_search_title, Len(my_search_title) - InStrIdx + 1 - Len(strSwap(0)))
+                my_search_title = Left$(my_search_title, InStrIdx - 1) & tag_parts(1) & Right$(my_search_title, Len(my_search_title) - InStrIdx + 1 - Len(tag_parts(0)))
             End If
-        Next node
+        Next tag_entry
         ' Only the first <datafilename> is replaced, and the same holds for the placeholders
         ' below.
         InStrIdx = InStr(1, my_search_title, "<datafilename>", CompareMethod.Text)
@@ -451,7 +451,7 @@ TableEnd:
         Exit Sub
 
 ' On an error strMime keeps its previous value, because the assignment above is skipped.
-sub_exit:
+ErrorHandler:
         strError = "(MDS1034) " & Err.Number & ": " & Err.Description
         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, strError, t_CurrentResult)
     End Sub

@@ -188,7 +188,7 @@ Partial Friend Class clsJob
             Try
                 ' Reading Id throws if no process is associated, so this confirms that the launch
                 ' really happened.
-                Dim test As Integer = m_GenericProc.Id
+                Dim launchedPid As Integer = m_GenericProc.Id
             Catch ex As Exception
                 g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1104) Failed to launch " & import_filter_description, t_CurrentResult)
                 Exit Function

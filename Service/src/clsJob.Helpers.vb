@@ -16,11 +16,11 @@ Partial Friend Class clsJob
     ''' </summary>
     ''' <remarks>checks for ',' separated values in a two column file.  The selected column is specified by MASS</remarks>
 
-    Dim sDataLine As String, my_storage() As Single, iDelimiter As Short
-    Dim LB As Short
-    Dim iFileHnd As Short, i As Short
+    Dim sDataLine As String, stop_masses() As Single, iMassColumn As Short
+    Dim stop_mass_count As Short
+    Dim iLine As Short, i As Short
     Dim fMass As Single, fTol As Single
-    Dim terms() As String, sTerm As String
+    Dim terms() As String, sTolUnit As String
     Dim flg_FilterOut As Boolean, sEOL As String
     Dim sMsg As String
 
@@ -31,14 +31,14 @@ Partial Friend Class clsJob
       'determine whether we can use mono or average mass
       sDataLine = "MASS"
       If UCase(GetSearchParameterValue(sDataLine, sData)) = "MONOISOTOPIC" Then
-        iDelimiter = 0
+        iMassColumn = 0
       Else
-        iDelimiter = 1
+        iMassColumn = 1
       End If
 
       'increment the array prior to use
-      ReDim my_storage(100)
-      LB = 0
+      ReDim stop_masses(100)
+      stop_mass_count = 0
 
       Using tr As TextReader = New StreamReader(Path.Combine(myAppDataPath, "Mascot_Daemon_PMF_stop_masses.txt"))
         sDataLine = tr.ReadLine()
@@ -50,11 +50,11 @@ Partial Friend Class clsJob
             If IsArray(terms) Then
               If UBound(terms) = 1 Then
                 'pres!
-                my_storage(LB) = Val(Trim(terms(iDelimiter)))
-                LB += 1
+                stop_masses(stop_mass_count) = Val(Trim(terms(iMassColumn)))
+                stop_mass_count += 1
 
-                If LB > UBound(my_storage) Then
-                  ReDim Preserve my_storage(LB + 100)
+                If stop_mass_count > UBound(stop_masses) Then
+                  ReDim Preserve stop_masses(stop_mass_count + 100)
                 End If
               End If
             End If
@@ -63,16 +63,16 @@ Partial Friend Class clsJob
           sDataLine = tr.ReadLine()
         Loop
         tr.Close()
-        'decrement LB
-        If LB = 0 Then Exit Sub
-        ReDim Preserve my_storage(LB - 1)
+        'decrement stop_mass_count
+        If stop_mass_count = 0 Then Exit Sub
+        ReDim Preserve stop_masses(stop_mass_count - 1)
 
         'filter the peaklist against the masses
         'first load the tolerance data
         sDataLine = "TOL"
         fTol = CSng(GetSearchParameterValue(sDataLine, sData))
         sDataLine = "TOLU"
-        sTerm = GetSearchParameterValue(sDataLine, sData).ToUpper
+        sTolUnit = GetSearchParameterValue(sDataLine, sData).ToUpper
 
         'parse through each line of the rest of the peaklist data
         If InStr(sData, vbCrLf) Then sEOL = vbCrLf Else sEOL = vbLf
@@ -81,21 +81,21 @@ Partial Friend Class clsJob
 
         If IsArray(terms) Then
 
-          For iFileHnd = 0 To UBound(terms)
+          For iLine = 0 To UBound(terms)
             flg_FilterOut = False
-            fMass = Val(terms(iFileHnd))
+            fMass = Val(terms(iLine))
             If fMass > 0 Then
-              For i = 0 To LB - 1
-                If Math.Abs(fMass - my_storage(i)) <= tolVal(fTol, sTerm, fMass) Then
+              For i = 0 To stop_mass_count - 1
+                If Math.Abs(fMass - stop_masses(i)) <= tolVal(fTol, sTolUnit, fMass) Then
                   flg_FilterOut = True
                   Exit For
                 End If
               Next i
             End If
             If Not flg_FilterOut Then
-              sData &= terms(iFileHnd) & sEOL
+              sData &= terms(iLine) & sEOL
             End If
-          Next iFileHnd
+          Next iLine
 
         End If
       End Using
@@ -116,10 +116,10 @@ Partial Friend Class clsJob
 
     ' Find parameterName among the search settings
     ' NOTE: If there is a peak list, there will be \r\n between search settings
-    Dim drow As Integer, EOL As String, eqrow As Integer, sentrow As Integer
+    Dim name_pos As Integer, EOL As String, equals_pos As Integer, line_end_pos As Integer
     Dim sMsg As String
 
-    On Error GoTo err_Renamed
+    On Error GoTo ErrorHandler
 
     GetSearchParameterValue = ""
 
@@ -131,47 +131,47 @@ Partial Friend Class clsJob
       EOL = ""
     End If
 
-    drow = InStr(1, sData, EOL & parameterName & "=", CompareMethod.Text)
-    If drow = 0 Then
+    name_pos = InStr(1, sData, EOL & parameterName & "=", CompareMethod.Text)
+    If name_pos = 0 Then
       ' Setting could be the first setting, with no preceding \r\n
-      drow = InStr(1, sData, parameterName & "=", CompareMethod.Text)
-      If drow <> 1 Then
-        drow = 0
+      name_pos = InStr(1, sData, parameterName & "=", CompareMethod.Text)
+      If name_pos <> 1 Then
+        name_pos = 0
       End If
     End If
-    If drow > 0 Then
-      eqrow = InStr(drow, sData, "=", CompareMethod.Text)
-      sentrow = InStr(eqrow, sData, EOL, CompareMethod.Text)
-      If sentrow = 0 Then
+    If name_pos > 0 Then
+      equals_pos = InStr(name_pos, sData, "=", CompareMethod.Text)
+      line_end_pos = InStr(equals_pos, sData, EOL, CompareMethod.Text)
+      If line_end_pos = 0 Then
         'EOF - last setting has no EOL after it
-        sentrow = Len(sData) + 1
+        line_end_pos = Len(sData) + 1
       End If
       'get the part between "=" and the next \r\n,
-      GetSearchParameterValue = sData.Substring(eqrow, sentrow - eqrow - 1)
+      GetSearchParameterValue = sData.Substring(equals_pos, line_end_pos - equals_pos - 1)
     Else
-      drow = InStr(1, strMimeProto, "Content-Disposition: form-data; name=""" & parameterName & """", CompareMethod.Text)
-      If drow = 0 Then
+      name_pos = InStr(1, strMimeProto, "Content-Disposition: form-data; name=""" & parameterName & """", CompareMethod.Text)
+      If name_pos = 0 Then
         Exit Function
       End If
 
-      drow = InStr(drow, strMimeProto, vbCrLf, CompareMethod.Text) + 4
-      If drow = 0 Then
+      name_pos = InStr(name_pos, strMimeProto, vbCrLf, CompareMethod.Text) + 4
+      If name_pos = 0 Then
         Exit Function
       End If
 
-      sentrow = InStr(drow, strMimeProto, vbCrLf, CompareMethod.Text)
+      line_end_pos = InStr(name_pos, strMimeProto, vbCrLf, CompareMethod.Text)
 
 
-      If sentrow = 0 Then
+      If line_end_pos = 0 Then
         Exit Function
       Else
-        GetSearchParameterValue = Mid(strMimeProto, drow, sentrow - drow)
+        GetSearchParameterValue = Mid(strMimeProto, name_pos, line_end_pos - name_pos)
       End If
     End If
 
     Exit Function
 
-err_Renamed:
+ErrorHandler:
     sMsg = "(MDS1040) " & Err.Number & ": " & Err.Description
     g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
 
@@ -187,9 +187,9 @@ err_Renamed:
     'new_file_list and monitor_list are dictionaries with full file paths as keys
     'new_file_list serves as a cache to prevent multiple searches for the same file
 
-    Dim sFound As String, tempValue As String, sMsg As String
+    Dim sFound As String, found_path As String, sMsg As String
 
-    On Error GoTo err_Renamed
+    On Error GoTo ErrorHandler
 
     If Right(sFol, 1) <> DirSepChar Then sFol &= DirSepChar
 
@@ -203,14 +203,14 @@ err_Renamed:
     End If
     Do While sFound <> ""
 
-      tempValue = Path.Combine(sFol, sFound)
+      found_path = Path.Combine(sFol, sFound)
       If ((FindFolders And sFound <> "." And sFound <> "..") _
-        And ((GetAttr(tempValue) And FileAttribute.Directory) _
+        And ((GetAttr(found_path) And FileAttribute.Directory) _
         = FileAttribute.Directory)) _
         Or Not FindFolders Then
         FindFile += 1
-        If Not monitor_list.ContainsKey(tempValue) Then
-          new_file_list.Add(tempValue, tempValue)
+        If Not monitor_list.ContainsKey(found_path) Then
+          new_file_list.Add(found_path, found_path)
         End If
 
       End If
@@ -234,7 +234,7 @@ err_Renamed:
 Get_Out:
     Exit Function
 
-err_Renamed:
+ErrorHandler:
     sMsg = "(MDS1058) " & Err.Number & ": " & Err.Description
     g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
   End Function
@@ -280,19 +280,19 @@ err_Renamed:
     'returns the size of the file (in bytes) if either found or filename is valid
     'return 0 if neither
     Dim file_list As MascotLib.StringDictionary = New MascotLib.StringDictionary, folder_list As MascotLib.StringDictionary = New MascotLib.StringDictionary
-    Dim num_found As Integer = 0, sMsg As String, hnd As Short
-    Dim key As String, FileNotFound As Short = 1
+    Dim total_size As Integer = 0, sMsg As String, hnd As Short
+    Dim key As String, size_sign As Short = 1
     If Directory.Exists(filename) Then
       Try
         FindFile(filename, "*", folder_list, file_list, True, False)
-        num_found = TruncateLong(GetFolderSize(filename, True))
+        total_size = TruncateLong(GetFolderSize(filename, True))
       Catch exErr As Exception
         g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, filename, "(MDS1178) " & exErr.Message, t_CurrentResult)
         Exit Function
       End Try
     ElseIf File.Exists(filename) Then
       file_list.Add(filename, filename)
-      num_found = TruncateLong(New FileInfo(filename).Length)
+      total_size = TruncateLong(New FileInfo(filename).Length)
     Else
       'file doesn't exist and we can't find it - bomb.
       Exit Function
@@ -304,7 +304,7 @@ err_Renamed:
         FileOpen(hnd, key, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
         FileClose(hnd)
         If Err.Number <> 0 Then
-          FileNotFound = -1
+          size_sign = -1
           Exit For
 
         End If
@@ -312,10 +312,10 @@ err_Renamed:
     Catch exErr As Exception
       sMsg = "(MDS1066) " & exErr.Message
       g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, filename, sMsg, t_CurrentResult)
-      Return num_found
+      Return total_size
     End Try
 
-    Return num_found * FileNotFound
+    Return total_size * size_sign
 
   End Function
 
@@ -381,7 +381,7 @@ err_Renamed:
     Dim UserAgentString As String
     Dim response_lines() As String, response_line As String
 
-    On Error GoTo err_Renamed
+    On Error GoTo ErrorHandler
 
     If action = "login" Then
       params = "display=nothing" & "&onerrdisplay=nothing" & "&action=login" & "&username=" & System.Uri.EscapeDataString(sUsername) & "&password=" & System.Uri.EscapeDataString(sPassword)
@@ -473,7 +473,7 @@ err_Renamed:
 Exit_Function:
     Exit Function
 
-err_Renamed:
+ErrorHandler:
     sMsg = "(MDS1078) " & Err.Number & ": " & Err.Description
     g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
     Return True
@@ -486,7 +486,7 @@ err_Renamed:
     Dim sResponseNewline As String
     Dim sList() As String, terms() As String, i As Short
 
-    On Error GoTo err_Renamed
+    On Error GoTo ErrorHandler
 
     GetSpoofList = False
 
@@ -540,7 +540,7 @@ err_Renamed:
 Get_Out:
     Exit Function
 
-err_Renamed:
+ErrorHandler:
     Dim sMsg As String
     sMsg = "(MDS1079) " & Err.Number & ": " & Err.Description
     g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
@@ -558,7 +558,7 @@ err_Renamed:
     sessionID = ""
     Dim sMsg As String
 
-    On Error GoTo err_Renamed
+    On Error GoTo ErrorHandler
     myMascotSecurityEnabled = False
 
     If Try2GetSessionID(myMascotServerUrl, "", "", "issecuritydisabled") Then
@@ -604,7 +604,7 @@ Login_Failed:
 Get_Out:
     Exit Function
 
-err_Renamed:
+ErrorHandler:
     sMsg = "(MDS1080) " & Err.Number & ": " & Err.Description
     g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, " ", sMsg, False)
     Return False

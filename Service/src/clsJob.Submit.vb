@@ -8,29 +8,29 @@ Imports MascotLib
 Partial Friend Class clsJob
 
     Protected Sub SubmitSearch()
-        Dim b() As String
-        Dim strParse As String
+        Dim pair() As String
+        Dim line_break As String
         Dim ServerMessage As String
         Dim i As Short
-        Dim a As String = ""
-        Dim myArray() As String
+        Dim action_string As String = ""
+        Dim reply_lines() As String
         Dim keyword As String
         Dim keyvalue As String
-        Dim AtLeastOneFile As Boolean = True
+        Dim bNoData As Boolean = True
 
         Console.WriteLine("" & Now & " " & uID & " Enter SubmitSearch")
 
-        ' AtLeastOneFile stays True unless there is inline content or a non-empty file at
+        ' bNoData stays True unless there is inline content or a non-empty file at
         ' upload_path.
         If upload_content = "" Then
             If (File.Exists(upload_path)) Then
-                If (New FileInfo(upload_path).Length > 0) Then AtLeastOneFile = False
+                If (New FileInfo(upload_path).Length > 0) Then bNoData = False
             End If
         Else
-            AtLeastOneFile = False
+            bNoData = False
         End If
 
-        If strMime = "" Or AtLeastOneFile Then
+        If strMime = "" Or bNoData Then
             Dim msg As String = "(MDS1158) No data to upload"
             g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, msg, t_CurrentResult)
             my_job_searching = False
@@ -53,13 +53,13 @@ Partial Friend Class clsJob
                 Using readerPeakList As New StreamReader(upload_path, System.Text.Encoding.GetEncoding(peak_list_encoding), True, 4096)
                     ' In VB this array holds 4097 chars.
                     Dim block(4096) As Char
-                    Dim bytesRead As Integer = readerPeakList.Read(block, 0, block.Length)
-                    Do While bytesRead > 0
+                    Dim charsRead As Integer = readerPeakList.Read(block, 0, block.Length)
+                    Do While charsRead > 0
                         ' ContentLength must equal the bytes the writer will send, so each block
                         ' is counted as UTF-8 bytes (the writer re-encodes to UTF-8 without a
                         ' BOM), not as file bytes or characters.
-                        peakListSize = peakListSize + System.Text.Encoding.UTF8.GetBytes(block, 0, bytesRead).Length
-                        bytesRead = readerPeakList.Read(block, 0, block.Length)
+                        peakListSize = peakListSize + System.Text.Encoding.UTF8.GetBytes(block, 0, charsRead).Length
+                        charsRead = readerPeakList.Read(block, 0, block.Length)
                     Loop
                 End Using
                 ' The body is the header, the peak list and the tail, all in UTF-8 bytes. For
@@ -81,25 +81,25 @@ Partial Friend Class clsJob
         If (GetHttpDocWithLogin(task_mascot_url, "client.pl?create_task_id", ServerMessage)) Then
             ' Lines are split on CRLF if any is present, otherwise on LF.
             If InStr(ServerMessage, vbCrLf) Then
-                strParse = vbCrLf
+                line_break = vbCrLf
             Else
-                strParse = vbLf
+                line_break = vbLf
             End If
 
-            myArray = Split(ServerMessage, strParse)
-            If (IsArray(myArray)) Then
-                For i = 0 To CShort(UBound(myArray))
-                    If (InStr(myArray(i), "=") > 0) Then
+            reply_lines = Split(ServerMessage, line_break)
+            If (IsArray(reply_lines)) Then
+                For i = 0 To CShort(UBound(reply_lines))
+                    If (InStr(reply_lines(i), "=") > 0) Then
                         ' The split is at the first "=" only, so a value may itself contain "=".
-                        b = Split(myArray(i), "=", 2)
-                        If (IsArray(b)) Then
-                            keyword = b(0)
-                            If (UBound(b) > 0) Then keyvalue = b(1)
+                        pair = Split(reply_lines(i), "=", 2)
+                        If (IsArray(pair)) Then
+                            keyword = pair(0)
+                            If (UBound(pair) > 0) Then keyvalue = pair(1)
                         Else
-                            keyword = myArray(i)
+                            keyword = reply_lines(i)
                         End If
                     Else
-                        keyword = myArray(i)
+                        keyword = reply_lines(i)
                     End If
                     Select Case LCase(keyword)
                         ' The first problem or error line ends the submission. Later lines are not
@@ -111,7 +111,7 @@ Partial Friend Class clsJob
                             t_CurrentFile.mascot_task_id = keyvalue
                             t_CurrentResult.mascot_task_id = keyvalue
                         Case "actionstring"
-                            a = keyvalue
+                            action_string = keyvalue
                         Case "searchcontrol-error"
                             g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1160) Error return from ms-searchcontrol.exe: " & keyvalue, t_CurrentResult)
                             Exit Sub
@@ -124,7 +124,7 @@ Partial Friend Class clsJob
                 g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1161) Invalid task ID from client.pl", t_CurrentResult)
                 Exit Sub
             End If
-            If a = "" Then
+            If action_string = "" Then
                 g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1162) No action string from client.pl", t_CurrentResult)
                 Exit Sub
             End If
@@ -139,9 +139,9 @@ Partial Friend Class clsJob
                 If sessionID <> "" And MascotSecurityEnabled Then
                     ' The arguments go into a URL query, so they are joined with "+". The
                     ' command-line form below uses spaces instead.
-                    nextURI = task_mascot_url & a & helperArg & "+--taskID+" & t_CurrentFile.mascot_task_id + "+--sessionID+" + sessionID
+                    nextURI = task_mascot_url & action_string & helperArg & "+--taskID+" & t_CurrentFile.mascot_task_id + "+--sessionID+" + sessionID
                 Else
-                    nextURI = task_mascot_url & a & helperArg & "+--taskID+" & t_CurrentFile.mascot_task_id
+                    nextURI = task_mascot_url & action_string & helperArg & "+--taskID+" & t_CurrentFile.mascot_task_id
                 End If
 
                 ' Batch mode is requested only from server 2.5 onwards, and only when
@@ -175,7 +175,7 @@ Partial Friend Class clsJob
                 Else
                     nextURI = Right(helperArg, 1) + " --taskID " & t_CurrentFile.mascot_task_id
                 End If
-                If Not ExecMascot(ExecPath, a, nextURI, strMime, upload_path, upload_content, sMimeTail_enc) Then
+                If Not ExecMascot(ExecPath, action_string, nextURI, strMime, upload_path, upload_content, sMimeTail_enc) Then
                     my_job_searching = False
                     PleasePause = False
                     PauseTask()
@@ -245,10 +245,10 @@ Partial Friend Class clsJob
                 If upload_content = "" Then
                     Using readerPeakList As New StreamReader(filePath, System.Text.Encoding.GetEncoding(peak_list_encoding), True, 4096)
                         Dim block(4096) As Char
-                        Dim bytesRead As Integer = readerPeakList.Read(block, 0, block.Length)
-                        Do While bytesRead > 0
-                            pIPStreamWriter.Write(block, 0, bytesRead)
-                            bytesRead = readerPeakList.Read(block, 0, block.Length)
+                        Dim charsRead As Integer = readerPeakList.Read(block, 0, block.Length)
+                        Do While charsRead > 0
+                            pIPStreamWriter.Write(block, 0, charsRead)
+                            charsRead = readerPeakList.Read(block, 0, block.Length)
                         Loop
                     End Using
                 Else
@@ -266,9 +266,9 @@ Partial Friend Class clsJob
         Return True
     End Function
 
-    Protected Function Head2Post(ByVal m_URI As String, ByVal filePath As String, _
+    Protected Function Head2Post(ByVal postUri As String, ByVal filePath As String, _
    ByRef sMimeTail As String, ByVal cPostSize As Decimal) As Boolean
-        Dim m_security As String
+        Dim authScheme As String
         Dim headResponse As WebResponse
         ' This HEAD request exists only to complete authentication and find out the scheme. Its
         ' response body is ignored.
@@ -307,20 +307,20 @@ Partial Friend Class clsJob
         ' handshake ended on. A Negotiate token starting with Y is taken as Kerberos, and one
         ' starting with T as NTLM.
         If IsNothing(m_request.Headers("Authorization")) Then
-            m_security = "None"
+            authScheme = "None"
         ElseIf Left(m_request.Headers("Authorization"), 11) = "Negotiate Y" Then
-            m_security = "Kerberos"
+            authScheme = "Kerberos"
         ElseIf Left(m_request.Headers("Authorization"), 11) = "Negotiate T" Then
-            m_security = "NTLM"
+            authScheme = "NTLM"
         ElseIf Left(m_request.Headers("Authorization"), 4) = "NTLM" Then
-            m_security = "NTLM"
+            authScheme = "NTLM"
         ElseIf Left(m_request.Headers("Authorization"), 5) = "Basic" Then
-            m_security = "Basic"
+            authScheme = "Basic"
         Else
-            m_security = "Unknown"
+            authScheme = "Unknown"
         End If
 
-        m_request = CType(WebRequest.Create(m_URI), HttpWebRequest)
+        m_request = CType(WebRequest.Create(postUri), HttpWebRequest)
         m_request.PreAuthenticate = True
         m_request.Method = "POST"
         ' The POST has no timeout because a large peak list can take a long time to upload.
@@ -328,7 +328,7 @@ Partial Friend Class clsJob
         m_request.ReadWriteTimeout = -1
         ' With NTLM the body is buffered so it can be sent again after the challenge. Otherwise it
         ' is streamed straight out using the exact ContentLength.
-        If m_security = "NTLM" Then
+        If authScheme = "NTLM" Then
             m_request.AllowWriteStreamBuffering = True
         Else
             m_request.AllowWriteStreamBuffering = False
@@ -354,10 +354,10 @@ Partial Friend Class clsJob
                 If upload_content = "" Then
                     Using readerPeakList As New StreamReader(filePath, System.Text.Encoding.GetEncoding(peak_list_encoding), True, 4096)
                         Dim block(4096) As Char
-                        Dim bytesRead As Integer = readerPeakList.Read(block, 0, block.Length)
-                        Do While bytesRead > 0
-                            pIPStreamWriter.Write(block, 0, bytesRead)
-                            bytesRead = readerPeakList.Read(block, 0, block.Length)
+                        Dim charsRead As Integer = readerPeakList.Read(block, 0, block.Length)
+                        Do While charsRead > 0
+                            pIPStreamWriter.Write(block, 0, charsRead)
+                            charsRead = readerPeakList.Read(block, 0, block.Length)
                         Loop
                     End Using
                 Else
@@ -370,7 +370,7 @@ Partial Friend Class clsJob
 
             ' The reply is read only for NTLM, and a failure here is only printed to the console.
             ' In other cases m_response stays Nothing after this method.
-            If m_security = "NTLM" Then
+            If authScheme = "NTLM" Then
                 Try
                     m_response = m_request.GetResponse
                     Console.WriteLine("Status from POST " & CType(m_response, HttpWebResponse).StatusDescription)

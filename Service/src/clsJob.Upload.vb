@@ -209,14 +209,14 @@ Partial Friend Class clsJob
                         End If
                     ElseIf linestr = "" Or linestr = """""" Then
                     ElseIf bisDB Then
-                        Dim char_seps() As String = linestr.Split(New Char() {" "c})
-                        Select Case char_seps(1)
+                        Dim db_fields() As String = linestr.Split(New Char() {" "c})
+                        Select Case db_fields(1)
                             Case "AA"
-                                allMSDBS.Add(char_seps(0))
+                                allMSDBS.Add(db_fields(0))
                             Case "NA"
-                                allMaxProDBS.Add(char_seps(0))
+                                allMaxProDBS.Add(db_fields(0))
                             Case "SL"
-                                allSpectralLibDBS.Add(char_seps(0))
+                                allSpectralLibDBS.Add(db_fields(0))
                         End Select
                     End If
                 End While
@@ -406,13 +406,13 @@ Partial Friend Class clsJob
                                 If parms.Length = 2 And parms(0) = "COM" Then
                                     tagged_search_title = parms(1)
                                 ElseIf parms.Length = 2 And (parms(0) = "MODS" Or parms(0) = "IT_MODS") Then
-                                    Dim Mod_athome As String
+                                    Dim mod_entry As String
                                     Dim mod_sep() As String
                                     ' MODS and IT_MODS are sent as one part per modification, each
                                     ' repeating the same field name. Empty pieces are dropped.
                                     SplitModString(parms(1), mod_sep)
-                                    For Each Mod_athome In mod_sep
-                                        If Not String.IsNullOrEmpty(Mod_athome) Then
+                                    For Each mod_entry In mod_sep
+                                        If Not String.IsNullOrEmpty(mod_entry) Then
                                             header.Append("--")
                                             header.Append(strBoundary)
                                             header.Append(vbCrLf)
@@ -422,7 +422,7 @@ Partial Friend Class clsJob
                                             header.Append("""")
 
                                             header.Append(vbCrLf) : header.Append(vbCrLf)
-                                            header.Append(Mod_athome)
+                                            header.Append(mod_entry)
                                             header.Append(vbCrLf)
                                         End If
                                     Next
@@ -472,9 +472,9 @@ Partial Friend Class clsJob
                                         ' first token matches, the value is replaced by the second
                                         ' token.
                                         For Each tagged_name As Object In tag_list
-                                            Dim temp3() As String = tagged_name.ToString.Split(New [Char](0) {})
-                                            If parms(1) = temp3(0) Then
-                                                parms(1) = temp3(1)
+                                            Dim tag_parts() As String = tagged_name.ToString.Split(New [Char](0) {})
+                                            If parms(1) = tag_parts(0) Then
+                                                parms(1) = tag_parts(1)
                                             End If
                                         Next
                                     End If
@@ -522,11 +522,11 @@ Partial Friend Class clsJob
                                     If s = "COM" Then
                                         tagged_search_title = CStr(o)
                                     ElseIf s = "MODS" Or s = "IT_MODS" Then
-                                        Dim Mod_athome As String
+                                        Dim mod_entry As String
                                         Dim mod_sep() As String
                                         SplitModString(CStr(o), mod_sep)
-                                        For Each Mod_athome In mod_sep
-                                            If Not String.IsNullOrEmpty(Mod_athome) Then
+                                        For Each mod_entry In mod_sep
+                                            If Not String.IsNullOrEmpty(mod_entry) Then
                                                 header.Append("--")
                                                 header.Append(strBoundary)
                                                 header.Append(vbCrLf)
@@ -536,17 +536,17 @@ Partial Friend Class clsJob
                                                 header.Append("""")
 
                                                 header.Append(vbCrLf) : header.Append(vbCrLf)
-                                                header.Append(Mod_athome)
+                                                header.Append(mod_entry)
                                                 header.Append(vbCrLf)
                                             End If
                                         Next
                                     Else
                                         If s = "USERNAME" Or _
                                             s = "USEREMAIL" Then
-                                            For Each temp3_ID As Object In tag_list
-                                                Dim temp3() As String = temp3_ID.ToString.Split(New [Char](0) {})
-                                                If o = temp3(0) Then
-                                                    o = temp3(1)
+                                            For Each tag_entry As Object In tag_list
+                                                Dim tag_parts() As String = tag_entry.ToString.Split(New [Char](0) {})
+                                                If o = tag_parts(0) Then
+                                                    o = tag_parts(1)
                                                 End If
                                             Next
                                         End If

@@ -306,10 +306,10 @@ Partial Friend Class clsJob
 					If my_schedule_type = "after" Then
 
 						' Don't start searching files until other task is completed
-						Dim temp As String()
+						Dim start_after_parts As String()
 						' The first space-separated token of start_after is read as the task id. A
 						' non-numeric token throws here and lands in the outer Catch.
-						temp = Split(start_after, " ")
+						start_after_parts = Split(start_after, " ")
 						Dim TaskTab As DaemonTaskTable
 						Dim myTask As DaemonTaskRow
 						Dim FileTab As DaemonFileTable
@@ -319,7 +319,7 @@ Partial Friend Class clsJob
 						Using _dbc As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
 							TaskTab = New DaemonTaskTable(_dbc)
 							'refetch the specified task from the database to ensure that it is up to date (check the status)
-							myTask = TaskTab.GetTask(Convert.ToInt32(temp(0)))
+							myTask = TaskTab.GetTask(Convert.ToInt32(start_after_parts(0)))
 							If myTask.task_status = "running" Or myTask.task_status = "paused" Then Exit Sub
 
 							FileTab = New DaemonFileTable(_dbc, uID)
