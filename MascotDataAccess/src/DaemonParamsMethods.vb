@@ -28,13 +28,13 @@ Public Class DaemonParamsMethods
  End Function
 
  Public Overrides Sub Delete(ByVal [record] As DaemonDataRecord)
-  Dim rs As Object = [record]("parameter_set_label").Value
+  Dim keyValue As Object = [record]("parameter_set_label").Value
   ' Only Nothing is rejected here. Any other value is used as label text.
-  If rs Is Nothing Then
+  If keyValue Is Nothing Then
    Throw New ApplicationException("Parameter set not found")
   End If
   ' Single quotes are doubled to stay inside the string literal, e.g. ab'c becomes ab''c.
-  Dim sLabel As String = Replace(rs.ToString, "'", "''")
+  Dim sLabel As String = Replace(keyValue.ToString, "'", "''")
   Dim cmd As Object
   If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("delete from Mascot_Daemon_Parameters where parameter_set_label = '{0}'", sLabel))

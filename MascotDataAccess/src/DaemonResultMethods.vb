@@ -89,12 +89,12 @@ Public Class DaemonResultMethods
  End Function
 
  Public Overrides Sub Delete(ByVal [record] As DaemonDataRecord)
-  Dim rs As Object = [record]("result_number").Value
+  Dim keyValue As Object = [record]("result_number").Value
   ' Only Nothing is rejected here. A DBNull result_number makes Convert.ToInt32 throw.
-  If rs Is Nothing Then
+  If keyValue Is Nothing Then
    Throw New ApplicationException("Result record not found when deleting")
   End If
-  Dim iResultNumber As Integer = Convert.ToInt32(rs)
+  Dim iResultNumber As Integer = Convert.ToInt32(keyValue)
   Dim cmd As Object
   If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("DELETE FROM Mascot_Daemon_Results WHERE result_number = {0}", iResultNumber))

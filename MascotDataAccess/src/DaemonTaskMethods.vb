@@ -114,12 +114,12 @@ Public Class DaemonTaskMethods
  End Function
 
  Public Overrides Sub Delete(ByVal [record] As DaemonDataRecord)
-  Dim rs As Object = [record]("task_UID").Value
+  Dim keyValue As Object = [record]("task_UID").Value
   ' Only Nothing is rejected here. A DBNull task_UID makes Convert.ToInt32 throw.
-  If rs Is Nothing Then
+  If keyValue Is Nothing Then
    Throw New ApplicationException("Task not found when deleting")
   End If
-  Dim iTaskID As Integer = Convert.ToInt32(rs)
+  Dim iTaskID As Integer = Convert.ToInt32(keyValue)
   Dim cmd As Object
   If m_conn.DbEngine = MascotDBConnection.eDbEngine.VistaDB Then
    cmd = New VistaDB.Provider.VistaDBCommand(String.Format("delete from Mascot_Daemon_Tasks where task_uid = {0}", iTaskID))

@@ -74,7 +74,7 @@ Public Class MascotDBConnection
     Dim bHasFilterFields As Boolean = False
 
     Try
-      Dim DS As Object
+      Dim reader As Object
       Dim cmd As Object
       Dim dt As DataTable = Nothing
       sVersion = CurrentDBVersion
@@ -96,9 +96,9 @@ Public Class MascotDBConnection
       End If
 
       Try
-        DS = cmd.ExecuteReader()
-        DS.Read()
-        sVersion = DS("sVersion").ToString
+        reader = cmd.ExecuteReader()
+        reader.Read()
+        sVersion = reader("sVersion").ToString
         Return sVersion
       Catch exV2 As Exception
         ' 42S02 and 42P01 are SQLSTATE codes for a missing table; any other error text is returned
@@ -125,7 +125,7 @@ Public Class MascotDBConnection
       End If
 
       Try
-        DS = cmd.ExecuteReader()
+        reader = cmd.ExecuteReader()
       Catch exV23 As Exception
         If exV23.Message.ToString.Contains("[42S02]") _
                   Or exV23.Message.ToString.Contains("[42P01]") _
@@ -137,7 +137,7 @@ Public Class MascotDBConnection
         End If
       End Try
 
-      dt = DS.GetSchemaTable()
+      dt = reader.GetSchemaTable()
       For Each r As DataRow In dt.Rows
         Select Case r("ColumnName").ToString
           Case "auto_print"

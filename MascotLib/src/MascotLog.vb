@@ -11,7 +11,7 @@ Public Class MascotLog
 
     Private m_twLogFile As TextWriter = Nothing
 	Private m_fsLogFile As FileStream = Nothing
-	Private m_swEventLog As StreamReader = Nothing
+	Private m_srEventLog As StreamReader = Nothing
 	Private m_Log2Table As Boolean = False
 	Private m_strADOConnect As String
 	Private m_iOdbcDbEngine As Integer
@@ -25,11 +25,11 @@ Public Class MascotLog
             End If
             ' A reader still Nothing after this, because there is no log file yet, is treated as
             ' an ended stream.
-            If m_swEventLog Is Nothing Then
+            If m_srEventLog Is Nothing Then
                 OpenForReading()
             End If
-            If m_swEventLog IsNot Nothing Then
-                Return m_swEventLog.EndOfStream
+            If m_srEventLog IsNot Nothing Then
+                Return m_srEventLog.EndOfStream
             Else
                 Return True
             End If
@@ -97,11 +97,11 @@ Public Class MascotLog
                 m_twLogFile = Nothing
             End Try
         End If
-        If Not m_swEventLog Is Nothing Then
+        If Not m_srEventLog Is Nothing Then
             Try
-                m_swEventLog.Close()
+                m_srEventLog.Close()
             Finally
-                m_swEventLog = Nothing
+                m_srEventLog = Nothing
             End Try
         End If
         ' The FileStream is closed last, after the reader that wraps it.
@@ -292,11 +292,11 @@ Public Class MascotLog
 		If m_AccessType <> FileAccess.Read Then
 			Throw New ApplicationException("Mascot Daemon log file not opened in read mode")
 		End If
-        If m_swEventLog Is Nothing Then
+        If m_srEventLog Is Nothing Then
             OpenForReading()
         End If
-        If m_swEventLog IsNot Nothing Then
-            Return m_swEventLog.ReadLine()
+        If m_srEventLog IsNot Nothing Then
+            Return m_srEventLog.ReadLine()
         Else
             Return Nothing
         End If
@@ -341,22 +341,22 @@ Public Class MascotLog
 				' FileShare.ReadWrite lets this instance read the log while another instance has
 				' it open for appending.
 				m_fsLogFile = New FileStream(sfileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-				m_swEventLog = New StreamReader(m_fsLogFile)
+				m_srEventLog = New StreamReader(m_fsLogFile)
 				' The header is skipped before any seek. This first read also lets the reader
 				' detect the UTF-16 encoding from the byte order mark that the writer puts at the
 				' start of the file.
-				m_swEventLog.ReadLine() 'Skip past the header
+				m_srEventLog.ReadLine() 'Skip past the header
 
 				Dim finfo As FileInfo = New FileInfo(sfileName)
 				If finfo.Length > 2048 Then				'Log file is bigger than 2k
 					' Only the last 1536 bytes are shown. For a 5000-byte file, reading starts at
 					' byte 3464. The offset is even, so it lands on a UTF-16 character boundary.
-					m_swEventLog.BaseStream.Seek(-1536, SeekOrigin.End)
+					m_srEventLog.BaseStream.Seek(-1536, SeekOrigin.End)
 					' Without discarding, the reader would keep returning text buffered from
 					' before the seek.
-					m_swEventLog.DiscardBufferedData()
+					m_srEventLog.DiscardBufferedData()
 					' The seek usually lands mid-line, so that partial line is dropped.
-					m_swEventLog.ReadLine()				'Read past incomplete line
+					m_srEventLog.ReadLine()				'Read past incomplete line
 				End If
 
 			End If
