@@ -80,11 +80,11 @@ namespace quasanix.mascot_daemon
             get
             {
                 List<string> validClassifications = new List<string>();
-                foreach (string classi in SplitETClassifications(UnimodClassificationsString_))
+                foreach (string classification in SplitETClassifications(UnimodClassificationsString_))
                 {
-                    if (!classi.ToLower().Contains("cross-link"))
+                    if (!classification.ToLower().Contains("cross-link"))
                     {
-                        validClassifications.Add(classi);
+                        validClassifications.Add(classification);
                     }
                 }
                 return validClassifications.ToDelimitedString("|");
@@ -100,11 +100,11 @@ namespace quasanix.mascot_daemon
         {
             // wouldn't be able to add cross-link to list of mod types anyway, so we don't want to send it
             allModClasses.Clear();
-            foreach (string classi in SplitETClassifications(UnimodClassificationsString_))
+            foreach (string classification in SplitETClassifications(UnimodClassificationsString_))
             {
-                if (!classi.ToLower().Contains("cross-link"))
+                if (!classification.ToLower().Contains("cross-link"))
                 {
-                    allModClasses.Add(classi, classi);
+                    allModClasses.Add(classification, classification);
                 }
             }
         }
@@ -119,9 +119,9 @@ namespace quasanix.mascot_daemon
             {
                 yield break;
             }
-            foreach (string Etclassi in etClassificationsString.Split('|'))
+            foreach (string classification in etClassificationsString.Split('|'))
             {
-                yield return Etclassi;
+                yield return classification;
             }
         }
 

@@ -70,8 +70,8 @@ namespace quasanix.mascot_daemon
         {
             // The Version constructor throws on null or malformed strings, and that exception is
             // not caught here. A null comparison result counts as false.
-            var name = new Version(distillerVersion);
-            var isNewerOrSame = name.IsNewerThanOrTheSame(major, minor, running, revision);
+            var version = new Version(distillerVersion);
+            var isNewerOrSame = version.IsNewerThanOrTheSame(major, minor, running, revision);
             return isNewerOrSame.HasValue && isNewerOrSame.Value;
         }
 

@@ -503,9 +503,9 @@ namespace quasanix.mascot_daemon
                     {
                         retValue = (bool?)exportMethod.Invoke(null, new object[] { projectManager, targetFile, cancelToken, showHeirSeqAbundance, showAverageAbundance, averageAbundanceMatchType });
                     }
-                    catch(Exception t)
+                    catch(Exception ex)
                     {
-                        AddError(1, t.Message);
+                        AddError(1, ex.Message);
                         retValue = false;
                         
                     }
@@ -711,27 +711,27 @@ namespace quasanix.mascot_daemon
                     // With no subscriber, progress lines are discarded rather than buffered.
                     if (ProgressUpdated != null)
                     {
-                        int str = 9;
+                        int fieldStart = 9;
 
-                        string percentCompleteStr = e.Data.Substring(str, e.Data.IndexOf('%', str) - str);
+                        string percentCompleteStr = e.Data.Substring(fieldStart, e.Data.IndexOf('%', fieldStart) - fieldStart);
 
                         uint? percentComplete = null;
-                        int tempInt = 0;
+                        int parsedPercent = 0;
                         // A negative or unparsable value leaves the percentage null.
-                        if (int.TryParse(percentCompleteStr, out tempInt) && tempInt > -1)
+                        if (int.TryParse(percentCompleteStr, out parsedPercent) && parsedPercent > -1)
                         {
-                            percentComplete = (uint?)tempInt;
+                            percentComplete = (uint?)parsedPercent;
                         }
 
                         uint? totalPercentComplete = null;
-                        str = e.Data.IndexOf(',', str) + 1;
-                        if (str > 0 && int.TryParse(e.Data.Substring(str, e.Data.IndexOf('%', str) - str), out tempInt) && tempInt > -1)
+                        fieldStart = e.Data.IndexOf(',', fieldStart) + 1;
+                        if (fieldStart > 0 && int.TryParse(e.Data.Substring(fieldStart, e.Data.IndexOf('%', fieldStart) - fieldStart), out parsedPercent) && parsedPercent > -1)
                         {
-                            totalPercentComplete = (uint?)tempInt;
+                            totalPercentComplete = (uint?)parsedPercent;
                         }
 
-                        str = e.Data.IndexOf(',', str) + 1;
-                        string message = e.Data.Substring(str, e.Data.IndexOf(',', str) - str);
+                        fieldStart = e.Data.IndexOf(',', fieldStart) + 1;
+                        string message = e.Data.Substring(fieldStart, e.Data.IndexOf(',', fieldStart) - fieldStart);
 
                         // The split below runs only when the field after the second comma is
                         // empty. The last comma-separated part is then used as the step name.

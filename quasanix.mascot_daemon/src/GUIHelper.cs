@@ -75,30 +75,30 @@ namespace quasanix.mascot_daemon
             {
                 // Only the first '=' separates the name; the value is taken by removing "name=" so
                 // values that contain '=' survive, e.g. "a=x=y" gives adapter "a" and value "x=y".
-                var valueStrings = keyValue.Split('=');
+                var nameAndValue = keyValue.Split('=');
                 // Names are matched exactly and case-sensitively; with duplicate adapter names
                 // only the first is set.
-                MachineLearningAdapter adapter = adapters.Where(a => a.AdapterName == valueStrings[0]).FirstOrDefault();
+                MachineLearningAdapter adapter = adapters.Where(a => a.AdapterName == nameAndValue[0]).FirstOrDefault();
                 if (adapter != null)
                 {
-                    var valueHash = new HashSet<string>(adapter.AllowedValues);
+                    var allowedValues = new HashSet<string>(adapter.AllowedValues);
                     // Replace removes every occurrence of "name=", not just the leading one, so a
                     // value that repeats that text is shortened too.
-                    var storedValue = keyValue.Replace(valueStrings[0] + "=", "");
+                    var storedValue = keyValue.Replace(nameAndValue[0] + "=", "");
                     // A value outside AllowedValues leaves the adapter at the empty value set
                     // above, meaning no selection.
-                    if (valueHash.Contains(storedValue))
+                    if (allowedValues.Contains(storedValue))
                     {
                         adapter.SelectedValue = storedValue;
                     }
                     else
                     {
-                        MessageBox.Show("Parameter set specifies unavailable value '" + storedValue + "' for machine learning adapter '" + valueStrings[0] + "'.", "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                        MessageBox.Show("Parameter set specifies unavailable value '" + storedValue + "' for machine learning adapter '" + nameAndValue[0] + "'.", "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                     }
                 }
                 else
                 {
-                    MessageBox.Show("Machine learning adapter '" + valueStrings[0] + "' specified in parameter set is not available.", "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                    MessageBox.Show("Machine learning adapter '" + nameAndValue[0] + "' specified in parameter set is not available.", "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 }
             }
         }
@@ -375,11 +375,11 @@ namespace quasanix.mascot_daemon
             {
                 // The Date column is SubItems[1]; text with no ':' gives null even if it is
                 // numeric.
-                string[] s = item.SubItems[1].Text.Split(':');
-                if (s.Length > 1)
+                string[] dateParts = item.SubItems[1].Text.Split(':');
+                if (dateParts.Length > 1)
                 {
                     int taskUID = 0;
-                    if (int.TryParse(s[0], out taskUID))
+                    if (int.TryParse(dateParts[0], out taskUID))
                     {
                         return taskUID;
                     }

@@ -132,14 +132,14 @@ namespace mdroapi
 
         public string ReadStream(int stream)
         {
-            return Project_().Section(StreamName(stream));
+            return OpenProject().Section(StreamName(stream));
         }
 
         /// <summary>Replaces the stream's lines and saves the project.</summary>
         public void WriteStream(int stream, string text)
         {
             // Reloaded first, so that what the host program wrote meanwhile is kept.
-            project_ = ProjectFile.Load(Project_().Path);
+            project_ = ProjectFile.Load(OpenProject().Path);
             project_.SetSection(StreamName(stream), (text ?? "").Replace("\r", "").Split('\n'));
             project_.Save();
         }
@@ -150,7 +150,7 @@ namespace mdroapi
             if (process_ != null && !process_.HasExited) throw new InvalidOperationException("Processing already running");
             string exe = Path.Combine(ApplicationPath ?? "", "MascotDistiller.exe");
             if (!File.Exists(exe)) throw new FileNotFoundException("Host program not found", exe);
-            string projectPath = Project_().Path;
+            string projectPath = OpenProject().Path;
             File.Delete(projectPath + ".lasterror.txt");
             var info = new ProcessStartInfo(exe, string.Format("\"{0}\" /batch /e \"{0}.lasterror.txt\" /logfile \"{0}.processing.log\" /peaklist \"{1}\"", projectPath, peakListPath));
             info.UseShellExecute = false;
@@ -170,7 +170,7 @@ namespace mdroapi
                 if (process_.ExitCode == 0) return StatusCompleted;
                 if (processingError_ == "")
                 {
-                    string errFile = Project_().Path + ".lasterror.txt";
+                    string errFile = OpenProject().Path + ".lasterror.txt";
                     processingError_ = File.Exists(errFile) ? File.ReadAllText(errFile).Trim() : "Host program exit code " + process_.ExitCode;
                 }
                 return StatusError;
@@ -206,7 +206,7 @@ namespace mdroapi
             Close();
         }
 
-        private ProjectFile Project_()
+        private ProjectFile OpenProject()
         {
             if (project_ == null) throw new InvalidOperationException("No project open");
             return project_;
