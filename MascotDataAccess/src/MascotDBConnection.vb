@@ -103,9 +103,9 @@ Public Class MascotDBConnection
       Catch exV2 As Exception
         ' 42S02 and 42P01 are SQLSTATE codes for a missing table; any other error text is returned
         ' in place of a version.
-        If exV2.Message.ToString.Contains("[42S02]") _
-          Or exV2.Message.ToString.Contains("[42P01]") _
-          Or exV2.Message.ToString.Contains("Table does not exist") Then
+        If exV2.Message.Contains("[42S02]") _
+          Or exV2.Message.Contains("[42P01]") _
+          Or exV2.Message.Contains("Table does not exist") Then
           'Proceed with older check
         Else
           Return exV2.Message
@@ -127,9 +127,9 @@ Public Class MascotDBConnection
       Try
         reader = cmd.ExecuteReader()
       Catch exV23 As Exception
-        If exV23.Message.ToString.Contains("[42S02]") _
-                  Or exV23.Message.ToString.Contains("[42P01]") _
-                  Or exV23.Message.ToString.Contains("Table does not exist") Then
+        If exV23.Message.Contains("[42S02]") _
+                  Or exV23.Message.Contains("[42P01]") _
+                  Or exV23.Message.Contains("Table does not exist") Then
           sVersion = "1.0"
           Return sVersion 'Pre 1.6 database is missing too many changes, just recomend starting a new database
         Else

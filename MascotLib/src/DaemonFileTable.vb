@@ -188,7 +188,7 @@ Public Class DaemonFileTable
         Dim iNewKey As Integer = m_MaxFileNumber + 1
         ' DirectCast throws InvalidCastException for anything but a DaemonFileRow, before the key
         ' is used or anything is written.
-        DirectCast(record, DaemonFileRow).file_number = New Nullable(Of Integer)(iNewKey)
+        DirectCast(record, DaemonFileRow).file_number = iNewKey
 
         ' Cleared before the insert so that if AddNew throws, the next call re-reads the maximum
         ' instead of reusing a number that was never stored.

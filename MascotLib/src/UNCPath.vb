@@ -68,8 +68,7 @@ Public NotInheritable Class UNCPath
     End Function
 
     Public Shared Function GetUNCPath(ByVal FilePath As String) As UNCPath
-        Dim UNC As New UNCPath(FilePath)
-        Return UNC
+        Return New UNCPath(FilePath)
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose

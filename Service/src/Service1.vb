@@ -178,7 +178,7 @@ Partial Public Class Service1
                                     oClsJob = New clsJob
                                 End If
 
-                                colJobs.Add(oClsJob, "T" & CStr(CInt(TaskIndex)))
+                                colJobs.Add(oClsJob, "T" & CStr(TaskIndex))
                                 TaskIndex = TaskIndex + 1
                                 If task_status = "paused" Or GetFieldOrDefault(job.action_request, "") = "Pause" Then
                                     oClsJob.StopTimer()
@@ -483,7 +483,7 @@ Partial Public Class Service1
                     Else
                         oClsJob = New clsJob
                     End If
-                    colJobs.Add(oClsJob, "T" & CStr(CInt(TaskIndex)))
+                    colJobs.Add(oClsJob, "T" & CStr(TaskIndex))
                     TaskIndex = TaskIndex + 1
                     oClsJob.follow_up = GetFieldOrDefault(.follow_up, CShort(0))
                     oClsJob.fu_discard = GetFieldOrDefault(.fu_discard, False)

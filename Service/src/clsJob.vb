@@ -187,8 +187,7 @@ Partial Friend Class clsJob
 
 					Try
 						Take_Action()
-					Catch x As Exception
-						Dim ex As Exception = x
+					Catch ex As Exception
 						Dim my_error As String = "(MDS1001) " & ex.Message
 						g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", my_error, False)
 					Finally
@@ -210,8 +209,7 @@ Partial Friend Class clsJob
 			Else
 				Try
 					Take_Action()
-				Catch x As Exception
-					Dim ex As Exception = x
+				Catch ex As Exception
 					Dim my_error As String = "(MDS1002) " & ex.Message
 					g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", my_error, False)
 				Finally

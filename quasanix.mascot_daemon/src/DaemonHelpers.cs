@@ -255,8 +255,7 @@ namespace quasanix.mascot_daemon
                             {
                                 line = line.Replace("values=", "");
                                 // Values are split as CSV, so quoted values may contain commas.
-                                var valuesArray = line.SplitCSV().ToArray();
-                                mla.AllowedValues = valuesArray;
+                                mla.AllowedValues = line.SplitCSV().ToArray();
                             }
                         }
                     }

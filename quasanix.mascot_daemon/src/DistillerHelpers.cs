@@ -24,8 +24,7 @@ namespace quasanix.mascot_daemon
             get
             {
                 var programData = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData);
-                var distiller = Path.Combine(programData, "QuasaNix", "Mascot Distiller");
-                return distiller;
+                return Path.Combine(programData, "QuasaNix", "Mascot Distiller");
             }
         }
 
@@ -91,7 +90,7 @@ namespace quasanix.mascot_daemon
                     // On the Purifier path, the cache is filled for every enum value in one pass.
                     // That is why the ContainsKey check must guard this block, or Add would throw
                     // on duplicate keys.
-                    foreach(mdroDataSourceFormat_e format_ in ((mdroDataSourceFormat_e)format).GetType().GetEnumValues())
+                    foreach(mdroDataSourceFormat_e format_ in format.GetType().GetEnumValues())
                     {
                         if(!folderMdroFormats_.ContainsKey(format_))
                         folderMdroFormats_.Add(format_, (bool)mdroExtType.GetMethod("IsFileFolder", BindingFlags.Public |

@@ -769,8 +769,7 @@ namespace quasanix.mascot_daemon
                             message = sb.ToString();
                         }
 
-                        DistillerProgressEventArgs progress = new DistillerProgressEventArgs(percentComplete, totalPercentComplete, message);
-                        ProgressUpdated(this, progress);
+                        ProgressUpdated(this, new DistillerProgressEventArgs(percentComplete, totalPercentComplete, message));
                     }
                     
                 }
