@@ -10,11 +10,11 @@ namespace quasanix.msparser {
         /// subobject. swigCPtr keeps the original pointer for the calls made here.
         /// </summary>
         internal ms_unigene_dat(nint cPtr, bool cMemoryOwn) : base(msparserPINVOKE.ms_unigene_dat_SWIGUpcast(cPtr), cMemoryOwn) {
-            swigCPtr = new System.Runtime.InteropServices.HandleRef((object) this, cPtr);
+            swigCPtr = new System.Runtime.InteropServices.HandleRef(this, cPtr);
         }
 
         internal static System.Runtime.InteropServices.HandleRef getCPtr(ms_unigene_dat obj) {
-            return (obj == null) ? new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero) : obj.swigCPtr;
+            return (obj == null) ? new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero) : obj.swigCPtr;
         }
 
         /// <summary>
@@ -30,7 +30,7 @@ namespace quasanix.msparser {
                 obj.Dispose();
                 return ptr;
             } else {
-                return new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                return new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
             }
         }
 
@@ -45,7 +45,7 @@ namespace quasanix.msparser {
                         swigCMemOwn = false;
                         msparserPINVOKE.delete_ms_unigene_dat(swigCPtr);
                     }
-                    swigCPtr = new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                    swigCPtr = new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
                 }
                 base.Dispose(disposing);
             }

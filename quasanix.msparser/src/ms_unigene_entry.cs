@@ -11,7 +11,7 @@ namespace quasanix.msparser {
             swigCMemOwn = cMemoryOwn;
             // HandleRef holds this wrapper, so the garbage collector cannot finalize it and free
             // the native object while a native call is in progress.
-            swigCPtr = new System.Runtime.InteropServices.HandleRef((object) this, cPtr);
+            swigCPtr = new System.Runtime.InteropServices.HandleRef(this, cPtr);
         }
 
         /// <summary>
@@ -19,7 +19,7 @@ namespace quasanix.msparser {
         /// a crash in managed code.
         /// </summary>
         internal static System.Runtime.InteropServices.HandleRef getCPtr(ms_unigene_entry obj) {
-            return (obj == null) ? new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero) : obj.swigCPtr;
+            return (obj == null) ? new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero) : obj.swigCPtr;
         }
 
         /// <summary>
@@ -35,7 +35,7 @@ namespace quasanix.msparser {
                 obj.Dispose();
                 return ptr;
             } else {
-                return new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                return new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
             }
         }
 
@@ -65,7 +65,7 @@ namespace quasanix.msparser {
                         swigCMemOwn = false;
                         msparserPINVOKE.delete_ms_unigene_entry(swigCPtr);
                     }
-                    swigCPtr = new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                    swigCPtr = new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
                 }
             }
         }

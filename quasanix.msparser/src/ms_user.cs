@@ -9,11 +9,11 @@ namespace quasanix.msparser {
 
         internal ms_user(nint cPtr, bool cMemoryOwn) {
             swigCMemOwn = cMemoryOwn;
-            swigCPtr = new System.Runtime.InteropServices.HandleRef((object) this, cPtr);
+            swigCPtr = new System.Runtime.InteropServices.HandleRef(this, cPtr);
         }
 
         internal static System.Runtime.InteropServices.HandleRef getCPtr(ms_user obj) {
-            return (obj == null) ? new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero) : obj.swigCPtr;
+            return (obj == null) ? new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero) : obj.swigCPtr;
         }
 
         internal static System.Runtime.InteropServices.HandleRef swigRelease(ms_user obj) {
@@ -25,7 +25,7 @@ namespace quasanix.msparser {
                 obj.Dispose();
                 return ptr;
             } else {
-                return new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                return new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
             }
         }
 
@@ -54,7 +54,7 @@ namespace quasanix.msparser {
                         swigCMemOwn = false;
                         msparserPINVOKE.delete_ms_user(swigCPtr);
                     }
-                    swigCPtr = new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                    swigCPtr = new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
                 }
             }
         }

@@ -9,11 +9,11 @@ namespace quasanix.msparser {
 
         internal ms_wwwentry(nint cPtr, bool cMemoryOwn) {
             swigCMemOwn = cMemoryOwn;
-            swigCPtr = new System.Runtime.InteropServices.HandleRef((object) this, cPtr);
+            swigCPtr = new System.Runtime.InteropServices.HandleRef(this, cPtr);
         }
 
         internal static System.Runtime.InteropServices.HandleRef getCPtr(ms_wwwentry obj) {
-            return (obj == null) ? new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero) : obj.swigCPtr;
+            return (obj == null) ? new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero) : obj.swigCPtr;
         }
 
         /// <summary>
@@ -29,7 +29,7 @@ namespace quasanix.msparser {
                 obj.Dispose();
                 return ptr;
             } else {
-                return new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                return new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
             }
         }
 
@@ -54,7 +54,7 @@ namespace quasanix.msparser {
                         swigCMemOwn = false;
                         msparserPINVOKE.delete_ms_wwwentry(swigCPtr);
                     }
-                    swigCPtr = new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                    swigCPtr = new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
                 }
             }
         }

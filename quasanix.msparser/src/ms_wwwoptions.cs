@@ -6,11 +6,11 @@ namespace quasanix.msparser {
     public class ms_wwwoptions : ms_customproperty {
         private System.Runtime.InteropServices.HandleRef swigCPtr;
         internal ms_wwwoptions(nint cPtr, bool cMemoryOwn) : base(msparserPINVOKE.ms_wwwoptions_SWIGUpcast(cPtr), cMemoryOwn) {
-            swigCPtr = new System.Runtime.InteropServices.HandleRef((object) this, cPtr);
+            swigCPtr = new System.Runtime.InteropServices.HandleRef(this, cPtr);
         }
 
         internal static System.Runtime.InteropServices.HandleRef getCPtr(ms_wwwoptions obj) {
-            return (obj == null) ? new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero) : obj.swigCPtr;
+            return (obj == null) ? new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero) : obj.swigCPtr;
         }
 
         /// <summary>
@@ -26,7 +26,7 @@ namespace quasanix.msparser {
                 obj.Dispose();
                 return ptr;
             } else {
-                return new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                return new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
             }
         }
 
@@ -42,7 +42,7 @@ namespace quasanix.msparser {
                         swigCMemOwn = false;
                         msparserPINVOKE.delete_ms_wwwoptions(swigCPtr);
                     }
-                    swigCPtr = new System.Runtime.InteropServices.HandleRef((object)null, System.IntPtr.Zero);
+                    swigCPtr = new System.Runtime.InteropServices.HandleRef(null, System.IntPtr.Zero);
                 }
                 base.Dispose(disposing);
             }
