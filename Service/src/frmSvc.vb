@@ -18,11 +18,11 @@ Public Class frmSvc
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        Dim WM_CLOSEWINDOW As Integer = 2
+        Dim WM_DESTROY As Integer = 2
 
         ' This message stops the service and never reaches the base class, so default handling is
         ' skipped for it.
-        If (m.Msg = WM_CLOSEWINDOW) Then
+        If (m.Msg = WM_DESTROY) Then
             Call Service1.StopService()
         Else
             'Pass all other messages on to the base class.
