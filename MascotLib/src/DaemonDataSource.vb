@@ -210,7 +210,7 @@ Public Class DaemonResultRow
             'update this object
             m_result_number = Value
             ' The key must equal the database column name, and the type tag must match the
-            ' property type: Int for Integer?.
+            ' property type: eInteger for Integer?.
             Me.Field("result_number") = _
                     New MascotDataAccess.DaemonDataField(Value, MascotDataAccess.eDaemonDataFieldType.eInteger)
             Me.Dirty = True

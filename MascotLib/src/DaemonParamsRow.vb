@@ -2,7 +2,7 @@
 ''' One stored search parameter set. Most setters follow the same pattern: keep the value in the
 ''' backing field, register a DaemonDataField under a column key with a type tag, and set Dirty. The
 ''' numeric properties pass eSingle or eInteger to match their backing type, the strings pass
-''' eString, and last_modified passes eDateTime. Keep the tag in step with the backing type when
+''' eString, and last_modified passes eDate. Keep the tag in step with the backing type when
 ''' adding a property.
 ''' </summary>
 Public Class DaemonParamsRow
@@ -487,7 +487,7 @@ Public Class DaemonParamsRow
         End Get
         Set(ByVal Value As Nullable(Of Date))
             m_last_modified = Value
-            ' The only property tagged eDateTime. The value goes to the field as a nullable date,
+            ' The only property tagged eDate. The value goes to the field as a nullable date,
             ' so Nothing means no timestamp.
             MyBase.Field("last_modified") = New MascotDataAccess.DaemonDataField(m_last_modified, MascotDataAccess.eDaemonDataFieldType.eDate)
             MyBase.Dirty = True

@@ -157,7 +157,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Date?)
 			m_start_time = value
-			' Date? values are tagged DateTime. The tag must follow the declared type of the
+			' Date? values are tagged eDate. The tag must follow the declared type of the
 			' property.
 			Field("start_time") = New DaemonDataField(value, eDaemonDataFieldType.eDate)
 			Dirty = True
@@ -192,7 +192,7 @@ Public Class DaemonTaskRow
 		End Get
 		Set(value As Short?)
 			m_follow_up = value
-			' Short? values are tagged ShortInteger rather than Integer, and search_priority does
+			' Short? values are tagged eShort rather than eInteger, and search_priority does
 			' the same. Changing a property's type means changing its tag too.
 			Field("follow_up") = New DaemonDataField(value, eDaemonDataFieldType.eShort)
 			Dirty = True
