@@ -98,7 +98,9 @@ Public Class AppStopWatch
     End Sub
 
     Public Shared Sub Write(ByVal s As String)
-        m_Lines.Add(s)
+        SyncLock m_Lock
+            m_Lines.Add(s)
+        End SyncLock
     End Sub
 
     Public Shared Sub Write(ByVal s As String, ByVal args() As Object)
