@@ -419,6 +419,7 @@ Public Class DaemonParamsRow
         Set(ByVal Value As String)
             m_ET_CLASSIFICATIONS = Value
             MyBase.Field("ET_CLASSIFICATIONS") = New MascotDataAccess.DaemonDataField(m_ET_CLASSIFICATIONS, MascotDataAccess.eDaemonDataFieldType.eString)
+            MyBase.Dirty = True
         End Set
     End Property
 
@@ -442,6 +443,7 @@ Public Class DaemonParamsRow
         Set(ByVal Value As String)
             m_ML_ADAPTER_PARAM = Value
             MyBase.Field("ML_ADAPTER_PARAM") = New MascotDataAccess.DaemonDataField(m_ML_ADAPTER_PARAM, MascotDataAccess.eDaemonDataFieldType.eString)
+            MyBase.Dirty = True
         End Set
     End Property
     Public Property msm_user_name() As String
