@@ -118,10 +118,10 @@ Public Class HttpRequestResponse
 		Dim ReqParameters As New NameValueCollection
 		Dim HttpCon As New HttpBaseClass(UserName, UserPwd, ProxyServer, ProxyUsrName, ProxyUserPwd, AccessType, ProtocolMinor, ContentType, UserAgent, Request)
 		sResponse = ""
+		Dim webResp As HttpWebResponse = Nothing
 
 		Try
 			Dim encoder As New UTF8Encoding
-			Dim webResp As HttpWebResponse
 
 			If UCase(RequestMethod) = "GET" Then
 				wrRequest = HttpCon.CreateWebRequest(URI, ReqParameters, RequestMethod, -1)
@@ -149,11 +149,13 @@ Public Class HttpRequestResponse
 		Catch ex As WebException
 			' Wraps the message in a new WebException prefixed "HTTP error: ". The original
 			' exception is not attached.
+			If ex.Response IsNot Nothing Then ex.Response.Close()
 			Throw CatchHttpExceptions(InlineAssignHelper(sResponse, ex.Message))
 		Catch ex As Exception
 			Throw New Exception(InlineAssignHelper(sResponse, ex.Message))
 		Finally
 			HttpCon = Nothing
+			If webResp IsNot Nothing Then webResp.Close()
 		End Try
 
 		Return blnRetCode
@@ -171,6 +173,7 @@ Public Class HttpRequestResponse
 
 		Dim HttpCon As New HttpBaseClass(UserName, UserPwd, ProxyServer, ProxyUsrName, ProxyUserPwd, AccessType, ProtocolMinor, ContentType, UserAgent, Request)
 		Dim sFileName As String = ""
+		Dim FileN As Short = 0
 
 		Try
 
@@ -179,7 +182,6 @@ Public Class HttpRequestResponse
 			Using strmreader As New StreamReader(webResp.GetResponseStream)
 				Dim strIn As String = ""
 				Dim boundary As String = ""
-				Dim FileN As Short
 
 				' find boundary
 				Do While strmreader.EndOfStream = False
@@ -240,11 +242,12 @@ Public Class HttpRequestResponse
 				boundary &= "--"
 				Do While strmreader.EndOfStream = False
 					strIn = strmreader.ReadLine()
-					If strIn = boundary Then Exit Do
+					If strIn = boundary OrElse strIn & "--" = boundary Then Exit Do
 					PrintLine(FileN, strIn)
 				Loop
 				strmreader.Close()
 				FileClose(FileN)
+				FileN = 0
 			End Using
 
 			If CInt(webResp.StatusCode) >= 300 Then sFileName = ""
@@ -255,6 +258,7 @@ Public Class HttpRequestResponse
 			Throw New Exception(InlineAssignHelper(sError, ex.Message))
 		Finally
 			HttpCon = Nothing
+			If FileN <> 0 Then FileClose(FileN)
 		End Try
 
 		Return sFileName

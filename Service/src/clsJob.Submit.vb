@@ -300,6 +300,7 @@ Partial Friend Class clsJob
             Console.WriteLine("Status from HEAD " & CType(headResponse, HttpWebResponse).StatusDescription)
             headResponse.Close()
         Catch ex As Exception
+            If TypeOf ex Is WebException AndAlso CType(ex, WebException).Response IsNot Nothing Then CType(ex, WebException).Response.Close()
             g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1100) " & ex.Message, t_CurrentResult)
             Return False
         End Try
@@ -375,6 +376,7 @@ Partial Friend Class clsJob
                     m_response = m_request.GetResponse
                     Console.WriteLine("Status from POST " & CType(m_response, HttpWebResponse).StatusDescription)
                 Catch ex As Exception
+                    If TypeOf ex Is WebException AndAlso CType(ex, WebException).Response IsNot Nothing Then CType(ex, WebException).Response.Close()
                     Console.WriteLine("Error from POST " & ex.Message)
                 End Try
             End If
