@@ -247,7 +247,7 @@ Public Class MascotLog
                  String.Empty, _
                  String.Empty, _
                  sMessage,
-                 False)
+                 bWinLog)
     End Sub
 
     Public Sub AddEvent(ByVal sMessage As String, ByVal bWinLog As Boolean, ByVal ParamArray args() As Object)
@@ -318,9 +318,10 @@ Public Class MascotLog
             '	in this log...
         End Try
         Try
-            Dim myLog As EventLog = New EventLog
-            myLog.Source = sAppDomainName
-            myLog.WriteEntry(sText, type)
+            Using myLog As EventLog = New EventLog
+                myLog.Source = sAppDomainName
+                myLog.WriteEntry(sText, type)
+            End Using
         Catch
             'Do nothing, we probably don't have privileges to create an entry
             '	in this log...
@@ -362,7 +363,7 @@ Public Class MascotLog
 			End If
 
 		Catch ex As Exception
-			AddEvent(eEventLevel.eError, 0, "", "", String.Format("(MDS1085) Failed to open Mascot Daemon log file for reading: {0}", ex.Message), True)
+			CreateWindowsEventLogEntry(String.Format("(MDS1085) Failed to open Mascot Daemon log file for reading: {0}", ex.Message), EventLogEntryType.Error)
 		End Try
 
 	End Sub
