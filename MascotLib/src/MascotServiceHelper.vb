@@ -81,8 +81,9 @@ Public Class MascotServiceHelper
         Try
             ' Opened read-only so standard users can check it. A missing key leaves regKey Nothing
             ' and ends in the Catch, which counts as not installed.
-            Dim regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\services\MascotDaemonEngine", False)
-            name = CStr(regKey.GetValue("DisplayName"))
+            Using regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\services\MascotDaemonEngine", False)
+                name = CStr(regKey.GetValue("DisplayName"))
+            End Using
         Catch ex As Exception
             Console.WriteLine("Exception expected - no registry entry for service")
         End Try
@@ -136,10 +137,17 @@ Public Class MascotServiceHelper
                         Select Case ScmService.Status
                             Case ServiceControllerStatus.Stopped, ServiceControllerStatus.Paused
                                 Try
-                                    ScmService.Start()
-                                    ' WaitForStatus without a timeout blocks until the service
-                                    ' reaches Running.
-                                    ScmService.WaitForStatus(ServiceControllerStatus.Running)
+                                    If ScmService.Status = ServiceControllerStatus.Paused Then
+                                        ScmService.Continue()
+                                    Else
+                                        ScmService.Start()
+                                    End If
+                                    ' WaitForStatus blocks until the service reaches Running or
+                                    ' the timeout passes.
+                                    ScmService.WaitForStatus(ServiceControllerStatus.Running, TimeSpan.FromSeconds(5))
+                                Catch ex As System.ServiceProcess.TimeoutException
+                                    ' Not yet running; the next pass checks the status again.
+                                    sStatusString = "did not start"
                                 Catch ex As Exception
                                     ' Start wraps the Win32 error, so the denial text is on the
                                     ' inner exception. These messages show even when bSilent is
@@ -231,7 +239,10 @@ Public Class MascotServiceHelper
                             Case ServiceControllerStatus.Running, ServiceControllerStatus.Paused
                                 Try
                                     ScmService.Stop()
-                                    ScmService.WaitForStatus(ServiceControllerStatus.Stopped)
+                                    ScmService.WaitForStatus(ServiceControllerStatus.Stopped, TimeSpan.FromSeconds(5))
+                                Catch ex As System.ServiceProcess.TimeoutException
+                                    ' Not yet stopped; the next pass checks the status again.
+                                    sStatusString = "did not stop"
                                 Catch ex As Exception
                                     ShowMessage(String.Format("Failed to stop Mascot Daemon Engine Service: {0}", ex.Message), bSilent)
                                     Return False
