@@ -53,7 +53,7 @@ Public Class PreferenceStore
             Catch e As Exception 'key not found
                 Return False
             End Try
-            Return True
+            Return m_key IsNot Nothing
         End Get
     End Property
 #End Region
