@@ -89,10 +89,14 @@ Public NotInheritable Class UNCPath
             ' computer's shares.
             If Utilities.Assign(_local, _error = ERROR_NOT_CONNECTED) Then
                 Try
+                    Dim _bestLength As Integer = -1
                     For Each mo As System.Management.ManagementObject In Utilities.Items
-                        ' Prefix match that ignores case. The loop does not stop at a match, so a
-                        ' later matching share overwrites an earlier one.
-                        If UCase(Left(_origpath, Len(mo("Path")))) = UCase(mo("Path")) Then
+                        ' Prefix match that ignores case and ends at a separator. The longest
+                        ' matching share path wins.
+                        Dim sharePath As String = Convert.ToString(mo("Path"))
+                        If Len(sharePath) > _bestLength AndAlso UCase(Left(_origpath, Len(sharePath))) = UCase(sharePath) AndAlso _
+                           (Len(_origpath) = Len(sharePath) OrElse Right(sharePath, 1) = DirSepChar OrElse Mid(_origpath, Len(sharePath) + 1, 1) = DirSepChar) Then
+                            _bestLength = Len(sharePath)
                             _connect = DirSepChar & DirSepChar & My.Computer.Name & DirSepChar & mo("Name")
                             ' For example, share path C:\Data named Data and C:\Data\x.txt give
                             ' \\HOST\Data\x.txt.
@@ -101,6 +105,7 @@ Public NotInheritable Class UNCPath
                                 _path = DirSepChar & _path
                             End If
                             _unc = _connect & _path
+                            _error = NO_ERROR
                         End If
                     Next
                     ' Leaves here even when no share matched, so UNCName remains the original
