@@ -258,30 +258,33 @@ Public Module Utilities
             Throw New ApplicationException("StdOut and StdErr both false")
         End If
 
-        Dim oProcess As New Process
-        Dim sResult As String = String.Empty
+        Using oProcess As New Process
+            Dim sResult As String = String.Empty
 
-        Try
-            Dim oStart As New ProcessStartInfo(sCommandLine)
-            oStart.Arguments = sArgs
-            oStart.CreateNoWindow = True
-            oStart.UseShellExecute = False
-            oStart.RedirectStandardOutput = bStdOut
-            oStart.RedirectStandardError = bStdErr
+            Try
+                Dim oStart As New ProcessStartInfo(sCommandLine)
+                oStart.Arguments = sArgs
+                oStart.CreateNoWindow = True
+                oStart.UseShellExecute = False
+                oStart.RedirectStandardOutput = bStdOut
+                oStart.RedirectStandardError = bStdErr
 
-            oProcess.StartInfo = oStart
-            oProcess.Start()
+                oProcess.StartInfo = oStart
+                oProcess.Start()
 
-        Catch ex As Exception
-            Dim eMsg As String = "(MDS1054) : " + ex.Message()
-            Throw New MascotException(MascotLog.eEventLevel.eError, 0, " ", " ", eMsg)
-        End Try
+            Catch ex As Exception
+                Dim eMsg As String = "(MDS1054) : " + ex.Message()
+                Throw New MascotException(MascotLog.eEventLevel.eError, 0, " ", " ", eMsg)
+            End Try
 
-        If bStdOut Then sResult = oProcess.StandardOutput.ReadToEnd()
-        If bStdErr Then sResult = sResult & oProcess.StandardError.ReadToEnd()
-        oProcess.WaitForExit()
+            Dim tErr As Threading.Tasks.Task(Of String) = Nothing
+            If bStdErr Then tErr = oProcess.StandardError.ReadToEndAsync()
+            If bStdOut Then sResult = oProcess.StandardOutput.ReadToEnd()
+            If bStdErr Then sResult = sResult & tErr.Result
+            oProcess.WaitForExit()
 
-        Return sResult
+            Return sResult
+        End Using
 
     End Function
 
@@ -607,7 +610,7 @@ Public Class UtilXmlAccess
                 If IsNothing(xpargvalue) Then
                     Return ""
                 End If
-                Dim xpargenums As XmlNode = m_UtilXmlDoc.SelectSingleNode(String.Format("//ddiu:utility[@name='{0}']/ddiu:argument[@arg='{1}']/ddiu:enum", name, xpoutform.InnerText), m_NsMgr)
+                Dim xpargenums As XmlNodeList = m_UtilXmlDoc.SelectNodes(String.Format("//ddiu:utility[@name='{0}']/ddiu:argument[@arg='{1}']/ddiu:enum/*", name, xpoutform.InnerText), m_NsMgr)
                 For Each xpargenum As XmlNode In xpargenums
                     If xpargenum.Attributes.GetNamedItem("value").Value = xpargvalue.InnerText Then
                         Return xpargenum.InnerText
