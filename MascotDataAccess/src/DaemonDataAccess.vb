@@ -58,7 +58,7 @@ Public Class DaemonDataField
 			Case eDaemonDataFieldType.eDate
 				' The fixed format does not depend on the current culture. Oracle parses it with
 				' TO_DATE and the matching mask.
-				sValue = String.Format("'{0}'", CType(Value, Date).ToString("yyyy/MM/dd HH:mm:ss"))
+				sValue = String.Format("'{0}'", CType(Value, Date).ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture))
 				If conn.DbEngine = MascotDBConnection.eDbEngine.Oracle Then
 					sValue = "TO_DATE(" & sValue & ", 'YYYY/MM/DD HH24:MI:SS')"
 				End If

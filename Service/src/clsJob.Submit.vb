@@ -208,7 +208,7 @@ Partial Friend Class clsJob
                 StatusInfo.Server = task_mascot_url
                 StatusInfo.StatusMsg = "Search submitted"
                 ' The time is converted to UTC first, and "Z" is copied literally.
-                StatusInfo.SubmittedAt = Now.ToUniversalTime.ToString("yyyy-MM-dd'T'HH:mm:ssZ")
+                StatusInfo.SubmittedAt = Now.ToUniversalTime.ToString("yyyy-MM-dd'T'HH:mm:ssZ", Globalization.CultureInfo.InvariantCulture)
                 UpdateDistillerSearchStatus(StatusInfo)
             End If
         End If

@@ -12,6 +12,14 @@ Public Class RuleTests
             Assert.Equal("1", New DaemonDataField(True, eDaemonDataFieldType.eBoolean).ToDataBaseValue(conn))
             Assert.Equal("'2026/12/15 08:05:09'", New DaemonDataField(New Date(2026, 12, 15, 8, 5, 9), eDaemonDataFieldType.eDate).ToDataBaseValue(conn))
             Assert.Equal("2.5", New DaemonDataField(2.5F, eDaemonDataFieldType.eSingle).ToDataBaseValue(conn))
+            ' A culture whose date separator is not "/" leaves the SQL date literal as it is.
+            Dim saved As Globalization.CultureInfo = Globalization.CultureInfo.CurrentCulture
+            Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Try
+                Assert.Equal("'2026/12/15 08:05:09'", New DaemonDataField(New Date(2026, 12, 15, 8, 5, 9), eDaemonDataFieldType.eDate).ToDataBaseValue(conn))
+            Finally
+                Globalization.CultureInfo.CurrentCulture = saved
+            End Try
         End Using
         ' MariaDB without NO_BACKSLASH_ESCAPES reads a backslash as an escape, so it is doubled.
         Using conn As New MascotDBConnection(OdbcConnect, MascotDBConnection.eDbEngine.mySQL)
