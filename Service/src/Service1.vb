@@ -22,6 +22,8 @@ Partial Public Class Service1
     Public Shared g_iServiceSyncPoint As Integer = 0
     Private Shared m_frm As Object = Nothing
     Private Shared g_bSleep As Boolean = True
+    Private Shared g_GlobalMutex As System.Threading.Mutex = Nothing
+    Private Shared g_LocalMutex As System.Threading.Mutex = Nothing
 
     Public Sub New()
         MyBase.New()
@@ -167,6 +169,8 @@ Partial Public Class Service1
                                     If Not (Directory.Exists(peaklistcache)) Then
                                         'can't save files in the cache - so fail this task
                                         job.task_status = "cancelled"
+                                        task_status = "cancelled"
+                                        daemon_tasks.Update(job)
                                         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1174) Unable to create peak list cache folder " & peaklistcache, False)
                                     End If
                                 End If
@@ -544,7 +548,7 @@ Partial Public Class Service1
             Dim ErrMsg As String = "(MDS1004) " & ex.Message
             g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, " ", " ", ErrMsg, False)
             task.action_request = Nothing
-            task.action_response = msg
+            task.action_response = ErrMsg
             Using MascotConnection = New MascotDBConnection(strADOConnect, iOdbcDbEngine)
                 Dim daemon_tasks As DaemonTaskTable = New DaemonTaskTable(MascotConnection)
                 daemon_tasks.Update(task)
@@ -629,6 +633,7 @@ Partial Public Class Service1
                 End If
             Catch ex As Exception
                 MessageBox.Show(String.Format("The service failed to {0}. Are you logged in as an administrator?", stage), "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             End Try
         End If
 
@@ -649,18 +654,18 @@ Partial Public Class Service1
                 Dim MySecurity As New MutexSecurity
                 Dim MySID As New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
                 MySecurity.AddAccessRule(New MutexAccessRule(MySID, MutexRights.FullControl, AccessControlType.Allow))
-                Dim pMutex As New System.Threading.Mutex(False, "Global\33B948B2-3A72-43A5-BFC4-862A7CDF2C26", False, MySecurity)
-
+                g_GlobalMutex = New System.Threading.Mutex(False, "Global\33B948B2-3A72-43A5-BFC4-862A7CDF2C26", False, MySecurity)
             Catch ex As Exception
+                If g_Log IsNot Nothing Then g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, " ", " ", "Failed to create global instance mutex: " & ex.Message, False)
 
             End Try
             Try
                 Dim MySecurity As New MutexSecurity
                 Dim MySID As New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
                 MySecurity.AddAccessRule(New MutexAccessRule(MySID, MutexRights.FullControl, AccessControlType.Allow))
-                Dim pMutex As New System.Threading.Mutex(False, "Local\5BCECAC6-AC28-4BA2-825F-14B8504DD045", False, MySecurity)
-
+                g_LocalMutex = New System.Threading.Mutex(False, "Local\5BCECAC6-AC28-4BA2-825F-14B8504DD045", False, MySecurity)
             Catch ex As Exception
+                If g_Log IsNot Nothing Then g_Log.AddEvent(MascotLog.eEventLevel.eError, 0, " ", " ", "Failed to create local instance mutex: " & ex.Message, False)
 
             End Try
             If Thread.CurrentThread.Name Is Nothing Then Thread.CurrentThread.Name = "Main"
