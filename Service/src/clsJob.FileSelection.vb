@@ -34,6 +34,7 @@ Partial Class clsJob
                     ' The handle must be re-armed after each signal. If that fails, hWatched is
                     ' cleared, and every later pass then does a full folder scan.
                     If FindNextChangeNotification(hWatched) = 0 Then
+                        FindCloseChangeNotification(hWatched)
                         hWatched = 0
                     End If
                 End If
@@ -65,6 +66,9 @@ Partial Class clsJob
                 End If
                 watch_path = Left$(watch_path, InStrRev(watch_path, DirSepChar))
                 filter = FILE_NOTIFY_CHANGE_FILE_NAME Or FILE_NOTIFY_CHANGE_DIR_NAME
+                If hWatched <> 0 Then
+                    FindCloseChangeNotification(hWatched)
+                End If
                 hWatched = 0
                 hWatched = FindFirstChangeNotification(watch_path, sub_directories, filter)
                 ' Results of 1 and -1 (INVALID_HANDLE_VALUE) are treated as no handle. With
