@@ -136,7 +136,7 @@ Partial Friend Class clsJob
                 If Left(cmd, 1) = """" Then
                     ' extract the quoted command
                     second_ptr = InStr(2, cmd, """", CompareMethod.Text) + 1
-                    If (second_ptr > 0) And (second_ptr < Len(cmd)) Then
+                    If (second_ptr > 1) And (second_ptr < Len(cmd)) Then
                         Dim programName As String = Trim(Microsoft.VisualBasic.Left(cmd, second_ptr))
                         Dim programParameters As String = Trim(Microsoft.VisualBasic.Right(cmd, Len(cmd) - second_ptr))
                         If Len(programParameters) > 0 Then
@@ -147,7 +147,7 @@ Partial Friend Class clsJob
                 ElseIf Left(cmd, 1) = "'" Then
                     ' extract the quoted command
                     second_ptr = InStr(2, cmd, "'", CompareMethod.Text) + 1
-                    If (second_ptr > 0) And (second_ptr < Len(cmd)) Then
+                    If (second_ptr > 1) And (second_ptr < Len(cmd)) Then
                         Dim programName As String = Trim(Microsoft.VisualBasic.Left(cmd, second_ptr))
                         Dim programParameters As String = Trim(Microsoft.VisualBasic.Right(cmd, Len(cmd) - second_ptr))
                         If Len(programParameters) > 0 Then
