@@ -182,6 +182,7 @@ Partial Friend Class clsJob
 				Console.WriteLine(Now & " " & uID & " FirstTime: Attempt to Take_Action allowed by m_iSharedSyncPoint")
 				If Interlocked.CompareExchange(m_iSyncPoint, 1, 0) <> 0 Then
 					Console.WriteLine(Now & " " & uID & " FirstTime: Attempt to Take_Action blocked by m_iSyncPoint")
+					Interlocked.Exchange(m_iSharedSyncPoint, 0)
 					Exit Sub
 				Else
 
