@@ -398,7 +398,7 @@ Module modGlobal
             ' Test whether we can create an instance of the agent manager interface
             Dim myMngr As New mdroapi.AgentMgr
         Catch ex As Exception
-            If CType(ex, System.Runtime.InteropServices.COMException).ErrorCode <> -2147221164 Then
+            If Not TypeOf ex Is System.Runtime.InteropServices.COMException OrElse CType(ex, System.Runtime.InteropServices.COMException).ErrorCode <> -2147221164 Then
                 g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", "(MDS1107) " & ex.Message, False)
             End If
             Exit Function
@@ -693,7 +693,7 @@ Err_Handler:
     End Sub
 
     Public Function GetMascotExecutablePath(mascot_task_id As String) As String
-        Dim myProjObjReg As Microsoft.Win32.RegistryKey
+        Dim myProjObjReg As Microsoft.Win32.RegistryKey = Nothing
         Dim mascot_exec_path As String
         Dim cwd As String
         Try
@@ -721,6 +721,8 @@ Err_Handler:
             ' Assume there is no Mascot Server running on this node
             GetMascotExecutablePath = ""
             Exit Function
+        Finally
+            If myProjObjReg IsNot Nothing Then myProjObjReg.Close()
         End Try
 
         ' Check if Mascot is running
@@ -754,11 +756,13 @@ Err_Handler:
             psi.RedirectStandardOutput = True
 
             ' Create the process object
-            Dim p As New Process With {.StartInfo = psi}
-            ' Start it
-            p.Start()
-            Using reader As IO.StreamReader = p.StandardOutput
-                sMascotStatus = reader.ReadToEnd
+            Using p As New Process With {.StartInfo = psi}
+                ' Start it
+                p.Start()
+                Using reader As IO.StreamReader = p.StandardOutput
+                    sMascotStatus = reader.ReadToEnd
+                End Using
+                p.WaitForExit()
             End Using
         Catch ex As Exception
             GetMascotExecutablePath = ""
