@@ -90,11 +90,11 @@ namespace quasanix.mascot_daemon
                     // On the Purifier path, the cache is filled for every enum value in one pass.
                     // That is why the ContainsKey check must guard this block, or Add would throw
                     // on duplicate keys.
-                    foreach(mdroDataSourceFormat_e format_ in format.GetType().GetEnumValues())
+                    foreach(mdroDataSourceFormat_e enumFormat in format.GetType().GetEnumValues())
                     {
-                        if(!folderMdroFormats_.ContainsKey(format_))
-                        folderMdroFormats_.Add(format_, (bool)mdroExtType.GetMethod("IsFileFolder", BindingFlags.Public |
-                        BindingFlags.Static).Invoke(null, new object[] { format_ }));
+                        if(!folderMdroFormats_.ContainsKey(enumFormat))
+                        folderMdroFormats_.Add(enumFormat, (bool)mdroExtType.GetMethod("IsFileFolder", BindingFlags.Public |
+                        BindingFlags.Static).Invoke(null, new object[] { enumFormat }));
                     }
                 }
                 else

@@ -206,7 +206,7 @@ namespace quasanix.mascot_daemon
                         List<Tuple<string, string>> createOptions = new List<Tuple<string, string>>();
                         createOptions.Add(new Tuple<string, string>("daemonSampleMapPath", sampleMapPath)); //BATCH_OPTION_REPLICATE_SAMPLE_MAP
 
-                        using (IDisposable lastErrorPath = Activator.CreateInstance(tempFileType, ".tmp") as IDisposable)
+                        using (IDisposable unusedTempFile = Activator.CreateInstance(tempFileType, ".tmp") as IDisposable)
                         {
                             // The error and log files sit next to the master project. The log is
                             // kept, and the error file is deleted after it is read.

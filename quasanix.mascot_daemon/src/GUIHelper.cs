@@ -222,9 +222,8 @@ namespace quasanix.mascot_daemon
                     {
                         DaemonResultTable resultsTable = new DaemonResultTable(ref db);
                         resultsTable.Reload();
-                        foreach (var x in lvStatus.SelectedItems)
+                        foreach (ListViewItem lvi in lvStatus.SelectedItems)
                         {
-                            var lvi = x as ListViewItem;
                             var filename = lvi.SubItems[7].Text;
                             foreach (DaemonResultRow resultRow in resultsTable)
                             {

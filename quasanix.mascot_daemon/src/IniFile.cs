@@ -36,10 +36,10 @@ namespace quasanix.mascot_daemon
         public string ReadKey(string key, string section, int maxSize = 1024, string defaultVal = "")
         {
             // Values longer than maxSize less one character are cut off.
-            StringBuilder temp = new StringBuilder(maxSize);
-            NativeMethods.GetPrivateProfileString(section, key, defaultVal, temp, maxSize, path_);
+            StringBuilder buffer = new StringBuilder(maxSize);
+            NativeMethods.GetPrivateProfileString(section, key, defaultVal, buffer, maxSize, path_);
 
-            return temp.ToString();
+            return buffer.ToString();
         }
 
         public int ReadInt(string key, string section, int defaultVal = 0)
