@@ -183,8 +183,7 @@ namespace SearchServerStandIn
         // The session's user, or null (no session, or security off).
         static User SessionUser(Dictionary<string, string> q, HttpListenerRequest req)
         {
-            string sid = Get(q, "sessionID");
-            return state.SessionUser(sid);
+            return state.SessionUser(Get(q, "sessionID"));
         }
 
         static void Handle(HttpListenerContext ctx)

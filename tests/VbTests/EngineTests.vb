@@ -27,8 +27,8 @@ Public Class EngineRun
     ''' <summary>The same run with another program of this build as the engine (the Distiller try harness).</summary>
     Protected Sub New(ByVal engineProject As String, ByVal engineExe As String, Optional ByVal serverArgs As String = "")
         Folder = Path.Combine(Path.GetTempPath(), "daemon-engine-" & Guid.NewGuid().ToString("N"))
-        For Each sub_ As String In {"appdata/MGF", "data", "server", "monitor"}
-            Directory.CreateDirectory(Path.Combine(Folder, sub_))
+        For Each subFolder As String In {"appdata/MGF", "data", "server", "monitor"}
+            Directory.CreateDirectory(Path.Combine(Folder, subFolder))
         Next
         File.WriteAllText(Path.Combine(Folder, "appdata", "server.dat"), "[DB_type]" & vbLf & "SwissProt AA" & vbLf & "contaminants AA" & vbLf)
 

@@ -177,9 +177,8 @@ Public Class SecureEngineRun
     End Sub
 
     Protected Overrides Sub Configure(ByVal registry As String)
-        Dim password As String = "admin"
         SetValue(registry, "mascotdaemon/preferences", "MascotUserName", "admin")
-        SetValue(registry, "mascotdaemon/preferences", "MascotPassword", Encrypt(password))
+        SetValue(registry, "mascotdaemon/preferences", "MascotPassword", Encrypt("admin"))
     End Sub
 
     ''' <summary>A string value under LocalMachine\Software\QuasaNix\&lt;key&gt; of a registry folder (values.xml).</summary>
