@@ -24,17 +24,17 @@ Public Class AppStopWatch
         ' ten-thousandths of a second.
         If bLog Then Write(String.Format("{0} - start - {1}", Date.Now.ToString("HH:mm:ss:ffff"), sName))
         SyncLock m_Lock
-            Dim AppStopWatch As _AppStopWatch = Nothing
+            Dim sw As _AppStopWatch = Nothing
             If Not m_Timers.ContainsKey(sName) Then
-                AppStopWatch = New _AppStopWatch(sName)
-                m_Timers.Add(sName, AppStopWatch)
+                sw = New _AppStopWatch(sName)
+                m_Timers.Add(sName, sw)
             Else
-                AppStopWatch = m_Timers(sName)
+                sw = m_Timers(sName)
             End If
-            If AppStopWatch.IsRunning And Not bNest Then
+            If sw.IsRunning And Not bNest Then
                 Throw New ApplicationException(String.Format("Stopwatch {0} already running", sName))
             Else
-                AppStopWatch.Start()
+                sw.Start()
             End If
         End SyncLock
     End Sub

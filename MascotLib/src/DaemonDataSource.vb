@@ -99,7 +99,7 @@ Public Class DaemonParamsTable
             End If
         Next p
     End Sub
-#Region "Implementat IList(Of DaemonParamsRow)"
+#Region "Implement IDaemonDataSource"
 
 
     Public ReadOnly Property Source As String Implements IDaemonDataSource.Source
@@ -444,9 +444,9 @@ Public Class DaemonResultTable
         MyBase.Add(AddRow)
     End Function
     Private Function CreateDaemonResult(ByVal dr As DataRow) As DaemonResultRow
-        Dim PR As DaemonResultRow
-        PR = New DaemonResultRow
-        With PR
+        Dim RR As DaemonResultRow
+        RR = New DaemonResultRow
+        With RR
             .result_number = MascotDataAccess.DBHelper.GetFieldInteger(dr("result_number"))
             .task_UID = MascotDataAccess.DBHelper.GetFieldInteger(dr("task_UID"))
             .accession = MascotDataAccess.DBHelper.GetFieldString(dr("accession"))
@@ -466,7 +466,7 @@ Public Class DaemonResultTable
             ' This must stay last, because every property setter above sets Dirty to True.
             .Dirty = False
         End With
-        CreateDaemonResult = PR
+        CreateDaemonResult = RR
     End Function
     ''' <summary>
     ''' Queries the database on each call rather than searching this list, and the row returned is

@@ -203,8 +203,8 @@ Public Class DaemonTaskTable
 	''' </summary>
 	Public ReadOnly Property Dirty() As Boolean Implements IDaemonDataSource.Dirty
 		Get
-			For Each dcrIter As DaemonTaskRow In Me
-				If dcrIter.Dirty Then
+			For Each dtIter As DaemonTaskRow In Me
+				If dtIter.Dirty Then
 					Return True
 				End If
 			Next
@@ -247,20 +247,20 @@ Public Class DaemonTaskTable
 
 	Public Function GetAllDistinctValues(ByVal [sFieldName] As String) As DaemonDataFieldCollection
 		Dim results As DataSet
-		Dim field As DaemonDataFieldCollection
+		Dim fields As DaemonDataFieldCollection
 		Dim idx As Integer = 0
 
 		results = Me.m_TaskSet.GetAllDistinctValues([sFieldName])
 
-		field = New DaemonDataFieldCollection()
+		fields = New DaemonDataFieldCollection()
 		For Each row As DataRow In results.Tables(0).Rows()
 			' Keys are the field name plus a running index, e.g. "task_label0", "task_label1".
 			' Every value is typed as a string whatever the column type.
-			field.Add([sFieldName] & idx.ToString(), New DaemonDataField([sFieldName], row([sFieldName]), eDaemonDataFieldType.eString))
+			fields.Add([sFieldName] & idx.ToString(), New DaemonDataField([sFieldName], row([sFieldName]), eDaemonDataFieldType.eString))
 			idx += 1
 		Next
 
-		Return field
+		Return fields
 	End Function
 
 	''' <summary>

@@ -200,10 +200,10 @@ Public Class HttpRequestResponse
 						' The extension is whatever follows the last "=". For example,
 						' sFilePath "C:\out\res" and the line "...filename=F1.dat" give
 						' "C:\out\res.F1.dat".
-						Dim x As Integer = InStrRev(strIn, "=", -1, CompareMethod.Text)
-						Dim type As String = Mid(strIn, x + 1)
+						Dim iLastEquals As Integer = InStrRev(strIn, "=", -1, CompareMethod.Text)
+						Dim sExtension As String = Mid(strIn, iLastEquals + 1)
 
-						sFileName = sFilePath & "." & type
+						sFileName = sFilePath & "." & sExtension
 						FileN = FreeFile()
 						FileOpen(FileN, sFileName, OpenMode.Output)
 

@@ -331,8 +331,8 @@ Public Class MascotLog
 	Private Sub OpenForReading()
 		Dim sfileName As String
 
-		Using PreferenceStore As New PreferenceStore(PreferenceStore.eArea.eGlobal, "Preferences", False)
-			sfileName = Path.Combine(CStr(PreferenceStore.GetValue("AppDataPath")), "Mascot_Daemon_Event_Log.csv")
+		Using prefs As New PreferenceStore(PreferenceStore.eArea.eGlobal, "Preferences", False)
+			sfileName = Path.Combine(CStr(prefs.GetValue("AppDataPath")), "Mascot_Daemon_Event_Log.csv")
 		End Using
 
 		Try
@@ -371,10 +371,10 @@ Public Class MascotLog
 	Private Sub OpenForWriting()
 		Try
 
-			Using PreferenceStore As New PreferenceStore(PreferenceStore.eArea.eGlobal, "Preferences", False)
+			Using prefs As New PreferenceStore(PreferenceStore.eArea.eGlobal, "Preferences", False)
 				' Appends as UTF-16, which OpenForReading relies on when it seeks back from the
 				' end.
-				m_twLogFile = New StreamWriter(Path.Combine(CStr(PreferenceStore.GetValue("AppDataPath")), "Mascot_Daemon_Event_Log.csv"), True, System.Text.Encoding.Unicode)
+				m_twLogFile = New StreamWriter(Path.Combine(CStr(prefs.GetValue("AppDataPath")), "Mascot_Daemon_Event_Log.csv"), True, System.Text.Encoding.Unicode)
 			End Using
 
 		Catch ex As Exception

@@ -124,7 +124,6 @@ Public Class MascotServiceHelper
 
     Private Function StartAsService(ByVal bSilent As Boolean) As Boolean
         Dim sStatusString As String = ""
-        Dim bReturnValue As Boolean = False
 
         Try
             Using ScmService As New ServiceController("MascotDaemonEngine")
@@ -185,15 +184,15 @@ Public Class MascotServiceHelper
         End Try
 
         ShowMessage(String.Format("Mascot Daemon Engine Service {0}", sStatusString), bSilent)
-        Return bReturnValue
+        Return False
     End Function
 
     Private Function StartAsApplication(ByVal bsilent As Boolean) As Boolean
-        Dim ipid As Integer = 0
+        Dim iLaunched As Integer = 0
 
         Try
-            ' Any nonzero value counts as started. A launch exception leaves ipid at 0.
-            ipid = Utilities._ExecCmd("MascotDaemonEngine.exe", "", False, ProcessWindowStyle.Normal)
+            ' Any nonzero value counts as started. A launch exception leaves iLaunched at 0.
+            iLaunched = Utilities._ExecCmd("MascotDaemonEngine.exe", "", False, ProcessWindowStyle.Normal)
         Catch ex As Exception
             CreateWindowsEventLogEntry(
                 String.Format("Failed to launch Mascot Daemon Engine: {0}", ex.Message),
@@ -206,7 +205,7 @@ Public Class MascotServiceHelper
 
         ' Success rests on the launch alone, checked after a fixed five-second wait, not on the
         ' engine answering.
-        If ipid <> 0 Then
+        If iLaunched <> 0 Then
             ShowMessage("Mascot Daemon Engine is running", bsilent)
             Return True
         Else
@@ -220,7 +219,6 @@ Public Class MascotServiceHelper
     ''' </summary>
     Private Function StopService(ByVal bSilent As Boolean) As Object
         Dim sStatusString As String = ""
-        Dim bReturnValue As Boolean = False
         
         Try
             Using ScmService As New ServiceController("MascotDaemonEngine")
@@ -266,7 +264,7 @@ Public Class MascotServiceHelper
         End Try
 
         ShowMessage(String.Format("Mascot Daemon Engine Service {0}", sStatusString), bSilent)
-        Return bReturnValue
+        Return False
     End Function
 
     Private Function StopApplication(ByVal bsilent As Boolean) As Object

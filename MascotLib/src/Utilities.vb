@@ -149,10 +149,8 @@ Public Module Utilities
     End Function
 
     Public Function GetHttpDocWrapper(ByRef sURL As String, ByRef bSilent As Boolean, ByRef sDocument As String, ByRef sUserAgent As String) As Boolean
-        Dim sCookies As String = ""
-        Dim objReqRsp As HttpRequestResponse = New HttpRequestResponse("", sURL, sUserAgent)
-
-        Return objReqRsp.SendRequest(sDocument, sCookies)
+        Dim sPostData As String = ""
+        Return New HttpRequestResponse("", sURL, sUserAgent).SendRequest(sDocument, sPostData)
 
     End Function
 
@@ -185,12 +183,12 @@ Public Module Utilities
                                   Optional ByVal IncludeSubFolders As Boolean = True) As Long
         Dim RetVal As Long
         Dim DirInfo As New DirectoryInfo(DirPath)
-        Dim FileInfo As FileInfo
+        Dim fi As FileInfo
         Dim SubDirInfo As DirectoryInfo
         'First total the files in this directory.
-        For Each FileInfo In DirInfo.GetFiles()
-            RetVal += FileInfo.Length
-        Next FileInfo
+        For Each fi In DirInfo.GetFiles()
+            RetVal += fi.Length
+        Next fi
         'Then recurse through the subdirectories.
         If IncludeSubFolders Then
             For Each SubDirInfo In DirInfo.GetDirectories()
