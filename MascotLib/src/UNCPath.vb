@@ -24,7 +24,7 @@ Public NotInheritable Class UNCPath
     Private DirSepChar As String = System.IO.Path.DirectorySeparatorChar.ToString()
     Private _origpath As String = ""
     Private _local As Boolean = False
-    Private _error As Integer = 0
+    Private _error As Integer = NO_ERROR
     Private _fi As FileInfo = Nothing
     Private _di As DirectoryInfo = Nothing
     Private _isfile As Boolean = False
