@@ -202,11 +202,11 @@ Friend Class clsDistillerJob
             Using oProject As New mdroapi.Project
                 oProject.Open(rover_path, 0)
                 Dim old As Dictionary(Of String, String) = ParseKeyValueLines(oProject.ReadStream(mdroProjectStmSearchStatus))
-                Dim f = Function(sKey As String, sValue As String) sKey & "=" & If(String.IsNullOrEmpty(sValue) AndAlso old.ContainsKey(sKey), old(sKey), sValue)
+                Dim entry = Function(sKey As String, sValue As String) sKey & "=" & If(String.IsNullOrEmpty(sValue) AndAlso old.ContainsKey(sKey), old(sKey), sValue)
                 oProject.WriteStream(mdroProjectStmSearchStatus, String.Join(vbLf, {
-                    f("TaskId", Status.TaskId), f("Title", Status.Title), f("Server", Status.Server),
-                    f("ResultsFile", Status.ResultsFile), f("SubmittedAt", Status.SubmittedAt),
-                    f("StatusMsg", Status.StatusMsg), "ErrorCode=" & Status.ErrorCode}))
+                    entry("TaskId", Status.TaskId), entry("Title", Status.Title), entry("Server", Status.Server),
+                    entry("ResultsFile", Status.ResultsFile), entry("SubmittedAt", Status.SubmittedAt),
+                    entry("StatusMsg", Status.StatusMsg), "ErrorCode=" & Status.ErrorCode}))
             End Using
         Catch ex As Exception
             g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, "Unable to record the search status in " & rover_path & ": " & ex.Message, t_CurrentResult)
@@ -265,11 +265,11 @@ Friend Class clsDistillerJob
 
     ''' <summary>The host program's progress lines, logged as they change.</summary>
     Private Sub QuantitationProgress(ByVal sender As Object, ByVal e As DistillerProgressEventArgs)
-        Dim s As String = "Quantitation:" & e.ProgressMessage
-        If e.PercentageCompleted.HasValue Then s &= " " & e.PercentageCompleted.Value & "%"
-        If s = m_QuantProgress Then Exit Sub
-        m_QuantProgress = s
-        g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, s, False)
+        Dim progressLine As String = "Quantitation:" & e.ProgressMessage
+        If e.PercentageCompleted.HasValue Then progressLine &= " " & e.PercentageCompleted.Value & "%"
+        If progressLine = m_QuantProgress Then Exit Sub
+        m_QuantProgress = progressLine
+        g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, progressLine, False)
     End Sub
 
 End Class

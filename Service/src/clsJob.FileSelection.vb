@@ -266,7 +266,7 @@ ExitPrep:
                         If TryToUpdateRow(the_files, nDataFile) = False Then
                             ' A failed update returns False and leaves next_class_action one day
                             ' ahead, without the follower_action_delay cap.
-                            GoTo TableEnd
+                            GoTo ExitPrep
                         End If
                     End If
                 End If
@@ -276,7 +276,7 @@ ExitPrep:
             next_class_action = Date.FromOADate(Now.ToOADate + CDbl(follower_action_delay) / 3600 / 24)
         End If
         FirstTime = False
-        GoTo TableEnd
+        GoTo ExitPrep
 
 ErrorHandler:
         strError = "(MDS1030) " & Err.Number & ": " & Err.Description
@@ -284,7 +284,7 @@ ErrorHandler:
         ' After an error, the next try comes after follower_action_delay seconds instead of a day.
         next_class_action = Date.FromOADate(Now.ToOADate + CDbl(follower_action_delay) / 3600 / 24)
 
-TableEnd:
+ExitPrep:
         FollowerPrep = bSuccess
     End Function
     Protected Function BatchPrep() As Boolean
@@ -318,20 +318,20 @@ TableEnd:
                         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "(MDS1157) " & nDataFile.file_name & " does not exist or is empty", False)
                         nDataFile.next_action = dtYearZero
                         If TryToUpdateRow(the_files, nDataFile) = False Then
-                            GoTo TableEnd
+                            GoTo ExitPrep
                         End If
                     End If
                 End If
             Next nDataFile
         End Using
         FirstTime = False
-        GoTo TableEnd
+        GoTo ExitPrep
 
 ErrorHandler:
         strError = "(MDS1031) " & Err.Number & ": " & Err.Description
         g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", strError, False)
 
-TableEnd:
+ExitPrep:
         BatchPrep = bSuccess
     End Function
 

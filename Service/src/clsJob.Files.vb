@@ -86,18 +86,18 @@ Partial Friend Class clsJob
                 Dim files As New DaemonFileTable(c, uID)
                 files.SortString = "file_number asc"
                 files.Reload()
-                Using w As New StreamWriter(sMerged, False, New System.Text.UTF8Encoding(False))
+                Using mergedWriter As New StreamWriter(sMerged, False, New System.Text.UTF8Encoding(False))
                     For Each row As DaemonFileRow In files
                         Dim sSource As String = GetLocalName(GetFieldOrDefault(row.peak_list, ""))
                         If sSource = "" OrElse Not File.Exists(sSource) Then sSource = GetLocalName(GetFieldOrDefault(row.file_name, ""))
                         If sSource = "" OrElse Not File.Exists(sSource) OrElse
                            String.Equals(Path.GetFullPath(sSource), Path.GetFullPath(sMerged), StringComparison.Ordinal) Then Continue For
                         If Path.GetExtension(sSource).ToUpperInvariant = ".DTA" Then
-                            reformatDTA(sSource, w)
+                            reformatDTA(sSource, mergedWriter)
                         Else
                             Dim sText As String = File.ReadAllText(sSource)
-                            w.Write(sText)
-                            If Not sText.EndsWith(vbLf) Then w.WriteLine()
+                            mergedWriter.Write(sText)
+                            If Not sText.EndsWith(vbLf) Then mergedWriter.WriteLine()
                         End If
                         iMerged += 1
                     Next
@@ -107,15 +107,15 @@ Partial Friend Class clsJob
                     Return False
                 End If
 
-                Dim row2 As New DaemonFileRow
-                With row2
+                Dim mergedRow As New DaemonFileRow
+                With mergedRow
                     .task_UID = uID
                     .file_name = UNCPath.GetUNCPath(sMerged).UNCName
                     .peak_list = sMerged
                     .file_size = TruncateLong(New FileInfo(sMerged).Length)
                     .next_action = Now
                 End With
-                If TryToAddNew(files, row2) = 0 Then Return False
+                If TryToAddNew(files, mergedRow) = 0 Then Return False
             End Using
         Catch ex As Exception
             g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, " ", "Unable to merge data files: " & ex.Message, False)

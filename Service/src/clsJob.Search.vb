@@ -196,12 +196,12 @@ Partial Friend Class clsJob
             Exit Sub
         End If
 
-        Dim r As Dictionary(Of String, String) = ParseKeyValueLines(sDoc)
-        Dim g = Function(k As String) If(r.ContainsKey(k), r(k), "")
-        res.queries = CInt(Val(g("queries")))
-        res.num_hits = CInt(Val(g("num_hits")))
-        res.h1 = g("h1")
-        res.h1_text = g("h1_text")
+        Dim reply As Dictionary(Of String, String) = ParseKeyValueLines(sDoc)
+        Dim valueOf = Function(k As String) If(reply.ContainsKey(k), reply(k), "")
+        res.queries = CInt(Val(valueOf("queries")))
+        res.num_hits = CInt(Val(valueOf("num_hits")))
+        res.h1 = valueOf("h1")
+        res.h1_text = valueOf("h1_text")
         res.resultsperlscript = "master_results.pl"
         res.resultsUrl = task_mascot_url & res.resultsperlscript & "?file=" & sFile
         res.exportpath = ""
@@ -209,10 +209,10 @@ Partial Friend Class clsJob
         Dim iMass As Integer = -1
         Dim iScore As Integer = -1
         If res.num_hits > 0 Then
-            iMass = CInt(Val(g("h1_mass")))
-            iScore = CInt(Val(g("h1_score")))
+            iMass = CInt(Val(valueOf("h1_mass")))
+            iScore = CInt(Val(valueOf("h1_score")))
         End If
-        Dim sDatabase As String = g("database")
+        Dim sDatabase As String = valueOf("database")
         HangOnStatus(res.h1, iMass, iScore, res.h1_text, sDatabase, res.resultsUrl)
         g_Log.AddEvent(MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file,
                        "Search complete: " & res.queries & " queries, " & res.num_hits & " hits, results at " & res.resultsUrl, t_CurrentResult)

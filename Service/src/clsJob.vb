@@ -313,7 +313,7 @@ Partial Friend Class clsJob
 						Dim myTask As DaemonTaskRow
 						Dim FileTab As DaemonFileTable
 						Dim MyRow As DaemonFileRow
-						Dim seed As Integer
+						Dim rowIndex As Integer
 
 						Using _dbc As New MascotDBConnection(strADOConnect, iOdbcDbEngine)
 							TaskTab = New DaemonTaskTable(_dbc)
@@ -325,16 +325,16 @@ Partial Friend Class clsJob
 							FileTab.SortString = "next_action asc"
 							FileTab.Reload()
 
-							seed = 0
+							rowIndex = 0
 							For Each MyRow In FileTab
 
 								With MyRow
-									' seed/1800/24 days is seed*2 seconds. Rows fetched in
+									' rowIndex/1800/24 days is rowIndex*2 seconds. Rows fetched in
 									' next_action order are spaced 0, 2, 4 ... seconds from now,
 									' so their order is kept. For example, the fourth row gets now
 									' + 6 s.
-									.next_action = DateTime.FromOADate(Now.ToOADate + ((seed / 1800) / 24))
-									seed += 1
+									.next_action = DateTime.FromOADate(Now.ToOADate + ((rowIndex / 1800) / 24))
+									rowIndex += 1
 								End With
 
 								' This stops at the first failed update. Later rows keep their old
@@ -473,14 +473,14 @@ Partial Friend Class clsJob
 						upload_content = ""
 					End If
 				Else
-					Dim sFreeDiskGB As Double
+					Dim freeDiskGB As Double
 					If import_filter <> "--- None ---" Then
 						' Free bytes are divided by 1024 three times to give GB. Example:
 						' 4294967296 bytes gives 4.00 GB, which is below the limit of 5 and so
 						' triggers a warning. The check only warns; processing continues.
-						sFreeDiskGB = (CDec(NativeHelpers.GetDiskFreeSpace(myAppDataPath)) / 1024 / 1024 / 1024)
-						If (sFreeDiskGB < 5) Then
-							g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, String.Format("{0} drive only has {1:0.##} Gb free space remaining.  Please ensure you have sufficient free space to complete the currently running tasks", DaemonHelpers.GetDrive(myAppDataPath), sFreeDiskGB), t_CurrentResult)
+						freeDiskGB = (CDec(NativeHelpers.GetDiskFreeSpace(myAppDataPath)) / 1024 / 1024 / 1024)
+						If (freeDiskGB < 5) Then
+							g_Log.AddEvent(MascotLog.eEventLevel.eWarning, uID, task_label, my_data_file, String.Format("{0} drive only has {1:0.##} Gb free space remaining.  Please ensure you have sufficient free space to complete the currently running tasks", DaemonHelpers.GetDrive(myAppDataPath), freeDiskGB), t_CurrentResult)
 						End If
 					End If
 

@@ -516,29 +516,29 @@ Module modGlobal
     End Function
 
     Public Function TryToUpdate(Table As MascotLib.IDaemonDataSource)
-        Dim b As Boolean = True
+        Dim succeeded As Boolean = True
         Dim sError As String = ""
         Try
             MascotLib.Utilities._TryToUpdate(Table)
         Catch ex As Exception
             sError = "(MDS1110) Error updating " & Table.ToString & " " & ex.Message
             g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sError, False)
-            b = False
+            succeeded = False
         End Try
-        Return b
+        Return succeeded
     End Function
 
     Public Function TryToUpdateRow(Table As MascotLib.IDaemonDataSource, Row As MascotDataAccess.DaemonDataRecord) As Boolean
-        Dim b As Boolean = True
+        Dim succeeded As Boolean = True
         Dim sError As String = ""
         Try
             MascotLib.Utilities._TryToUpdateRow(Table, Row)
         Catch ex As Exception
             sError = "(MDS1188) Error updating " & Table.ToString & " " & ex.Message
             g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, 0, " ", " ", sError, False)
-            b = False
+            succeeded = False
         End Try
-        Return b
+        Return succeeded
     End Function
 
     Public Function TryToAddNew(Table As MascotLib.IDaemonDataSource, ByVal record As MascotDataAccess.DaemonDataRecord) As Integer
@@ -693,16 +693,16 @@ Err_Handler:
     End Sub
 
     Public Function GetMascotExecutablePath(mascot_task_id As String) As String
-        Dim myProjObjReg As Microsoft.Win32.RegistryKey = Nothing
+        Dim mascotKey As Microsoft.Win32.RegistryKey = Nothing
         Dim mascot_exec_path As String
         Dim cwd As String
         Try
-            myProjObjReg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\QuasaNix\Mascot\1.00\", False)
-            If IsNothing(myProjObjReg) Then
-                myProjObjReg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\QuasaNix\Mascot\1.00\", False)
+            mascotKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Wow6432Node\QuasaNix\Mascot\1.00\", False)
+            If IsNothing(mascotKey) Then
+                mascotKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\QuasaNix\Mascot\1.00\", False)
             End If
-            If myProjObjReg.ValueCount > 0 Then
-                mascot_exec_path = CStr(myProjObjReg.GetValue("MonitorFolder"))
+            If mascotKey.ValueCount > 0 Then
+                mascot_exec_path = CStr(mascotKey.GetValue("MonitorFolder"))
                 If IsNothing(mascot_exec_path) Then
                     GetMascotExecutablePath = ""
                     Exit Function
@@ -722,7 +722,7 @@ Err_Handler:
             GetMascotExecutablePath = ""
             Exit Function
         Finally
-            If myProjObjReg IsNot Nothing Then myProjObjReg.Close()
+            If mascotKey IsNot Nothing Then mascotKey.Close()
         End Try
 
         ' Check if Mascot is running
