@@ -408,9 +408,7 @@ Partial Public Class Service1
                     Else
                         'Setup the table
                         Dim params As New DaemonParamsTable(MascotConnection)
-                        Dim prm_set As DaemonParamsRow
-                        prm_set = params.GetParameterSetWithLabel(.parameter_set)
-                        If prm_set Is Nothing Then
+                        If params.GetParameterSetWithLabel(.parameter_set) Is Nothing Then
                             msg = "Error 9006: Cannot find parameter set in table"
                         End If
                     End If
@@ -591,43 +589,43 @@ Partial Public Class Service1
 
                 If Not (firstarg Is Nothing) AndAlso firstarg.ToLower = "/install" Then
                     stage = "install"
-                    Dim myServiceInstaller As TransactedInstaller
-                    Dim myProcessInstaller As MascotSvsInstaller
+                    Dim installTransaction As TransactedInstaller
+                    Dim projectInstaller As MascotSvsInstaller
                     ' Get an installer for this service.
-                    myServiceInstaller = New TransactedInstaller()
+                    installTransaction = New TransactedInstaller()
                     ' This class is defined as part of this project.
-                    myProcessInstaller = New MascotSvsInstaller
+                    projectInstaller = New MascotSvsInstaller
                     ' Add the project installer object to your service's
                     ' Installers collection.
-                    myServiceInstaller.Installers.Add(myProcessInstaller)
+                    installTransaction.Installers.Add(projectInstaller)
                     ' Set the path for the current project.
                     Dim assemblyPath As String = String.Format("/assemblypath={0}", System.Reflection.Assembly.GetExecutingAssembly.Location)
                     Dim argArray() As String = {assemblyPath}
                     ' Context represents information about the current state of the installer.
                     Dim myContext As New InstallContext("", argArray)
-                    myServiceInstaller.Context = myContext
-                    myServiceInstaller.Install(New Hashtable())
+                    installTransaction.Context = myContext
+                    installTransaction.Install(New Hashtable())
                     SetServiceSecurity()
                     MessageBox.Show("Mascot Daemon Engine successfully installed as Windows service", "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return 'quit when done
                 ElseIf Not (firstarg Is Nothing) AndAlso firstarg.ToLower = "/uninstall" Then
                     stage = "uninstall"
-                    Dim myServiceInstaller As TransactedInstaller
-                    Dim myProcessInstaller As MascotSvsInstaller
+                    Dim installTransaction As TransactedInstaller
+                    Dim projectInstaller As MascotSvsInstaller
                     ' Get an installer for this service.
-                    myServiceInstaller = New TransactedInstaller()
+                    installTransaction = New TransactedInstaller()
                     ' This class is defined as part of this project.
-                    myProcessInstaller = New MascotSvsInstaller
+                    projectInstaller = New MascotSvsInstaller
                     ' Add the project installer object to your service's
                     ' Installers collection.
-                    myServiceInstaller.Installers.Add(myProcessInstaller)
+                    installTransaction.Installers.Add(projectInstaller)
                     ' Set the path for the current project.
                     Dim assemblyPath As String = String.Format("/assemblypath={0}", System.Reflection.Assembly.GetExecutingAssembly.Location)
                     Dim argArray() As String = {assemblyPath}
                     ' Context represents information about the current state of the installer.
                     Dim myContext As New InstallContext("", argArray)
-                    myServiceInstaller.Context = myContext
-                    myServiceInstaller.Uninstall(Nothing)
+                    installTransaction.Context = myContext
+                    installTransaction.Uninstall(Nothing)
                     MessageBox.Show("Mascot Daemon Engine  Windows service successfully uninstalled", "Mascot Daemon", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Return 'quit
                 End If

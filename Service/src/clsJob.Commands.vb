@@ -23,7 +23,6 @@ Partial Friend Class clsJob
         Dim errmsg As String
         Dim parameters As String = String.Empty
 
-        Dim windowMode As ProcessWindowStyle
 
         Try
 
@@ -170,8 +169,7 @@ Partial Friend Class clsJob
                 End If
 
                 ' Run the external process
-                windowMode = ProcessWindowStyle.Normal
-                return_code = ExecCmd(cmd, parameters, wait, windowMode)
+                return_code = ExecCmd(cmd, parameters, wait, ProcessWindowStyle.Normal)
 
                 ' If wait not set can't get a return code
                 If Not (wait And halt) OrElse return_code = 0 Then
@@ -192,41 +190,42 @@ Partial Friend Class clsJob
 
         ' convert a value from an xml node into an argument string
         '
+        Dim no_print As Boolean = False
         Dim no_space As Boolean = False
         Dim print_if_empty As Boolean = False
         Dim arg_separator As String
-        Dim v As String
-        Dim s As String
+        Dim attrValue As String
+        Dim argText As String
 
         If Not IsNothing(node.Attributes.GetNamedItem("no_print")) Then
-            v = node.Attributes.GetNamedItem("no_print").Value
-            If v > "" Then
-                no_space = CBool(v)
+            attrValue = node.Attributes.GetNamedItem("no_print").Value
+            If attrValue > "" Then
+                no_print = CBool(attrValue)
             End If
         End If
-        If no_space Or node.Attributes.GetNamedItem("arg").Value = "" Then
+        If no_print Or node.Attributes.GetNamedItem("arg").Value = "" Then
             ' No argument name
             If (sValue <> "") Then
-                s = " " & sValue
+                argText = " " & sValue
             Else
-                s = ""
+                argText = ""
             End If
         Else
             If Not IsNothing(node.Attributes.GetNamedItem("print_if_empty")) Then
-                v = node.Attributes.GetNamedItem("print_if_empty").Value
-                If v > "" Then
-                    print_if_empty = CBool(v)
+                attrValue = node.Attributes.GetNamedItem("print_if_empty").Value
+                If attrValue > "" Then
+                    print_if_empty = CBool(attrValue)
                 End If
             End If
             If (sValue = "") And print_if_empty Then
                 ' Although unusual, you can specify that this should be
                 ' printed regardless, but with no parameter
-                s = " " & node.Attributes.GetNamedItem("arg").Value
+                argText = " " & node.Attributes.GetNamedItem("arg").Value
             Else
                 If Not IsNothing(node.Attributes.GetNamedItem("no_space")) Then
-                    v = node.Attributes.GetNamedItem("no_space").Value
-                    If v > "" Then
-                        no_space = CBool(v)
+                    attrValue = node.Attributes.GetNamedItem("no_space").Value
+                    If attrValue > "" Then
+                        no_space = CBool(attrValue)
                     End If
                 End If
                 If no_space Or sValue = "" Then
@@ -239,10 +238,10 @@ Partial Friend Class clsJob
                     ' Has a param, separated by a space
                     arg_separator = " "
                 End If
-                s = " " & node.Attributes.GetNamedItem("arg").Value & arg_separator & sValue
+                argText = " " & node.Attributes.GetNamedItem("arg").Value & arg_separator & sValue
             End If
         End If
-        GenericArgString = s
+        GenericArgString = argText
     End Function
 #End Region
 End Class

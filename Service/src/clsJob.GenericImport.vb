@@ -206,8 +206,7 @@ Partial Friend Class clsJob
             ImportGeneric = True
 
         Catch ex As Exception
-            Dim ADString As String = "(MDS1037) " & ex.Message
-            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, ADString, t_CurrentResult)
+            g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1037) " & ex.Message, t_CurrentResult)
         End Try
 
     End Function
@@ -251,13 +250,13 @@ Partial Friend Class clsJob
 
             ' If a directory of DTAs has been produced then merge these into an MGF
             If SpecialProcessing = "MergeDTA" Then
-                Using sWriter As TextWriter = New StreamWriter(MungFilePath(my_data_path, "mgf"), False, System.Text.Encoding.UTF8)
+                Using mgfWriter As TextWriter = New StreamWriter(MungFilePath(my_data_path, "mgf"), False, System.Text.Encoding.UTF8)
                     ' Dir with a pattern starts the enumeration and Dir() with no argument
                     ' continues it. It returns "" when no files remain.
-                    Dim oFileName As String = Dir(Path.Combine(my_peak_list_cache, "*.DTA"), vbReadOnly)
-                    Do While oFileName <> ""
-                        reformatDTA(Path.Combine(my_peak_list_cache, oFileName), sWriter)
-                        oFileName = Dir()
+                    Dim dtaName As String = Dir(Path.Combine(my_peak_list_cache, "*.DTA"), vbReadOnly)
+                    Do While dtaName <> ""
+                        reformatDTA(Path.Combine(my_peak_list_cache, dtaName), mgfWriter)
+                        dtaName = Dir()
                     Loop
                 End Using
                 Try

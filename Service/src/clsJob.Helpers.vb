@@ -29,8 +29,7 @@ Partial Friend Class clsJob
       g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Filtering out stop masses", t_CurrentResult)
 
       'determine whether we can use mono or average mass
-      sDataLine = "MASS"
-      If UCase(GetSearchParameterValue(sDataLine, sData)) = "MONOISOTOPIC" Then
+      If UCase(GetSearchParameterValue("MASS", sData)) = "MONOISOTOPIC" Then
         iMassColumn = 0
       Else
         iMassColumn = 1
@@ -69,10 +68,8 @@ Partial Friend Class clsJob
 
         'filter the peaklist against the masses
         'first load the tolerance data
-        sDataLine = "TOL"
-        fTol = CSng(GetSearchParameterValue(sDataLine, sData))
-        sDataLine = "TOLU"
-        sTolUnit = GetSearchParameterValue(sDataLine, sData).ToUpper
+        fTol = CSng(GetSearchParameterValue("TOL", sData))
+        sTolUnit = GetSearchParameterValue("TOLU", sData).ToUpper
 
         'parse through each line of the rest of the peaklist data
         If InStr(sData, vbCrLf) Then sEOL = vbCrLf Else sEOL = vbLf
@@ -254,8 +251,8 @@ ErrorHandler:
     all_results.Add(root)
 
     Do While all_results IsNot Nothing
-      For Each resent As String In all_results
-        new_results.AddRange(Directory.GetDirectories(resent, terms(i), SearchOption.TopDirectoryOnly))
+      For Each parentDir As String In all_results
+        new_results.AddRange(Directory.GetDirectories(parentDir, terms(i), SearchOption.TopDirectoryOnly))
       Next
       If i < terms.Length - 1 Then
         'look deeper!

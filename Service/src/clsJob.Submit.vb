@@ -240,22 +240,22 @@ Partial Friend Class clsJob
 
             ' Standard input gets the same bytes as the HTTP body. Closing it signals end of
             ' input. The process is not waited for, so True only means the input was written.
-            Using pIPStreamWriter As New StreamWriter(shellProc.StandardInput.BaseStream, New System.Text.UTF8Encoding(False))
-                pIPStreamWriter.Write(strMime)
+            Using bodyWriter As New StreamWriter(shellProc.StandardInput.BaseStream, New System.Text.UTF8Encoding(False))
+                bodyWriter.Write(strMime)
                 If upload_content = "" Then
                     Using readerPeakList As New StreamReader(filePath, System.Text.Encoding.GetEncoding(peak_list_encoding), True, 4096)
                         Dim block(4096) As Char
                         Dim charsRead As Integer = readerPeakList.Read(block, 0, block.Length)
                         Do While charsRead > 0
-                            pIPStreamWriter.Write(block, 0, charsRead)
+                            bodyWriter.Write(block, 0, charsRead)
                             charsRead = readerPeakList.Read(block, 0, block.Length)
                         Loop
                     End Using
                 Else
-                    pIPStreamWriter.Write(upload_content)
+                    bodyWriter.Write(upload_content)
                 End If
-                pIPStreamWriter.Write(sMimeTail)
-                pIPStreamWriter.Close()
+                bodyWriter.Write(sMimeTail)
+                bodyWriter.Close()
             End Using
         Catch ex As Exception
             g_Log.AddEvent(MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1192) " & ex.Message, t_CurrentResult)
@@ -272,8 +272,7 @@ Partial Friend Class clsJob
         Dim headResponse As WebResponse
         ' This HEAD request exists only to complete authentication and find out the scheme. Its
         ' response body is ignored.
-        Dim SecureUri As String = task_mascot_url & "client.pl?version"
-        m_request = CType(WebRequest.Create(SecureUri), HttpWebRequest)
+        m_request = CType(WebRequest.Create(task_mascot_url & "client.pl?version"), HttpWebRequest)
         m_request.PreAuthenticate = True
         m_request.Method = "HEAD"
         ' InetTimeOut is in seconds. For example, 60 becomes 60000 ms.
@@ -350,23 +349,23 @@ Partial Friend Class clsJob
         ' request stream throws and the upload fails.
         m_request.ContentLength = Convert.ToInt64(cPostSize)
         Try
-            Using pIPStreamWriter As New StreamWriter(m_request.GetRequestStream, New System.Text.UTF8Encoding(False))
-                pIPStreamWriter.Write(strMime)
+            Using bodyWriter As New StreamWriter(m_request.GetRequestStream, New System.Text.UTF8Encoding(False))
+                bodyWriter.Write(strMime)
                 If upload_content = "" Then
                     Using readerPeakList As New StreamReader(filePath, System.Text.Encoding.GetEncoding(peak_list_encoding), True, 4096)
                         Dim block(4096) As Char
                         Dim charsRead As Integer = readerPeakList.Read(block, 0, block.Length)
                         Do While charsRead > 0
-                            pIPStreamWriter.Write(block, 0, charsRead)
+                            bodyWriter.Write(block, 0, charsRead)
                             charsRead = readerPeakList.Read(block, 0, block.Length)
                         Loop
                     End Using
                 Else
-                    pIPStreamWriter.Write(upload_content)
+                    bodyWriter.Write(upload_content)
                 End If
 
-                pIPStreamWriter.Write(sMimeTail)
-                pIPStreamWriter.Close()
+                bodyWriter.Write(sMimeTail)
+                bodyWriter.Close()
             End Using
 
             ' The reply is read only for NTLM, and a failure here is only printed to the console.

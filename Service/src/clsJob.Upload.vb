@@ -147,18 +147,18 @@ Partial Friend Class clsJob
             If g_bparametersFromFile Then
                 Using sr As New StreamReader(parameter_set)
                     ' Split each line at the "=" symbol, max 2 split, rest of line may be "="
-                    Dim parms() As String
+                    Dim keyValue() As String
                     While Not sr.EndOfStream
                         ' A count of 2 splits only at the first "=", so "COM=a=b" gives the key
                         ' "COM" and the value "a=b".
-                        parms = sr.ReadLine.Split("=".ToCharArray, 2)
-                        If IsArray(parms) AndAlso parms.Length = 2 Then
+                        keyValue = sr.ReadLine.Split("=".ToCharArray, 2)
+                        If IsArray(keyValue) AndAlso keyValue.Length = 2 Then
                             ' Keys are upper-cased so later lookups ignore case. When a key
                             ' repeats, the last value read wins.
-                            If params.ContainsKey(UCase(parms(0))) Then
-                                params(UCase(parms(0))) = parms(1)
+                            If params.ContainsKey(UCase(keyValue(0))) Then
+                                params(UCase(keyValue(0))) = keyValue(1)
                             Else
-                                params.Add(UCase(parms(0)), parms(1))
+                                params.Add(UCase(keyValue(0)), keyValue(1))
                             End If
                         End If
                     End While
@@ -170,18 +170,18 @@ Partial Friend Class clsJob
                     Dim oParamSet As DaemonParamsRow = oParamsTable.GetParameterSetWithLabel(parameter_set)
 
                     If oParamSet IsNot Nothing Then
-                        With CType(oParamSet, DaemonParamsRow)
+                        With oParamSet
 
-                            Dim s As String
-                            Dim o As Object
+                            Dim fieldName As String
+                            Dim fieldValue As Object
 
-                            For Each s In CType(oParamSet, DaemonDataRecord).FieldNames
-                                o = CType(oParamSet, DaemonDataRecord).Field(s).Value
-                                If Not o Is Nothing Then
-                                    If params.ContainsKey(UCase(s)) Then
-                                        params(UCase(s)) = o.ToString
+                            For Each fieldName In oParamSet.FieldNames
+                                fieldValue = oParamSet.Field(fieldName).Value
+                                If Not fieldValue Is Nothing Then
+                                    If params.ContainsKey(UCase(fieldName)) Then
+                                        params(UCase(fieldName)) = fieldValue.ToString
                                     Else
-                                        params.Add(UCase(s), o.ToString)
+                                        params.Add(UCase(fieldName), fieldValue.ToString)
                                     End If
                                 End If
                             Next
@@ -316,7 +316,7 @@ Partial Friend Class clsJob
     Protected Sub MakeUpload()
 
         Dim header As New StringBuilder
-        Dim val As String
+        Dim sLine As String
         Dim parms() As String
         Dim bhasDECOY As Boolean = False
 
@@ -387,11 +387,11 @@ Partial Friend Class clsJob
             If g_bparametersFromFile Then
                 Using sr As New StreamReader(parameter_set)
                     While Not sr.EndOfStream
-                        val = sr.ReadLine
+                        sLine = sr.ReadLine
 
-                        If Not String.IsNullOrWhiteSpace(val) Then
+                        If Not String.IsNullOrWhiteSpace(sLine) Then
                             ' Split each line at the "=" symbol, max 2 split, rest of line may be "="
-                            parms = val.Split("=".ToCharArray, 2)
+                            parms = sLine.Split("=".ToCharArray, 2)
 
                             If IsArray(parms) AndAlso parms.Length = 2 Then
                                 If parms.Length = 2 And parms(0) = "QUANTITATION" Then
@@ -502,29 +502,29 @@ Partial Friend Class clsJob
                     Dim oParamSet As DaemonParamsRow = oParamsTable.GetParameterSetWithLabel(parameter_set)
 
                     If oParamSet IsNot Nothing Then
-                        With CType(oParamSet, DaemonParamsRow)
+                        With oParamSet
 
-                            Dim s As String
-                            Dim o As Object
+                            Dim fieldName As String
+                            Dim fieldValue As Object
 
-                            For Each s In CType(oParamSet, DaemonDataRecord).FieldNames
-                                o = CType(oParamSet, DaemonDataRecord).Field(s).Value
-                                If Not o Is Nothing Then
+                            For Each fieldName In oParamSet.FieldNames
+                                fieldValue = oParamSet.Field(fieldName).Value
+                                If Not fieldValue Is Nothing Then
                                     ' Field names are compared exactly as the record reports them.
-                                    If s = "QUANTITATION" Then
-                                        quant_method = CStr(o)
+                                    If fieldName = "QUANTITATION" Then
+                                        quant_method = CStr(fieldValue)
                                     End If
 
-                                    If s = "DECOY" And Not String.IsNullOrWhiteSpace(CStr(o)) Then
+                                    If fieldName = "DECOY" And Not String.IsNullOrWhiteSpace(CStr(fieldValue)) Then
                                         bhasDECOY = True
                                     End If
 
-                                    If s = "COM" Then
-                                        tagged_search_title = CStr(o)
-                                    ElseIf s = "MODS" Or s = "IT_MODS" Then
+                                    If fieldName = "COM" Then
+                                        tagged_search_title = CStr(fieldValue)
+                                    ElseIf fieldName = "MODS" Or fieldName = "IT_MODS" Then
                                         Dim mod_entry As String
                                         Dim mod_sep() As String
-                                        SplitModString(CStr(o), mod_sep)
+                                        SplitModString(CStr(fieldValue), mod_sep)
                                         For Each mod_entry In mod_sep
                                             If Not String.IsNullOrEmpty(mod_entry) Then
                                                 header.Append("--")
@@ -532,7 +532,7 @@ Partial Friend Class clsJob
                                                 header.Append(vbCrLf)
                                                 header.Append(strContent)
                                                 header.Append("""")
-                                                header.Append(s)
+                                                header.Append(fieldName)
                                                 header.Append("""")
 
                                                 header.Append(vbCrLf) : header.Append(vbCrLf)
@@ -541,12 +541,12 @@ Partial Friend Class clsJob
                                             End If
                                         Next
                                     Else
-                                        If s = "USERNAME" Or _
-                                            s = "USEREMAIL" Then
+                                        If fieldName = "USERNAME" Or _
+                                            fieldName = "USEREMAIL" Then
                                             For Each tag_entry As Object In tag_list
                                                 Dim tag_parts() As String = tag_entry.ToString.Split(New [Char](0) {})
-                                                If o = tag_parts(0) Then
-                                                    o = tag_parts(1)
+                                                If fieldValue = tag_parts(0) Then
+                                                    fieldValue = tag_parts(1)
                                                 End If
                                             Next
                                         End If
@@ -556,7 +556,7 @@ Partial Friend Class clsJob
                                         header.Append(vbCrLf)
                                         header.Append(strContent)
                                         header.Append("""")
-                                        header.Append(s)
+                                        header.Append(fieldName)
                                         header.Append("""")
 
                                         header.Append(vbCrLf) : header.Append(vbCrLf)
@@ -565,13 +565,13 @@ Partial Friend Class clsJob
                                         ' CSng, both with the invariant culture. A real of one
                                         ' half is therefore sent as "0.5" even on a machine whose
                                         ' locale writes "0,5".
-                                        Select Case CType(oParamSet, DaemonDataRecord).Field(s).Type
+                                        Select Case oParamSet.Field(fieldName).Type
                                             Case eDaemonDataFieldType.eInteger, eDaemonDataFieldType.eShort
-                                                header.Append(CInt(o).ToString(CultureInfo.InvariantCulture))
+                                                header.Append(CInt(fieldValue).ToString(CultureInfo.InvariantCulture))
                                             Case eDaemonDataFieldType.eSingle
-                                                header.Append(CSng(o).ToString(CultureInfo.InvariantCulture))
+                                                header.Append(CSng(fieldValue).ToString(CultureInfo.InvariantCulture))
                                             Case Else
-                                                header.Append(o)
+                                                header.Append(fieldValue)
                                         End Select
                                         header.Append(vbCrLf)
                                     End If
