@@ -298,7 +298,8 @@ Partial Friend Class clsJob
                     'If we have found a match then rename it to the original output name and location
                     If File.Exists(pathMatch) Then
                         Try
-                            'File.Move will fail if the destination file exists
+                            'File.Move will fail if the destination file exists, so an earlier run's output is deleted first
+                            File.Delete(MungFilePath(my_data_path, import_filter_output_extension))
                             File.Move(pathMatch, MungFilePath(my_data_path, import_filter_output_extension))
                             g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eInformation, uID, task_label, my_data_file, "Moved peak list from " & pathMatch & " to " & MungFilePath(my_data_path, import_filter_output_extension), t_CurrentResult)
                         Catch ex As Exception

@@ -49,7 +49,13 @@ Public Class ImportTests
 
     <Fact>
     Public Sub Import_tasks_search_the_peak_list_of_each_kind_of_converter_output()
-        RunTask(101, "renamed", "TextConverter-MGF", {m_Run.WriteRaw("renamed.txt", RawData)})
+        Dim renamed As String = m_Run.WriteRaw("renamed.txt", RawData)
+        ' A peak list left in the task's cache by an earlier run gives way to this run's.
+        Dim cache As String = Path.Combine(m_Run.Folder, "appdata", "MGF", "101 renamed")
+        Directory.CreateDirectory(cache)
+        Dim dirHash As String = String.Concat(Security.Cryptography.MD5.Create().ComputeHash(Text.Encoding.UTF8.GetBytes(Path.GetDirectoryName(renamed))).Take(8).Select(Function(b) b.ToString("x2")))
+        File.WriteAllText(Path.Combine(cache, dirHash & "___renamed.txt.mgf"), "BEGIN IONS" & vbLf & "PEPMASS=700" & vbLf & "100 1" & vbLf & "END IONS" & vbLf)
+        RunTask(101, "renamed", "TextConverter-MGF", {renamed})
         RunTask(102, "stdout", "TextConverter-stdout", {m_Run.WriteRaw("stdout.txt", RawData)})
         RunTask(103, "dta", "TextConverter-DTA", {m_Run.WriteRaw("dta.txt", RawData)})
         Assert.True(EngineRun.WaitForStatus("completed", 101, 102, 103), m_Run.EngineLog())
