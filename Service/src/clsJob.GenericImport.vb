@@ -237,6 +237,8 @@ Partial Friend Class clsJob
             ServiceGeneric = False
             Exit Function
         End If
+        ' Once the process has exited, this waits for the last stdout callbacks to be handled.
+        m_GenericProc.WaitForExit()
 
         ' Cleared before the result is examined so that this job is not polled again whatever the
         ' outcome.
@@ -342,6 +344,7 @@ Partial Friend Class clsJob
                 g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1164) No output from " & import_filter_description, t_CurrentResult)
             End If
         Else
+            If SaveStdOut Then m_StdOut.Close()
             g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, my_data_file, "(MDS1165) " & import_filter_description & " exited without error message, presume crashed", t_CurrentResult)
         End If
 
