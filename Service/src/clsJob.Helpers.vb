@@ -275,7 +275,7 @@ ErrorHandler:
   Protected Function Verify4Monitor(filename As String) As Integer
     'given the name of a file (or folder), look for files which match the list
     'returns the size of the file (in bytes) if either found or filename is valid
-    'return 0 if neither
+    'return 0 if neither, and minus the size if a file cannot be opened
     Dim file_list As MascotLib.StringDictionary = New MascotLib.StringDictionary, folder_list As MascotLib.StringDictionary = New MascotLib.StringDictionary
     Dim total_size As Integer = 0, sMsg As String, hnd As Short
     Dim key As String, size_sign As Short = 1
@@ -309,7 +309,7 @@ ErrorHandler:
     Catch exErr As Exception
       sMsg = "(MDS1066) " & exErr.Message
       g_Log.AddEvent(MascotLib.MascotLog.eEventLevel.eError, uID, task_label, filename, sMsg, t_CurrentResult)
-      Return total_size
+      Return -total_size
     End Try
 
     Return total_size * size_sign
