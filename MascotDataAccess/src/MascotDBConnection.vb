@@ -99,6 +99,7 @@ Public Class MascotDBConnection
         reader = cmd.ExecuteReader()
         reader.Read()
         sVersion = reader("sVersion").ToString
+        reader.Close()
         Return sVersion
       Catch exV2 As Exception
         ' 42S02 and 42P01 are SQLSTATE codes for a missing table; any other error text is returned
@@ -138,6 +139,7 @@ Public Class MascotDBConnection
       End Try
 
       dt = reader.GetSchemaTable()
+      reader.Close()
       For Each r As DataRow In dt.Rows
         Select Case r("ColumnName").ToString
           Case "auto_print"

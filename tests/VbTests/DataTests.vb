@@ -54,9 +54,14 @@ Public Class DataTests
 
     <Fact>
     Public Sub Tasks_are_added_read_and_updated_on_engine_5()
-        Using conn As New MascotDBConnection(NewEngine5Db(), MascotDBConnection.eDbEngine.VistaDB)
+        Dim sConnect As String = NewEngine5Db()
+        Using conn As New MascotDBConnection(sConnect, MascotDBConnection.eDbEngine.VistaDB)
             TaskRoundTrip(conn)
             Assert.Equal(MascotDBConnection.CurrentDBVersion, conn.GetDBVersion())
+            ' The version read leaves the database free for another connection's write.
+            Using other As New MascotDBConnection(sConnect, MascotDBConnection.eDbEngine.VistaDB)
+                other.SetDBVersion(MascotDBConnection.CurrentDBVersion)
+            End Using
         End Using
     End Sub
 
