@@ -73,13 +73,14 @@ Public MustInherit Class DaemonOdbcCommand
             Dim sFieldValue As String = record(sFieldName).ToDataBaseValue(m_conn)
             ' On Oracle, a quoted value longer than 4000 characters loses its outer quotes and is
             ' sent as to_nclob pieces of 4000 joined by ||. For example, 9000 characters give
-            ' pieces of 4000, 4000 and 1000.
+            ' pieces of 4000, 4000 and 1000. Its quotes are doubled in each piece, so that no
+            ' doubled quote is split between two pieces.
             If (Len(sFieldValue) > 4002) And (m_conn.DbEngine = MascotDBConnection.eDbEngine.Oracle) Then
 
-                sFieldValue = Mid(sFieldValue, 2, Len(sFieldValue) - 2)
+                sFieldValue = Mid(sFieldValue, 2, Len(sFieldValue) - 2).Replace("''", "'")
                 For i As Integer = 1 To Len(sFieldValue) Step 4000
 
-                    sql.AppendFormat("to_nclob('{0}') || ", Mid(sFieldValue, i, 4000))
+                    sql.AppendFormat("to_nclob('{0}') || ", Mid(sFieldValue, i, 4000).Replace("'", "''"))
 
                 Next
                 ' Drops the trailing " || ".
@@ -127,10 +128,10 @@ Public MustInherit Class DaemonOdbcCommand
                 Dim sFieldValue As String = record(sFieldName).ToDataBaseValue(m_conn)
                 If (Len(sFieldValue) > 4002) And (m_conn.DbEngine = MascotDBConnection.eDbEngine.Oracle) Then
                     sql.AppendFormat("{0} = ", sFieldName)
-                    sFieldValue = Mid(sFieldValue, 2, Len(sFieldValue) - 2)
+                    sFieldValue = Mid(sFieldValue, 2, Len(sFieldValue) - 2).Replace("''", "'")
                     For i As Integer = 1 To Len(sFieldValue) Step 4000
 
-                        sql.AppendFormat("to_nclob('{0}') || ", Mid(sFieldValue, i, 4000))
+                        sql.AppendFormat("to_nclob('{0}') || ", Mid(sFieldValue, i, 4000).Replace("'", "''"))
 
                     Next
                     sql.Remove(sql.Length - 4, 4)
