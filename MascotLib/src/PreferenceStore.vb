@@ -139,7 +139,7 @@ Public Class PreferenceStore
                     m_key = m_RootKey.CreateSubKey(Path.Combine(m_ksMascotDaemonRootKey, m_sLocation))
                     Dim rs As RegistrySecurity = m_key.GetAccessControl()
                     Dim account As NTAccount = CType(New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing).Translate(GetType(NTAccount)), NTAccount)  'Everyone
-                    Dim acl As New RegistryAccessRule(account.ToString(), RegistryRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow)
+                    Dim acl As New RegistryAccessRule(account.ToString(), RegistryRights.ReadKey, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow)
                     rs.AddAccessRule(acl)
                     m_key.SetAccessControl(rs)
                 End If
