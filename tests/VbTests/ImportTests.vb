@@ -53,8 +53,10 @@ Public Class ImportTests
         ' A peak list left in the task's cache by an earlier run gives way to this run's.
         Dim cache As String = Path.Combine(m_Run.Folder, "appdata", "MGF", "101 renamed")
         Directory.CreateDirectory(cache)
-        Dim dirHash As String = String.Concat(Security.Cryptography.MD5.Create().ComputeHash(Text.Encoding.UTF8.GetBytes(Path.GetDirectoryName(renamed))).Take(8).Select(Function(b) b.ToString("x2")))
-        File.WriteAllText(Path.Combine(cache, dirHash & "___renamed.txt.mgf"), "BEGIN IONS" & vbLf & "PEPMASS=700" & vbLf & "100 1" & vbLf & "END IONS" & vbLf)
+        Service.modGlobal.timer_tick_delay = 10
+        Dim earlier As New ImportRuleTests.TestJob(101, cache)
+        earlier.UseUtilities(Path.Combine(RepoRoot(), "settings", "appdata", "daemon_di_utils.xml"), Path.Combine(RepoRoot(), "settings", "appdata", "daemon_di_utils_1.xsd"), renamed)
+        File.WriteAllText(earlier.PeakListPath("mgf"), "BEGIN IONS" & vbLf & "PEPMASS=700" & vbLf & "100 1" & vbLf & "END IONS" & vbLf)
         RunTask(101, "renamed", "TextConverter-MGF", {renamed})
         RunTask(102, "stdout", "TextConverter-stdout", {m_Run.WriteRaw("stdout.txt", RawData)})
         RunTask(103, "dta", "TextConverter-DTA", {m_Run.WriteRaw("dta.txt", RawData)})
@@ -177,7 +179,7 @@ End Class
 
 ''' <summary>The rules the import and the merge rest on, on a job whose timer is stopped.</summary>
 Public Class ImportRuleTests
-    Private Class TestJob
+    Friend Class TestJob
         Inherits Service.clsJob
         Public Sub New(ByVal uid As Integer, ByVal cache As String)
             MyBase.New()
